@@ -1,0 +1,11 @@
+namespace Privenex.Clasifica.Modelo.Models
+{
+    /// <summary>
+    /// Lookup entry holding only an ID and a name.
+    /// </summary>
+    public class Fuente
+    {
+        public int ID { get; set; }
+        public string Nombre { get; set; }
+    }
+}

@@ -1,0 +1,17 @@
+using System;
+using System.Data.Entity;
+using Privenex.Clasifica.Modelo.Exceptions;
+
+namespace Privenex.Clasifica.Modelo.Models
+{
+    public class LogServicio
+    {
+        /// <summary>
+        /// A plain service log with no user link.
+        /// </summary>
+        public int ID { get; set; }
+        public string Descripcion { get; set; }
+        public string Metodo { get; set; }
+        public DateTime Fecha { get; set; }
+    }
+}

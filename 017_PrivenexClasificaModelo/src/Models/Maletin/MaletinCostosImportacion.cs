@@ -1,0 +1,25 @@
+using Privenex.Clasifica.Modelo.Models.Costos;
+using Privenex.Clasifica.Modelo.Models.Usuario;
+using Privenex.Clasifica.Modelo.ViewModels.Costos.Exportacion;
+using System;
+
+namespace Privenex.Clasifica.Modelo.Models.Maletin
+{
+    /// <summary>
+    /// Saved import cost study; the user and folder are optional, the study is required.
+    /// </summary>
+    public class MaletinCostosImportacion
+    {
+        public int ID { get; set; }
+
+        public int? UserId { get; set; }
+        public virtual UserProfile Usuario { get; set; }
+
+        public int CostosImportacionID { get; set; }
+        public virtual CostosImportacion CostosImportacion { get; set; }
+
+        public int? CarpetaID { get; set; }
+        public virtual Carpeta Carpeta { get; set; }
+        public DateTime FechaAgregado { get; set; }
+    }
+}

@@ -1,0 +1,13 @@
+using System.ComponentModel.DataAnnotations;
+
+namespace Privenex.Clasifica.Modelo.Models
+{
+    /// <summary>
+    /// Lookup entry holding only an ID and a name.
+    /// </summary>
+    public class MarcaModeloVersion
+    {
+        public int ID { get; set; }
+        public string Nombre { get; set; }
+    }
+}

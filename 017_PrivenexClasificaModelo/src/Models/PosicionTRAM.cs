@@ -1,0 +1,14 @@
+using System;
+
+namespace Privenex.Clasifica.Modelo.Models
+{
+    /// <summary>
+    /// A position code paired with its text, nothing more.
+    /// </summary>
+    public class PosicionTRAM
+    {
+        public int ID { get; set; }
+        public String Posicion { get; set; }
+        public String Texto { get; set; }
+    }
+}

@@ -1,0 +1,11 @@
+using System.Data.Entity;
+using Privenex.Clasifica.Modelo.Models.Intelligence.Modificaciones;
+
+namespace Privenex.Clasifica.Modelo.Models
+{
+    public class TipoElemento
+    {
+        public int ID { get; set; }
+        public string Nombre { get; set; }
+    }
+}

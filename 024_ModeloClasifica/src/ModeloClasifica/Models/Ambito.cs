@@ -1,0 +1,11 @@
+namespace ModeloClasifica.Models
+{
+    /// <summary>
+    /// Lookup entry: ID and name.
+    /// </summary>
+    public class Ambito
+    {
+        public int ID { get; set; }
+        public string Nombre { get; set; }
+    }
+}

@@ -1,0 +1,17 @@
+using System;
+
+namespace ModeloClasifica.Models
+{
+    /// <summary>
+    /// Doctrine article. Fecha is not nullable, so an unset value is DateTime.MinValue.
+    /// </summary>
+    public class Doctrina
+    {
+        public int ID { get; set; }
+        public string Titulo { get; set; }
+        public string Autor { get; set; }
+        public DateTime Fecha { get; set; }
+        public string Texto { get; set; }
+        public string Tema { get; set; }
+    }
+}

@@ -139,17 +139,17 @@ Public Class frmDeclaracionIgnorarContenido
             ' Empty boxes are skipped, so their parameters keep whatever value was set last.
             If TypeOf c Is TextBox AndAlso c.Text <> "" Then
                 If c.Name = "txtCodigo1" Then
-                    If c.Text.Length > 0 Then ActualizarCampoVistaPrevia("Codigo1_1", c.Text.Substring(0, 1))
-                    If c.Text.Length > 1 Then ActualizarCampoVistaPrevia("Codigo1_2", c.Text.Substring(1, 1))
-                    If c.Text.Length > 2 Then ActualizarCampoVistaPrevia("Codigo1_3", c.Text.Substring(2, 1))
-                    If c.Text.Length > 3 Then ActualizarCampoVistaPrevia("Codigo1_4", c.Text.Substring(3, 1))
-                    If c.Text.Length > 4 Then ActualizarCampoVistaPrevia("Codigo1_5", c.Text.Substring(4, 1))
+                    If c.Text.Length > 0 Then ActualizarCampo("Codigo1_1", c.Text.Substring(0, 1))
+                    If c.Text.Length > 1 Then ActualizarCampo("Codigo1_2", c.Text.Substring(1, 1))
+                    If c.Text.Length > 2 Then ActualizarCampo("Codigo1_3", c.Text.Substring(2, 1))
+                    If c.Text.Length > 3 Then ActualizarCampo("Codigo1_4", c.Text.Substring(3, 1))
+                    If c.Text.Length > 4 Then ActualizarCampo("Codigo1_5", c.Text.Substring(4, 1))
                 ElseIf c.Name = "txtCodigo2" Then
-                    If c.Text.Length > 0 Then ActualizarCampoVistaPrevia("Codigo2_1", c.Text.Substring(0, 1))
-                    If c.Text.Length > 1 Then ActualizarCampoVistaPrevia("Codigo2_2", c.Text.Substring(1, 1))
-                    If c.Text.Length > 2 Then ActualizarCampoVistaPrevia("Codigo2_3", c.Text.Substring(2, 1))
-                    If c.Text.Length > 3 Then ActualizarCampoVistaPrevia("Codigo2_4", c.Text.Substring(3, 1))
-                    If c.Text.Length > 4 Then ActualizarCampoVistaPrevia("Codigo2_5", c.Text.Substring(4, 1))
+                    If c.Text.Length > 0 Then ActualizarCampo("Codigo2_1", c.Text.Substring(0, 1))
+                    If c.Text.Length > 1 Then ActualizarCampo("Codigo2_2", c.Text.Substring(1, 1))
+                    If c.Text.Length > 2 Then ActualizarCampo("Codigo2_3", c.Text.Substring(2, 1))
+                    If c.Text.Length > 3 Then ActualizarCampo("Codigo2_4", c.Text.Substring(3, 1))
+                    If c.Text.Length > 4 Then ActualizarCampo("Codigo2_5", c.Text.Substring(4, 1))
                 Else
                     ActualizarCampo(c.Tag, c.Text)
                 End If

@@ -1,0 +1,43 @@
+Imports Microsoft.Reporting.WinForms
+
+Public Class DeclaracionIgnorarContenidoTests
+
+    ' Raises a control's Click as a mouse click would, through the form's own handlers.
+    Private Shared Sub Clic(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub VistaPreviaFrenteMuestraLosValoresTipeadosYLosCodigosCaracterPorCaracter()
+        Dim form As New frmDeclaracionIgnorarContenido()
+        form.Show()
+        form.Controls("txtAduana").Text = "Rosario"
+        form.Controls("txtImportador").Text = "Acme SA"
+        form.Controls("txtCodigo1").Text = "AB12C"
+        form.Controls("txtCodigo2").Text = "XY"
+
+        Dim mostrado As String = Nothing
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick,
+            Sub()
+                Dim vista = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmVistaPreviaDeclaracionIgnorarContenido" AndAlso f.Visible)
+                If vista IsNot Nothing Then
+                    reloj.Stop()
+                    mostrado = vista.Controls.OfType(Of ReportViewer)().Single().Text
+                    vista.Close()
+                End If
+            End Sub
+        reloj.Start()
+        Clic(form.Controls("lblVistaPrevia"))
+        CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
+        form.Close()
+
+        Assert.Contains("Aduana: Rosario", mostrado)
+        Assert.Contains("Importador: Acme SA", mostrado)
+        Dim esperados = {"Codigo1_1: A", "Codigo1_2: B", "Codigo1_3: 1", "Codigo1_4: 2", "Codigo1_5: C", "Codigo2_1: X", "Codigo2_2: Y", "Codigo2_3: " & Environment.NewLine}
+        For Each esperado In esperados
+            Assert.Contains(esperado, mostrado)
+        Next
+    End Sub
+
+End Class

@@ -10,7 +10,7 @@ using DamNet ;
 using DamNet.Componentes;
 using Privenex.Util.Crud ;
 
-namespace Busqueda_Avanzada {
+namespace Privenex.CargaMasiva.Net.DAL.DA {
 	/// <summary>
 	/// Data access for catalogue-article attachments. Every public method opens its own command on
 	/// a stored procedure and closes the connection, command and reader in its finally block, so

@@ -8,7 +8,7 @@ using BusquedaExtra;
 namespace Busqueda_Avanzada
 {
     /// <summary>
-    /// Loads the contact rows of one catalogue for the Excel export, reading fields by column name.
+    /// Loads the agents (clients, suppliers) of one agent type, reading fields by column name.
     /// </summary>
     public static class AgentesBusquedaDA
     {
@@ -36,12 +36,12 @@ namespace Busqueda_Avanzada
 
                         cmd.Connection = cn;
                         cmd.CommandType = System.Data.CommandType.StoredProcedure;
-                        cmd.CommandText = "sp_catarticulosLoadByIdCatalogoParaExcel";
+                        cmd.CommandText = "sp_AgentesBusqueda";
                         // Twenty seconds; a slower procedure raises a timeout, which the catch
                         // turns into a message box and a null result.
                         cmd.CommandTimeout = 20;//Tiempo maximo de espera para retornar la consulta
 
-                        cmd.Parameters.AddWithValue("@IdCatalogo", idCatalogo);
+                        cmd.Parameters.AddWithValue("@TipoAgente", idCatalogo);
 
                         dr = cmd.ExecuteReader();
                         while (dr.Read())
@@ -49,7 +49,7 @@ namespace Busqueda_Avanzada
                             AgentesBusqueda agentesBusqueda = loadAgentesBusqueda(dr);
                             list.Add(agentesBusqueda);
                         }
-                        // Returns an empty list when the catalogue has no rows, so callers can
+                        // Returns an empty list when the type has no agents, so callers can
                         // tell "no data" from a failure.
                         return list;
                     }

@@ -1,4 +1,4 @@
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.Entities
 {
 	/// <summary>
 	/// Description of catalogo.

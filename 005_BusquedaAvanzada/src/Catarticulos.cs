@@ -1,6 +1,6 @@
 using System;
 using System.Collections.Generic;
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.Entities
 {
 	/// <summary>
 	/// Description of catarticulos.

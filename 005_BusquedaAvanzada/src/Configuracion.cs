@@ -6,7 +6,7 @@ using System.Security.Cryptography;
 
 namespace Busqueda_Avanzada
 {
-    class Configuracion : ConfiguracionBase
+    public class Configuracion : ConfiguracionBase
     {
         public static string Connection;
         public static string HistConnection;

@@ -1,6 +1,6 @@
 using System;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.Entities
 {
     /// <summary>
     /// Implements IDescripcion_Anexos_vista, so it can be stored in

@@ -7,7 +7,7 @@ using Privenex.Util.Crud;
 using Privenex.Util.Exceptions;
 using Privenex.Util.Log;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
 	public  class Desripcion_AnexoDA : DaoBase
 	{

@@ -282,7 +282,7 @@ namespace Busqueda_Avanzada
             this.gridView1.GridControl = this.gridControl1;
             this.gridControl1.Refresh();
 
-            this.gridView1.Columns["Generadorid"].Visible = false;
+            this.gridView1.Columns["Clave"].Visible = false;
         }
 
         private void gridView1_CustomDrawCell(object sender, DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs e)
@@ -313,7 +313,7 @@ namespace Busqueda_Avanzada
 
         private void chkAutoFiltros_CheckedChanged(object sender, System.EventArgs e)
         {
-            Privenex.Util.Registro.SaveSetting("Sistema_Contable", "Busqueda", "Autofiltro", this.chkAutoFiltros.Checked.ToString());
+            Privenex.Util.Registro.SaveSetting("Sistema_zaltano3", "Busqueda", "Autofiltro", this.chkAutoFiltros.Checked.ToString());
             this.gridView1.OptionsView.ShowAutoFilterRow = this.chkAutoFiltros.Checked;
         }
 
@@ -345,6 +345,11 @@ namespace Busqueda_Avanzada
                     break;
 
                 case "cuentas":
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Clave"]).ToString();
+                    break;
+
+                case "clientes":
+                case "proveedores":
                     sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Generadorid"]).ToString();
                     break;
 

@@ -6,7 +6,7 @@ using System.Collections.Generic;
 using Privenex.Util.Log;
 using Privenex.Util.Crud;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
     /// <summary>
     /// Data access for the links between a catalogue article and its annexes; every call goes

@@ -8,7 +8,7 @@ using Privenex.Persistence.Connection;
 using System.Collections.Generic;
 using System.ComponentModel;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
     /// <summary>
     /// Description of PAISDA.

@@ -6,7 +6,7 @@ using Privenex.Persistence.Connection;
 using Privenex.Util.Crud;
 using Privenex.Util.Log;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
     /// <summary>
     /// Each operation takes a command from the base class and always ends by closing the

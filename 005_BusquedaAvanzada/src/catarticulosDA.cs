@@ -10,7 +10,7 @@ using Privenex.Util.Crud;
 using Privenex.DamNet;
 using BusquedaExtra.Entities;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
     /// <summary>
     /// Table: [catarticulos] DataAcces Class.

@@ -6,7 +6,7 @@ using System.Collections.Generic;
 using Privenex.Util.Log;
 using Privenex.Util.Crud;
 
-namespace Busqueda_Avanzada
+namespace Privenex.CargaMasiva.Net.DAL.DA
 {
     /// <summary>
     /// Maps an internal country id to its external code; the key is the pair idPais and

@@ -87,6 +87,12 @@ Public Class frmNotaEntrega
         txtCampoSeleccionado.Text = txt.Text
         lblCampoSeleccionado.Text = txt.AccessibleDescription
 
+        ' Opened once the click that focused the column is done: opened inside it, the column keeps
+        ' that click's mouse capture under Mono and the next click anywhere focuses it again.
+        BeginInvoke(New MethodInvoker(AddressOf AgregarProductos))
+    End Sub
+
+    Private Sub AgregarProductos()
         Try
             ' Any exception from the dialog is discarded, so focus still moves on.
             frmAgregar.ShowDialog()

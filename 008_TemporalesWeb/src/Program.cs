@@ -20,7 +20,7 @@ namespace TemporalesWeb
         private static int Main(string[] args)
         {
             int i = 0;
-            var interno = args[1];
+            var interno = args.Length > 1 ? args[1] : null;
             Biblioteca._Usuario usuario = new Biblioteca._Usuario();
 
             try

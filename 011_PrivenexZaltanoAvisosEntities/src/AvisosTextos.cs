@@ -5,7 +5,6 @@ using System.Xml.Serialization;
 
 using Privenex.ZaltanoAvisos.Entities.Validation;
 using Privenex.ZaltanoAvisos.Entities;
-using Privenex.ZaltanoAvisos.Entities.Security;
 
 #endregion
 

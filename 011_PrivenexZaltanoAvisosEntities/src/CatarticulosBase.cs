@@ -3371,7 +3371,7 @@ namespace Privenex.ZaltanoAvisos.Entities
 			{
 				// This passes the cached field, not the EntityTrackingKey property, so it never
 				// builds a key; it relies on the key having been built while the row was tracked.
-				this.EntityManager.StopTracking(this.entityTrackingKey);
+				EntityManager.StopTracking(this.entityTrackingKey);
 			}
 
 			if(!this.SuppressEntityEvents)

@@ -33,7 +33,9 @@ namespace Privenex.EnviarTxtAZaltanoAdvanced
                 }
                 else
                 {
-                    Process.Start(ZaltanoAdvancedService.ObtenerUrlAutoLogin(NombreUsuario));
+                    string url = ZaltanoAdvancedService.ObtenerUrlAutoLogin(NombreUsuario);
+                    // Mono's shell execute opens no URL on Linux: xdg-open does it there.
+                    if (Environment.OSVersion.Platform == PlatformID.Unix) Process.Start("xdg-open", url); else Process.Start(url);
                 }
             }
             catch (Exception ex)

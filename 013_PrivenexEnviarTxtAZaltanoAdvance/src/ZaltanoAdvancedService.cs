@@ -26,7 +26,7 @@ namespace Privenex.EnviarTxtAZaltanoAdvanced
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12;
 
             httpClient = new HttpClient();
-            httpClient.BaseAddress = new Uri("https://api.despachos.example");
+            httpClient.BaseAddress = new Uri(Properties.Settings.Default.UrlApiDespachos);
 
             SalteoGenerico = "SALT_PLACEHOLDER";
             KeyGenerico = "YOUR_IV_16_CHARS";
@@ -66,7 +66,7 @@ namespace Privenex.EnviarTxtAZaltanoAdvanced
 
             encryptedText = UrlTokenEncode(Encoding.ASCII.GetBytes(encryptedText));
 
-            return "https://portal.despachos.example?Login=" + encryptedText;
+            return Properties.Settings.Default.UrlPortalDespachos + "?Login=" + encryptedText;
         }
 
         private static string Encriptar(string Texto, string Contraseña, string Salteo = null, string Key = null)

@@ -76,6 +76,11 @@ Public Class frmAutorizacionImportacionExportacion
         Me.panelCampoSeleccionado.Visible = True
         Me.txtCampoSeleccionado.Text = Caja.Text
         Me.lblCampoSeleccionado.Text = Caja.AccessibleDescription
+        ' Opened once the click that focused the box is done: opened inside it, the box keeps that
+        ' click's mouse capture under Mono and the next click anywhere focuses it again.
+        BeginInvoke(New MethodInvoker(AddressOf AgregarProductos))
+    End Sub
+    Private Sub AgregarProductos()
         Try
             ' The dialog opens each time a product box gains focus, and any exception it throws is
             ' discarded.

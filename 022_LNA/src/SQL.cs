@@ -2,15 +2,11 @@ using System;
 using System.Data;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using DataAccess;
 using System.Net.Mail;
 using System.Text.RegularExpressions;
-using DamNet.SGModelContext;
-using SData;
 using System.Transactions;
 using System.Data.Objects;
 using System.Data.Objects.DataClasses;
-using DamNet.clsDNET_DataAccess_LNA;
 
 namespace LNA
 {

@@ -21,7 +21,7 @@ namespace Privenex.DamNet
 
     /// <summary>
     /// Reads the connection of an entity from dataaccessconfig.ini: one [ENTITY] section each, with
-    /// Tipo=(a Tipos name) and ConnectionString=... The file is the one setRutaDAC names, else the one
+    /// Tipo=(a Tipos name) and ConnectionString=... The file is the one setRutaDAC names (when it exists), else the one
     /// the environment variable PRIVENEX_DATAACCESSCONFIG names, else %ProgramFiles%\Privenex 2000\dataaccessconfig.ini.
     /// </summary>
     public class DamNetMain
@@ -37,10 +37,13 @@ namespace Privenex.DamNet
         /// <summary>The entity's connection, or null when the file or the entity is missing.</summary>
         public DatosConexionNet getDatosConexion(string entidad)
         {
-            if (!File.Exists(_rutaDAC)) return null;
+            string ruta = _rutaDAC;
+            // A program that names the Windows location (005) still finds the file PRIVENEX_DATAACCESSCONFIG names.
+            if (!File.Exists(ruta)) ruta = Environment.GetEnvironmentVariable("PRIVENEX_DATAACCESSCONFIG");
+            if (ruta == null || !File.Exists(ruta)) return null;
             DatosConexionNet datos = null;
             bool enSeccion = false;
-            foreach (string linea in File.ReadAllLines(_rutaDAC))
+            foreach (string linea in File.ReadAllLines(ruta))
             {
                 string l = linea.Trim();
                 if (l.StartsWith("["))

@@ -28,6 +28,7 @@ namespace Biblioteca
         {
             try
             {
+                ListDescargas.Clear();
                 string token = GetToken(usuario, pass).Result;
                 if (!string.IsNullOrEmpty(token))
                 {
@@ -155,12 +156,12 @@ namespace Biblioteca
         /// <summary>
         /// Hace la autenticacion del usuario
         /// </summary>
-        private static async Task<string> GetToken(string userName, string pass)
+        public static async Task<string> GetToken(string userName, string pass)
         {
             try
             {
                 _Usuario usuario = new _Usuario(userName, pass);
-                var url = "https://api.temporales.example/api/Login";
+                var url = Properties.Settings.Default.UrlApiTemporales + "api/Login";
                 var requestMethod = "POST";
                 var contentType = "application/json";
 
@@ -192,7 +193,7 @@ namespace Biblioteca
         {
             try
             {
-                var url = "https://api.temporales.example/api/temporales/GetUltimaDescargaFromTemporalesWeb?IDUsuario=" + usuario;
+                var url = Properties.Settings.Default.UrlApiTemporales + "api/temporales/GetUltimaDescargaFromTemporalesWeb?IDUsuario=" + usuario;
                 using (var client = new System.Net.Http.HttpClient())
                 {
                     client.DefaultRequestHeaders.Authorization = new AuthenticationHeaderValue("Bearer", token);

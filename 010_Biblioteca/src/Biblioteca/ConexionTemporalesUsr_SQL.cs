@@ -10,7 +10,7 @@ namespace Biblioteca
     public static class ConexionTemporalesUSR_SQL
     {
 
-        static string connectionString = ConnectionString;
+        static string connectionString = ConexionTemporalesWeb_SQL.ConexionSQL();
         static SqlCommand command = new SqlCommand();
         static SqlConnection connection = new SqlConnection(connectionString);
 
@@ -22,8 +22,8 @@ namespace Biblioteca
 
         public static string ConnectionString
         {
-            get { return ConexionTemporalesWeb_SQL.ConexionSQL(); }
-            set { connectionString = value; }
+            get { return connectionString; }
+            set { connection.ConnectionString = connectionString = value; }
         }
 
         public static System.Collections.Generic.Dictionary<string, string> CargarTablaSistema()

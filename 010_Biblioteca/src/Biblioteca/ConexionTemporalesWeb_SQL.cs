@@ -10,7 +10,7 @@ namespace Biblioteca
 {
     public static class ConexionTemporalesWeb_SQL
     {
-        static string connectionString = ConnectionString;
+        static string connectionString = ConexionSQL();
 
         static SqlCommand command = new SqlCommand();
         static SqlConnection connection = new SqlConnection(connectionString);
@@ -23,8 +23,8 @@ namespace Biblioteca
 
         public static string ConnectionString
         {
-            get { return ConexionSQL(); }
-            set { connectionString = value; }
+            get { return connectionString; }
+            set { connection.ConnectionString = connectionString = value; }
         }
 
         public static string ConexionSQL()

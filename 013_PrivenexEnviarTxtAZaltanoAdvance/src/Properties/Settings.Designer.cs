@@ -13,5 +13,19 @@ namespace Privenex.EnviarTxtAZaltanoAdvanced.Properties
                 return defaultInstance;
 			}
 		}
+
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("https://api.despachos.example")]
+        public string UrlApiDespachos
+        {
+            get { return ((string)(this["UrlApiDespachos"])); }
+        }
+
+        [global::System.Configuration.ApplicationScopedSettingAttribute()]
+        [global::System.Configuration.DefaultSettingValueAttribute("https://portal.despachos.example")]
+        public string UrlPortalDespachos
+        {
+            get { return ((string)(this["UrlPortalDespachos"])); }
+        }
 	}
 }

@@ -1,7 +1,6 @@
 using System;
 using Privenex.Clasifica.Modelo.Models.Intelligence;
 using System.Data.Entity;
-using Privenex.Clasifica.Modelo.Exceptions;
 using Privenex.Clasifica.Modelo.Models.Usuario;
 
 namespace Privenex.Clasifica.Modelo.Models

@@ -1,6 +1,5 @@
 using System;
 using System.Data.Entity;
-using Privenex.Clasifica.Modelo.Exceptions;
 
 namespace Privenex.Clasifica.Modelo.Models
 {

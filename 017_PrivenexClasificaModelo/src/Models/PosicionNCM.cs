@@ -111,9 +111,8 @@ namespace Privenex.Clasifica.Modelo.Models
                                 else
                                 {
                                     // When the rubro is seen for the first time, the group is
-                                    // created without this observation. Only later observations of
-                                    // the same rubro are added to it.
-                                    p.ObservacionesImportacion.Add(new RubroView { Nombre = Observacion.Rubro.Nombre });
+                                    // created holding this observation.
+                                    p.ObservacionesImportacion.Add(new RubroView { Nombre = Observacion.Rubro.Nombre, Observaciones = { Observacion.ToObservacionView(false, true) } });
                                 }
                             }
                             else
@@ -125,7 +124,7 @@ namespace Privenex.Clasifica.Modelo.Models
                                 }
                                 else
                                 {
-                                    p.ObservacionesExportacion.Add(new RubroView { Nombre = Observacion.Rubro.Nombre });
+                                    p.ObservacionesExportacion.Add(new RubroView { Nombre = Observacion.Rubro.Nombre, Observaciones = { Observacion.ToObservacionView(false, true) } });
                                 }
                             }
                         }

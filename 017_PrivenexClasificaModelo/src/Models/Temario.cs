@@ -1,4 +1,3 @@
-using Privenex.Clasifica.Modelo.Models.Normas;
 using System.Collections.Generic;
 using System.ComponentModel.DataAnnotations;
 

@@ -1,4 +1,3 @@
-using Privenex.Clasifica.Modelo.Servicios;
 
 namespace Privenex.Clasifica.Modelo.ViewModels
 {

@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using Privenex.Clasifica.Modelo.Servicios;
 
 namespace Privenex.Clasifica.Modelo.ViewModels
 {

@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using Privenex.Clasifica.Modelo.Servicios;
 
 namespace Privenex.Clasifica.Modelo.ViewModels
 {

@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using Privenex.Clasifica.Modelo.Servicios;
 using Privenex.Clasifica.Modelo.ViewModels.Legislacion;
 
 namespace Privenex.Clasifica.Modelo.ViewModels

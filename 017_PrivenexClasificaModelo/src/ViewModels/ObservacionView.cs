@@ -1,4 +1,3 @@
-using Privenex.Clasifica.Modelo.Servicios;
 using System.Collections.Generic;
 
 namespace Privenex.Clasifica.Modelo.ViewModels

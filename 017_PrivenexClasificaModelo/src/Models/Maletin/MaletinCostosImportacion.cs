@@ -1,6 +1,5 @@
 using Privenex.Clasifica.Modelo.Models.Costos;
 using Privenex.Clasifica.Modelo.Models.Usuario;
-using Privenex.Clasifica.Modelo.ViewModels.Costos.Exportacion;
 using System;
 
 namespace Privenex.Clasifica.Modelo.Models.Maletin

@@ -1,5 +1,4 @@
 using Privenex.CargaMasiva.Net.DAL.Entities;
-using Privenex.Util.Excel;
 using System;
 using System.Collections.Generic;
 

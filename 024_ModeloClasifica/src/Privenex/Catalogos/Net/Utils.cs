@@ -36,13 +36,13 @@ namespace Privenex.Catalogos.Net
         {
             using (WebClient descargando = new WebClient())
             {
-                string fileContent = descargando.DownloadString("http://updates.example/sistemas/ZALTANO3/actualizaciones/VersionApp.xml");
+                string fileContent = descargando.DownloadString(Properties.Settings.Default.UrlVersionApp);
                 // Only the text before the first "</>" is used, and it must be a plain integer.
                 string[] split = fileContent.Split(new string[] { "</>" }, StringSplitOptions.RemoveEmptyEntries);
                 int versionServidor = int.Parse(split[0]);
                 // If the registry value is missing, it reads as "0", so the install counts as
                 // outdated. Network or parse failures throw to the caller.
-                int versionLocal = int.Parse(Registry.GetValue("HKEY_LOCAL_MACHINE\\SOFTWARE\\Privenex 2000\\Zaltano", "version", "0").ToString());
+                int versionLocal = int.Parse((Registry.GetValue("HKEY_LOCAL_MACHINE\\SOFTWARE\\Privenex 2000\\Zaltano", "version", "0") ?? "0").ToString());
 
                 return (versionLocal >= versionServidor);
             }

@@ -1,4 +1,3 @@
-using Privenex.Catalogos.Net.Catalogo;
 using Privenex.CargaMasiva.Net.DAL;
 using Privenex.CargaMasiva.Net.DAL.Entities;
 using DevExpress.XtraEditors.Repository;

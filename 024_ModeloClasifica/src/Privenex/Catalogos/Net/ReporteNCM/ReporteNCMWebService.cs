@@ -1,6 +1,6 @@
 using Privenex.CargaMasiva.Net.DAL;
 using Privenex.CargaMasiva.Net.DAL.Entities;
-using ModeloClasifica.ViewModels;
+using Privenex.Clasifica.Modelo.ViewModels;
 using Newtonsoft.Json;
 using System;
 using System.Collections.Generic;
@@ -54,7 +54,7 @@ namespace Privenex.Catalogos.Net.ReporteNCM
 
                     // Any network or HTTP failure propagates out of this method, so no partial
                     // report is returned.
-                    string res = client.UploadString("http://203.0.113.52:5657/api/PosicionNCM/ObtenerPosiciones", "POST", param);
+                    string res = client.UploadString(Properties.Settings.Default.UrlClasificaWebService + "api/PosicionNCM/ObtenerPosiciones", "POST", param);
 
                     List<PosicionNCMView> posicionesView = JsonConvert.DeserializeObject<List<PosicionNCMView>>(res);
 

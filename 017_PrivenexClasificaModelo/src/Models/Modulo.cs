@@ -1,4 +1,4 @@
-namespace ModeloClasifica.Models
+namespace Privenex.Clasifica.Modelo.Models
 {
     /// <summary>
     /// Lookup entry: ID and name.

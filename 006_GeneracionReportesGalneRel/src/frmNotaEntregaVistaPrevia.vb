@@ -1,0 +1,3 @@
+Public Class frmNotaEntregaVistaPrevia
+
+End Class

@@ -1,0 +1,4 @@
+CREATE PROCEDURE sp_PAISLoadAll
+AS
+    SELECT id, descripcion FROM PAIS ORDER BY id
+GO

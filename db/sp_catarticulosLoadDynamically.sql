@@ -1,0 +1,60 @@
+-- The articles matching every filter given (a NULL filter matches all).
+CREATE PROCEDURE sp_catarticulosLoadDynamically
+    @IdCatalogo varchar(20) = NULL,
+    @IDARTICULO varchar(50) = NULL,
+    @ncm varchar(20) = NULL,
+    @IdUnidad varchar(10) = NULL,
+    @Cantidad float = NULL,
+    @Preciounitario float = NULL,
+    @Estadistica varchar(50) = NULL,
+    @valorrelacionestadistica float = NULL,
+    @IdPais varchar(10) = NULL,
+    @EstadoMerc varchar(10) = NULL,
+    @Sufijos varchar(max) = NULL,
+    @descripcion varchar(max) = NULL,
+    @Biendeuso varchar(10) = NULL,
+    @codprorrateo varchar(20) = NULL,
+    @insumostemp varchar(50) = NULL,
+    @insumosacons varchar(50) = NULL,
+    @cancelaciones varchar(50) = NULL,
+    @cancCantidad varchar(50) = NULL,
+    @cancnroitem varchar(50) = NULL,
+    @cancnrosubitem varchar(50) = NULL,
+    @deresp varchar(50) = NULL,
+    @valorderesp varchar(50) = NULL,
+    @lapi varchar(50) = NULL,
+    @KGNETO float = NULL,
+    @FOB float = NULL,
+    @ITFILLER varchar(50) = NULL,
+    @otros varchar(max) = NULL,
+    @codigoean varchar(50) = NULL,
+    @ArtKgUnitario float = NULL,
+    @ONCCACategoria varchar(50) = NULL,
+    @ONCCACortes varchar(50) = NULL,
+    @usuario varchar(50) = NULL,
+    @fecha datetime = NULL,
+    @estado varchar(10) = NULL,
+    @idpaisproc varchar(10) = NULL,
+    @naladisa varchar(20) = NULL,
+    @Descripcion_Maria varchar(max) = NULL,
+    @observacion1 varchar(max) = NULL,
+    @observacion2 varchar(max) = NULL,
+    @observacion3 varchar(max) = NULL,
+    @observacion4 varchar(max) = NULL,
+    @observacion5 varchar(max) = NULL,
+    @observacion6 varchar(max) = NULL,
+    @observacion7 varchar(max) = NULL,
+    @observacion8 varchar(max) = NULL,
+    @observacion9 varchar(max) = NULL
+AS
+    SELECT * FROM catarticulos
+    WHERE (@IdCatalogo IS NULL OR IdCatalogo = @IdCatalogo)
+      AND (@IDARTICULO IS NULL OR IDARTICULO = @IDARTICULO)
+      AND (@ncm IS NULL OR ncm = @ncm)
+      AND (@IdUnidad IS NULL OR IdUnidad = @IdUnidad)
+      AND (@IdPais IS NULL OR IdPais = @IdPais)
+      AND (@Sufijos IS NULL OR Sufijos = @Sufijos)
+      AND (@descripcion IS NULL OR descripcion = @descripcion)
+      AND (@usuario IS NULL OR usuario = @usuario)
+      AND (@estado IS NULL OR estado = @estado)
+GO

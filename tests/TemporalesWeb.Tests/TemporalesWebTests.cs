@@ -1,0 +1,95 @@
+using System;
+using System.Data.SqlClient;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using Biblioteca;
+using Privenex.Tests;
+using TemporalesApi;
+using TemporalesWeb;
+using Xunit;
+
+public class TemporalesWebTests : IDisposable
+{
+    private readonly SqlServerStandIn db = SqlServerStandIn.Start();
+    private readonly ServidorTemporales api = new ServidorTemporales("datos-ejemplo.json");
+
+    public TemporalesWebTests()
+    {
+        db.WriteDataAccessConfig("INTERNOS");
+        ConexionTemporalesWeb_SQL.ConnectionString = db.ConnectionString;
+        ConexionTemporalesUSR_SQL.ConnectionString = db.ConnectionString;
+        Biblioteca.Properties.Settings.Default["UrlApiTemporales"] = api.Url;
+        TablaSistema.ActualizarLista();
+        FormConexionAPI.Cancelar = false;
+    }
+
+    public void Dispose()
+    {
+        api.Dispose();
+        db.Dispose();
+    }
+
+    private static int Main(params string[] args) =>
+        (int)typeof(Program).GetMethod("Main", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, new object[] { args });
+
+    private object Valor(string sql)
+    {
+        using (var cn = new SqlConnection(db.ConnectionString))
+        using (var cmd = new SqlCommand(sql, cn))
+        {
+            cn.Open();
+            return cmd.ExecuteScalar();
+        }
+    }
+
+    // Answers the login window, when it shows, with what the user would type (null: Cancelar).
+    private static Timer Responder(string password, Action alMostrarse = null)
+    {
+        var reloj = new Timer { Interval = 100 };
+        reloj.Tick += (s, e) =>
+        {
+            var form = Application.OpenForms.OfType<FormConexionAPI>().FirstOrDefault(f => f.Visible);
+            if (form == null) return;
+            reloj.Stop();
+            alMostrarse?.Invoke();
+            if (password == null) { ((Button)form.Controls["btnCancelar"]).PerformClick(); return; }
+            form.Controls["txtPassword"].Text = password;
+            ((Button)form.Controls["btnAceptar"]).PerformClick();
+        };
+        reloj.Start();
+        return reloj;
+    }
+
+    [Fact]
+    public void SinPasswordPideElLoginLoGuardaYDescargaLasCancelacionesQueUnaSegundaCorridaReemplaza()
+    {
+        using (Responder("secreto"))
+            Assert.Equal(0, Main("juan", "I-100"));
+        Assert.Equal("secreto", Valor("SELECT Valor FROM TablaSistema WHERE Propiedad = 'temporaleswebPSW'"));
+        Assert.Equal(3, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
+        Assert.Equal(15.0, Convert.ToDouble(Valor("SELECT SUM(cantidad) FROM descargas_ws WHERE interno = 'I-100'")));
+
+        bool pidio = false;
+        using (Responder(null, () => pidio = true))
+            Assert.Equal(0, Main("juan", "I-100"));
+        Assert.False(pidio);
+        Assert.Equal(3, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
+    }
+
+    [Fact]
+    public void SinPasswordYCancelarDevuelve3SinDescargar()
+    {
+        using (Responder(null))
+            Assert.Equal(3, Main("juan", "I-100"));
+        Assert.Equal(0, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws")));
+    }
+
+    [Fact]
+    public void SinInternoDevuelve4()
+    {
+        db.Execute("INSERT INTO TablaSistema (Propiedad, Valor) VALUES ('temporaleswebPSW', 'secreto')");
+        TablaSistema.ActualizarLista();
+        Assert.Equal(4, Main("juan"));
+    }
+}

@@ -138,6 +138,5 @@ namespace Microsoft.Practices.EnterpriseLibrary.Data.Sql.Configuration
     /// <summary>The settings of a SQL Server database; the callers only import the namespace.</summary>
     public class SqlDatabaseData
     {
-        public string ConnectionString { get; set; }
     }
 }

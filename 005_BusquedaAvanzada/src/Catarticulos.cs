@@ -5,7 +5,7 @@ namespace Privenex.CargaMasiva.Net.DAL.Entities
 	/// <summary>
 	/// Description of catarticulos.
 	/// </summary>
-    public class catarticulos : Icarticulos_vista_resultado
+    public partial class catarticulos : Icarticulos_vista_resultado
 	{
         #region Datos de la Entidad
         /// <summary>

@@ -13,7 +13,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
     /// <summary>
     /// Description of PosicionArancelariaDA.
     /// </summary>
-    public class PosicionArancelariaDA : DaoBase
+    public partial class PosicionArancelariaDA : DaoBase
     {
 
         public  List<PosicionArancelaria> SelectByPosicion(string Posicion)

@@ -37,6 +37,10 @@ Public Class frmGalnonia
                         End If
                     Next
                 End If
+                ' Prefilled values go to the printed report too; LostFocus only sends edits.
+                For Each ctrl As Control In Me.Controls
+                    If TypeOf (ctrl) Is TextBox AndAlso ctrl.Text <> "" Then ActualizarCampo(ctrl.Tag, ctrl.Text)
+                Next
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

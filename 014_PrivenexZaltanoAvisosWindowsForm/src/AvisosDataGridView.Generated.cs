@@ -85,7 +85,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			// 
 			// uxIdDataGridViewColumn
 			// 
-			uxIdDataGridViewColumn.Width = 1;
+			uxIdDataGridViewColumn.Width = 5;
 			// DataPropertyName must match the Avisos property name exactly for bound mode to fill
 			// the cell.
 			uxIdDataGridViewColumn.DataPropertyName = @"Id";
@@ -93,7 +93,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			uxIdDataGridViewColumn.Name = @"uxIdDataGridViewColumn";
 			uxIdDataGridViewColumn.Resizable = System.Windows.Forms.DataGridViewTriState.True;
 			uxIdDataGridViewColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic;
-			// The Id column is one pixel wide and read-only, so it stays in the grid for binding
+			// The Id column is five pixels wide (a column's least width) and read-only, so it stays in the grid for binding
 			// but cannot be edited or really seen.
 			uxIdDataGridViewColumn.ReadOnly = true;
 			// 

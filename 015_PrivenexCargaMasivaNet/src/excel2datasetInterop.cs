@@ -2,10 +2,10 @@ using System;
 using System.IO;
 using System.Data;
 using System.Reflection;
-using Excel = Microsoft.Office.Interop.Excel;
 using GenericParsing;
 namespace Privenex.CargaMasiva.Net
 {
+    using Excel = Microsoft.Office.Interop.Excel;
    public class Excel2DataSetInterop : IExcel2DataSet
     {
         #region Miembros

@@ -48,7 +48,6 @@ namespace Privenex.ZaltanoAvisos.Data
 
 		public TList<TEntity> Find(string whereClause) { int count; return Find(null, whereClause, 0, int.MaxValue, out count); }
 		public TList<TEntity> Find(TransactionManager transactionManager, string whereClause) { int count; return Find(transactionManager, whereClause, 0, int.MaxValue, out count); }
-		public TList<TEntity> Find(IFilterParameterCollection parameters, string orderBy) { int count; return Find(null, parameters, orderBy, 0, int.MaxValue, out count); }
 
 		public bool Insert(TEntity entity) { return Insert(null, entity); }
 		public bool Update(TEntity entity) { return Update(null, entity); }

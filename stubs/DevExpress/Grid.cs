@@ -20,8 +20,8 @@ namespace DevExpress.XtraGrid
         public const int AutoFilterRowHandle = -999997;
         public const int InvalidRowHandle = int.MinValue;
 
-        internal readonly Panel FindPanel = new Panel { Dock = DockStyle.Top, Height = 28, Visible = false };
-        internal readonly TextBox FindBox = new TextBox { Name = "findBox", Left = 60, Top = 4, Width = 300 };
+        internal readonly Panel FindPanel = new Panel { Dock = DockStyle.Top, Height = 38, Visible = false };
+        internal readonly TextBox FindBox = new TextBox { Name = "findBox", Left = 60, Top = 9, Width = 300 };
         internal readonly Panel FilterRow = new Panel { Dock = DockStyle.Top, Height = 22, Visible = false };
         internal readonly GridTable Table = new GridTable { Dock = DockStyle.Fill, Name = "grid" };
         private BaseView _mainView;
@@ -29,7 +29,7 @@ namespace DevExpress.XtraGrid
 
         public GridControl()
         {
-            FindPanel.Controls.Add(new Label { Text = "Buscar:", Left = 4, Top = 7, AutoSize = true });
+            FindPanel.Controls.Add(new Label { Text = "Buscar:", Left = 8, Top = 12, AutoSize = true });
             FindPanel.Controls.Add(FindBox);
             Controls.Add(Table);
             Controls.Add(FilterRow);
@@ -244,6 +244,7 @@ namespace DevExpress.XtraGrid.Views.Base
             grid.Table.DataBindingComplete += (s, e) => { foreach (GridColumn c in Columns) Aplicar(c); UbicarFiltros(); };
             grid.Table.ColumnWidthChanged += (s, e) => UbicarFiltros();
             grid.Table.Scroll += (s, e) => UbicarFiltros();
+            grid.Table.Paint += (s, e) => UbicarFiltros();
             grid.Table.CellFormatting += (s, e) => { if (e.RowIndex >= 0) Formatear(e); };
             MostrarPaneles();
             if (grid.DataSource != null) Cargar(grid.DataSource);
@@ -313,10 +314,10 @@ namespace DevExpress.XtraGrid.Views.Base
             foreach (KeyValuePair<string, TextBox> f in _filtrosColumna)
             {
                 DataGridViewColumn dc = t.Columns[f.Key];
-                f.Value.Visible = dc != null && dc.Visible && dc.Displayed;
-                if (!f.Value.Visible) continue;
-                Rectangle r = t.GetColumnDisplayRectangle(dc.Index, false);
-                f.Value.SetBounds(r.X, 0, r.Width, GridControl.FilterRow.Height);
+                Rectangle r = dc != null && dc.Visible ? t.GetColumnDisplayRectangle(dc.Index, false) : Rectangle.Empty;
+                f.Value.Visible = r.Width > 0;
+                if (f.Value.Visible && f.Value.Bounds != new Rectangle(r.X, 0, r.Width, GridControl.FilterRow.Height))
+                    f.Value.SetBounds(r.X, 0, r.Width, GridControl.FilterRow.Height);
             }
         }
 
@@ -366,7 +367,7 @@ namespace DevExpress.XtraGrid.Views.Base
             set
             {
                 DataGridView t = GridControl.Table;
-                DataGridViewColumn primera = t.Columns.GetFirstColumn(DataGridViewElementStates.Visible);
+                DataGridViewColumn primera = t.Columns.Cast<DataGridViewColumn>().FirstOrDefault(c => c.Visible);
                 if (value >= 0 && value < t.Rows.Count && primera != null) t.CurrentCell = t.Rows[value].Cells[primera.Index];
             }
         }

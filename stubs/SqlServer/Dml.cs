@@ -48,19 +48,21 @@ sealed partial class Session
 
     void Insert(InsertSpecification s, G g, Frame f)
     {
-        if (s.Target is not NamedTableReference nt) throw new TsqlError(102, "Unsupported INSERT target");
-        var tname = G.Name(nt.SchemaObject); var info = Columns(tname);
+        var tname = G.RawName(s.Target); var info = Columns(tname);
         var cols = s.Columns.Select(Last).ToList();
-        if (cols.Count == 0 && s.InsertSource is not ValuesInsertSource { IsDefaultValues: true } && info.Any(c => c.Identity))
+        if (cols.Count == 0 && s.InsertSource is not ValuesInsertSource { IsDefaultValues: true } && info.Any(c => c.Identity)
+            && !(s.InsertSource is ValuesInsertSource vi && vi.RowValues[0].ColumnValues.Count == info.Count))
             cols = info.Where(c => !c.Identity).Select(c => c.Name).ToList();
+        var kinds = (cols.Count > 0 ? cols.Select(c => info.FirstOrDefault(x => x.Name.Equals(c, StringComparison.OrdinalIgnoreCase))?.T) : info.Select(x => x.T)).ToList();
+        string Val(ScalarExpression e, int i) => i < kinds.Count && kinds[i]?.Kind == "date" ? $"tdate({g.E(e)})" : g.E(e);
         var src = s.InsertSource switch
         {
             ValuesInsertSource { IsDefaultValues: true } => "DEFAULT VALUES",
-            ValuesInsertSource v => "VALUES " + string.Join(", ", v.RowValues.Select(r => "(" + string.Join(", ", r.ColumnValues.Select(g.E)) + ")")),
+            ValuesInsertSource v => "VALUES " + string.Join(", ", v.RowValues.Select(r => "(" + string.Join(", ", r.ColumnValues.Select(Val)) + ")")),
             SelectInsertSource ss => g.Query(ss.Select),
             _ => throw new TsqlError(102, "Unsupported INSERT source")
         };
-        var sql = $"INSERT INTO {g.T(nt.SchemaObject)} {(cols.Count > 0 ? "(" + string.Join(", ", cols.Select(G.Q)) + ") " : "")}{src}";
+        var sql = $"INSERT INTO {(s.Target is NamedTableReference nt ? g.T(nt.SchemaObject) : G.Q(tname))} {(cols.Count > 0 ? "(" + string.Join(", ", cols.Select(G.Q)) + ") " : "")}{src}";
         long n;
         if (s.OutputClause != null)
         {
@@ -78,37 +80,38 @@ sealed partial class Session
         Done(f, 0xC3, n);
     }
 
-    string Sets(IList<SetClause> sets, G g, Func<string, string, string> one) => string.Join(", ", sets.Select(sc =>
+    string Sets(IList<SetClause> sets, G g, Func<string, string, string> one, string table = null) => string.Join(", ", sets.Select(sc =>
     {
         if (sc is not AssignmentSetClause a || a.Column == null) throw new TsqlError(102, "Unsupported SET clause");
         var col = Last(a.Column); var val = g.E(a.NewValue);
+        if (table != null && Columns(table).FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase))?.T.Kind == "date") val = $"tdate({val})";
         if (a.AssignmentKind == AssignmentKind.AddEquals) val = $"tadd({G.Q(col)},{val})";
         else if (a.AssignmentKind == AssignmentKind.SubtractEquals) val = $"({G.Q(col)} - {val})";
         return G.Q(col) + " = " + one(col, val);
     }));
 
     // T-SQL's UPDATE/DELETE ... FROM: the target is matched by rowid against the joined FROM.
-    (string real, string inner) Target(NamedTableReference target, FromClause from, G g)
+    (string real, string inner) Target(string name, FromClause from)
     {
-        var name = G.Name(target.SchemaObject); var named = G.Tables(from.TableReferences).ToList();
-        var hit = named.FirstOrDefault(n => n.Alias?.Value.Equals(name, StringComparison.OrdinalIgnoreCase) == true)
-               ?? named.FirstOrDefault(n => G.Name(n.SchemaObject).Equals(name, StringComparison.OrdinalIgnoreCase));
-        return hit == null ? (null, null) : (g.T(hit.SchemaObject), G.Q(hit.Alias?.Value ?? G.Name(hit.SchemaObject)));
+        var named = G.Tables(from.TableReferences).ToList();
+        var hit = named.FirstOrDefault(n => n.alias.Equals(name, StringComparison.OrdinalIgnoreCase));
+        if (hit.sql == null) hit = named.FirstOrDefault(n => n.name.Equals(name, StringComparison.OrdinalIgnoreCase));
+        return hit.sql == null ? (null, null) : (hit.sql, G.Q(hit.alias));
     }
 
     void Update(UpdateSpecification u, G g, Frame f)
     {
-        if (u.Target is not NamedTableReference nt) throw new TsqlError(102, "Unsupported UPDATE target");
+        var tn = G.RawName(u.Target); var tq = u.Target is NamedTableReference nt ? g.T(nt.SchemaObject) : G.Q(tn);
         var where = u.WhereClause != null ? g.B(u.WhereClause.SearchCondition) : null; string sql;
-        if (u.FromClause == null) sql = $"UPDATE {g.T(nt.SchemaObject)} SET {Sets(u.SetClauses, g, (c, v) => v)}{(where != null ? " WHERE " + where : "")}";
+        if (u.FromClause == null) sql = $"UPDATE {tq} SET {Sets(u.SetClauses, g, (c, v) => v, tn)}{(where != null ? " WHERE " + where : "")}";
         else
         {
-            var from = string.Join(", ", u.FromClause.TableReferences.Select(g.TR)); var (real, inner) = Target(nt, u.FromClause, g);
+            var from = string.Join(", ", u.FromClause.TableReferences.Select(g.TR)); var (real, inner) = Target(tn, u.FromClause);
             if (real != null)
-                sql = $"UPDATE {real} AS \"__t\" SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from} WHERE {inner}.rowid = \"__t\".rowid{(where != null ? " AND " + where : "")})")}"
+                sql = $"UPDATE {real} AS \"__t\" SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from} WHERE {inner}.rowid = \"__t\".rowid{(where != null ? " AND " + where : "")})", tn)}"
                     + $" WHERE \"__t\".rowid IN (SELECT {inner}.rowid FROM {from}{(where != null ? " WHERE " + where : "")})";
             else
-                sql = $"UPDATE {g.T(nt.SchemaObject)} SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from}{(where != null ? " WHERE " + where : "")})")}"
+                sql = $"UPDATE {tq} SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from}{(where != null ? " WHERE " + where : "")})")}"
                     + $" WHERE EXISTS (SELECT 1 FROM {from}{(where != null ? " WHERE " + where : "")})";
         }
         Done(f, 0xC5, Sql(sql, g.P));
@@ -116,14 +119,14 @@ sealed partial class Session
 
     void Delete(DeleteSpecification d, G g, Frame f)
     {
-        if (d.Target is not NamedTableReference nt) throw new TsqlError(102, "Unsupported DELETE target");
+        var tn = G.RawName(d.Target); var tq = d.Target is NamedTableReference nt ? g.T(nt.SchemaObject) : G.Q(tn);
         var where = d.WhereClause != null ? " WHERE " + g.B(d.WhereClause.SearchCondition) : ""; string sql;
-        if (d.FromClause == null) sql = $"DELETE FROM {g.T(nt.SchemaObject)}{where}";
+        if (d.FromClause == null) sql = $"DELETE FROM {tq}{where}";
         else
         {
-            var from = string.Join(", ", d.FromClause.TableReferences.Select(g.TR)); var (real, inner) = Target(nt, d.FromClause, g);
+            var from = string.Join(", ", d.FromClause.TableReferences.Select(g.TR)); var (real, inner) = Target(tn, d.FromClause);
             sql = real != null ? $"DELETE FROM {real} WHERE rowid IN (SELECT {inner}.rowid FROM {from}{where})"
-                : $"DELETE FROM {g.T(nt.SchemaObject)} WHERE EXISTS (SELECT 1 FROM {from}{where})";
+                : $"DELETE FROM {tq} WHERE EXISTS (SELECT 1 FROM {from}{where})";
         }
         Done(f, 0xC4, Sql(sql, g.P));
     }
@@ -166,17 +169,21 @@ sealed partial class Session
     }
 
     // ---------- tables ----------
-    void CreateTable(CreateTableStatement ct, G g)
+    void CreateTable(CreateTableStatement ct, G g) => CreateTable(g.T(ct.SchemaObjectName), ct.Definition, G.Name(ct.SchemaObjectName).StartsWith('#'), g);
+    void CreateTable(string qname, TableDefinition def, bool temp, G g)
     {
         var defs = new List<string>(); string ident = null;
-        foreach (var cd in ct.Definition.ColumnDefinitions) { defs.Add(ColDef(cd, g, out var isId)); if (isId) ident = cd.ColumnIdentifier.Value; }
-        foreach (var uc in ct.Definition.TableConstraints.OfType<UniqueConstraintDefinition>())
+        foreach (var cd in def.ColumnDefinitions) { defs.Add(ColDef(cd, g, out var isId)); if (isId) ident = cd.ColumnIdentifier.Value; }
+        foreach (var uc in def.TableConstraints.OfType<UniqueConstraintDefinition>())
         {
             var cols = uc.Columns.Select(c => Last(c.Column)).ToList();
             if (uc.IsPrimaryKey && ident != null && cols.Count == 1 && cols[0].Equals(ident, StringComparison.OrdinalIgnoreCase)) continue;
             defs.Add((uc.IsPrimaryKey && ident == null ? "PRIMARY KEY (" : "UNIQUE (") + string.Join(", ", cols.Select(G.Q)) + ")");
         }
-        Sql($"CREATE {(G.Name(ct.SchemaObjectName).StartsWith('#') ? "TEMP " : "")}TABLE {g.T(ct.SchemaObjectName)} ({string.Join(", ", defs)})");
+        Sql($"CREATE {(temp ? "TEMP " : "")}TABLE {qname} ({string.Join(", ", defs)})");
+        var seed = def.ColumnDefinitions.FirstOrDefault(c => c.IdentityOptions != null)?.IdentityOptions.IdentitySeed;
+        if (seed != null && long.TryParse(seed is Literal sl ? sl.Value : "1", out var sv) && sv != 1)
+            Sql($"INSERT INTO {(temp ? "temp." : "")}sqlite_sequence(name, seq) VALUES (@n, @s)", new() { ["@n"] = qname.Trim('"'), ["@s"] = sv - 1 });
     }
     string ColDef(ColumnDefinition cd, G g, out bool ident, bool adding = false)
     {
@@ -262,9 +269,9 @@ sealed partial class Session
         }
         for (int i = first; i < args.Count; i++)
             if (!used.Contains(i)) throw new TsqlError(8145, $"{args[i].Name ?? "Too many arguments"} is not a parameter for procedure {name}.");
-        var prev = CurrentProc; CurrentProc = dyn ? prev : name;
+        var prev = CurrentProc; var nc = noCount; CurrentProc = dyn ? prev : name;
         try { if (dyn) Run(src, f); else Exec(body.StatementList?.Statements ?? new List<TSqlStatement>(), f, src); }
-        finally { CurrentProc = prev; }
+        finally { CurrentProc = prev; noCount = nc; }
         return f.Return ?? 0;
     }
 

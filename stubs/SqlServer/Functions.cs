@@ -38,6 +38,13 @@ static class Functions
     {
         c.CreateCollation("TSQL", (a, b) => string.Compare(a.TrimEnd(' '), b.TrimEnd(' '), Inv, CompareOptions.IgnoreCase));
         c.CreateFunction<object, object, object>("tadd", Add, true);
+        c.CreateFunction<object, object, object>("tdiv", (a, b) =>
+        {
+            a = N(a); b = N(b); if (a == null || b == null) return null;
+            if (!Num(a, out var x) || !Num(b, out var y)) throw new InvalidOperationException("Conversion failed when converting the value to a number.");
+            if (y == 0) throw new DivideByZeroException("Divide by zero error encountered.");
+            return a is long && b is long ? (long)a / (long)b : x / y;
+        }, true);
         c.CreateFunction<object, object>("tnum", v => N(v) is string s ? (long.TryParse(s.Trim(), out var l) ? l : double.TryParse(s.Trim(), NumberStyles.Float, Inv, out var d) ? d : s) : N(v), true);
         c.CreateFunction<object, object>("tdate", v => D(v) is DateTime d ? Sqlite.Date(d) : null, true);
         c.CreateFunction<object, object, object, object>("tfmt", (v, style, len) =>

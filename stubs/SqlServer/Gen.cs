@@ -45,6 +45,7 @@ sealed class G
         Literal l => l.Value,
         UnaryExpression u => (u.UnaryExpressionType == UnaryExpressionType.Negative ? "-" : u.UnaryExpressionType == UnaryExpressionType.BitwiseNot ? "~" : "") + E(u.Expression),
         BinaryExpression b => b.BinaryExpressionType == BinaryExpressionType.Add ? $"tadd({E(b.FirstExpression)},{E(b.SecondExpression)})"
+            : b.BinaryExpressionType == BinaryExpressionType.Divide ? $"tdiv({E(b.FirstExpression)},{E(b.SecondExpression)})"
             : $"({E(b.FirstExpression)} {Op(b.BinaryExpressionType)} {E(b.SecondExpression)})",
         ParenthesisExpression p => "(" + E(p.Expression) + ")",
         FunctionCall fc => Fn(fc),
@@ -200,6 +201,7 @@ sealed class G
     public string TR(TableReference t) => t switch
     {
         NamedTableReference n => T(n.SchemaObject) + (n.Alias != null ? " AS " + Q(n.Alias.Value) : ""),
+        VariableTableReference vt => Q(vt.Variable.Name) + (vt.Alias != null ? " AS " + Q(vt.Alias.Value) : ""),
         QualifiedJoin j => TR(j.FirstTableReference) + j.QualifiedJoinType switch
         {
             QualifiedJoinType.LeftOuter => " LEFT JOIN ", QualifiedJoinType.RightOuter => " RIGHT JOIN ", QualifiedJoinType.FullOuter => " FULL JOIN ", _ => " JOIN "
@@ -212,16 +214,23 @@ sealed class G
     };
 
     // ---------- result types ----------
-    public static IEnumerable<NamedTableReference> Tables(IEnumerable<TableReference> refs)
+    // Tables named in a FROM clause: (SQL name, raw name, alias or raw name).
+    public static IEnumerable<(string sql, string name, string alias)> Tables(IEnumerable<TableReference> refs)
     {
         foreach (var t in refs ?? Enumerable.Empty<TableReference>())
             switch (t)
             {
-                case NamedTableReference n: yield return n; break;
+                case NamedTableReference n: yield return (Q(Name(n.SchemaObject)), Name(n.SchemaObject), n.Alias?.Value ?? Name(n.SchemaObject)); break;
+                case VariableTableReference v: yield return (Q(v.Variable.Name), v.Variable.Name, v.Alias?.Value ?? v.Variable.Name); break;
                 case JoinTableReference j: foreach (var x in Tables(new[] { j.FirstTableReference, j.SecondTableReference })) yield return x; break;
                 case JoinParenthesisTableReference p: foreach (var x in Tables(new[] { p.Join })) yield return x; break;
             }
     }
+    public static string RawName(TableReference t) => t switch
+    {
+        NamedTableReference n => Name(n.SchemaObject), VariableTableReference v => v.Variable.Name,
+        _ => throw new TsqlError(102, "Unsupported target: " + t.GetType().Name)
+    };
     public SqlT TypeOf(ScalarExpression e, QuerySpecification ctx)
     {
         switch (e)
@@ -231,8 +240,8 @@ sealed class G
                     var ids = c.MultiPartIdentifier.Identifiers; string col = ids[^1].Value, q = ids.Count > 1 ? ids[^2].Value : null;
                     foreach (var t in Tables(ctx?.FromClause?.TableReferences))
                     {
-                        if (q != null && !q.Equals(t.Alias?.Value ?? Name(t.SchemaObject), StringComparison.OrdinalIgnoreCase)) continue;
-                        var hit = s.Columns(Name(t.SchemaObject)).FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase));
+                        if (q != null && !q.Equals(t.alias, StringComparison.OrdinalIgnoreCase)) continue;
+                        var hit = s.Columns(t.name).FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase));
                         if (hit != null) return hit.T;
                     }
                     return null;
@@ -272,7 +281,7 @@ sealed class G
                         case "COUNT": case "LEN": case "CHARINDEX": case "DATEDIFF": case "DATEPART": case "YEAR": case "MONTH": case "DAY": case "OBJECT_ID": case "ISNUMERIC": case "DATALENGTH": case "ERROR_NUMBER": return SqlT.Int;
                         case "COUNT_BIG": case "ROW_NUMBER": case "RANK": case "DENSE_RANK": return SqlT.BigInt;
                         case "GETDATE": case "SYSDATETIME": case "GETUTCDATE": return SqlT.DateTime;
-                        case "DATEADD": return fc.Parameters.Count > 2 ? TypeOf(fc.Parameters[2], ctx) ?? SqlT.DateTime : SqlT.DateTime;
+                        case "DATEADD": return fc.Parameters.Count > 2 && TypeOf(fc.Parameters[2], ctx) is { Kind: "date" } dt ? dt : SqlT.DateTime;
                         case "SCOPE_IDENTITY": case "IDENT_CURRENT": case "@@IDENTITY": return SqlT.Ident;
                         case "NEWID": return SqlT.Of("uniqueidentifier");
                         case "ISNULL": return Arg0() ?? (fc.Parameters.Count > 1 ? TypeOf(fc.Parameters[1], ctx) : null);

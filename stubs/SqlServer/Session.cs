@@ -51,14 +51,19 @@ sealed partial class Session : IDisposable
         Out?.Error(n, m);
         if (Out == null) throw new TsqlError(n, m);
     }
-    static (int, string) Describe(Exception e)
+    public static (int, string) Describe(Exception e)
     {
         if (e is TsqlError t) return (t.Number, t.Message);
-        var m = e is SqliteException se ? se.Message.Replace("SQLite Error " + se.SqliteErrorCode + ": ", "") : e.Message;
-        if (m.Contains("UNIQUE constraint failed")) return (2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key (" + m + ").");
-        if (m.Contains("no such table")) return (208, "Invalid object name '" + m.Split(':').Last().Trim().TrimEnd('\'', '.') + "'.");
-        if (m.Contains("no such column")) return (207, "Invalid column name '" + m.Split(':').Last().Trim().TrimEnd('\'', '.') + "'.");
-        if (m.Contains("NOT NULL constraint failed")) return (515, "Cannot insert the value NULL into column (" + m + ").");
+        var m = e.Message;
+        if (e is SqliteException) m = System.Text.RegularExpressions.Regex.Replace(m, @"^SQLite Error \d+: '?(.*?)'?\.?$", "$1", System.Text.RegularExpressions.RegexOptions.Singleline);
+        var what = m.Split(':').Last().Trim(); var tc = what.Split('.', ',')[0].Trim();
+        if (m.StartsWith("UNIQUE constraint failed")) return (2627, $"Violation of PRIMARY KEY constraint 'PK_{tc}'. Cannot insert duplicate key in object 'dbo.{tc}'.");
+        if (m.StartsWith("no such table")) return (208, $"Invalid object name '{what}'.");
+        if (m.StartsWith("no such column")) return (207, $"Invalid column name '{what.Split('.').Last()}'.");
+        if (m.StartsWith("NOT NULL constraint failed")) return (515, $"Cannot insert the value NULL into column '{what.Split('.').Last()}', table '{tc}'; column does not allow nulls. INSERT fails.");
+        if (m.StartsWith("Divide by zero")) return (8134, m);
+        if (m.StartsWith("duplicate column name")) return (2705, $"Column names in each table must be unique. Column name '{what}' is specified more than once.");
+        if (m.StartsWith("table") && m.Contains("already exists")) return (2714, $"There is already an object named '{m.Split(' ')[1].Trim('"')}' in the database.");
         return (50000, m);
     }
 
@@ -117,6 +122,10 @@ sealed partial class Session : IDisposable
                     var t = G.TypeRef(d.DataType);
                     f.Vars[d.VariableName.Value] = new Var { T = t, V = d.Value == null ? null : t.Clr(Eval(d.Value, f).v) };
                 }
+                break;
+            case DeclareTableVariableStatement tv:
+                Sql("DROP TABLE IF EXISTS temp." + G.Q(tv.Body.VariableName.Value));
+                CreateTable(G.Q(tv.Body.VariableName.Value), tv.Body.Definition, true, g);
                 break;
             case SetVariableStatement sv:
                 {
@@ -222,7 +231,7 @@ sealed partial class Session : IDisposable
     public List<ColInfo> Columns(string table)
     {
         var rows = QueryRows($"PRAGMA table_info({G.Q(table)})", null, out _);
-        return rows.Select(r => new ColInfo { Name = (string)r[1], T = SqlT.Parse(r[2] as string) ?? SqlT.NVarChar, NotNull = Convert.ToInt64(r[3]) != 0, Default = r[4] as string, Pk = Convert.ToInt64(r[5]) != 0, Identity = Convert.ToInt64(r[5]) != 0 && (r[2] as string) == "integer" }).ToList();
+        return rows.Select(r => new ColInfo { Name = (string)r[1], T = SqlT.Parse(r[2] as string) ?? SqlT.NVarChar, NotNull = Convert.ToInt64(r[3]) != 0, Default = r[4] as string, Pk = Convert.ToInt64(r[5]) != 0, Identity = Convert.ToInt64(r[5]) != 0 && string.Equals(r[2] as string, "integer", StringComparison.OrdinalIgnoreCase) }).ToList();
     }
     public object ObjectId(string name)
     {

@@ -31,7 +31,7 @@ sealed class TdsConn
             {
                 case 18: PreLogin(); break;
                 case 16: Login(msg); break;
-                case 1: SkipHeaders(r); s.Batch(Encoding.Unicode.GetString(msg, (int)r.BaseStream.Position, msg.Length - (int)r.BaseStream.Position)); Done(0xFD, 0, 0, 0); break;
+                case 1: SkipHeaders(r); s.Batch(Encoding.Unicode.GetString(msg, (int)r.BaseStream.Position, msg.Length - (int)r.BaseStream.Position)); Done(0xFD, (ushort)(s.Failed ? 2 : 0), 0, 0); break;
                 case 3: SkipHeaders(r); Rpc(r); break;
                 case 14: SkipHeaders(r); Tm(r); Done(0xFD, 0, 0, 0); break;
                 case 6: Done(0xFD, 0x20, 0, 0); break;

@@ -14,7 +14,7 @@ Public Class GeneracionReportesGalnoniaTests
             db.Execute("INSERT INTO caratula (interno, clienteNombre, fobdivisas, vendedorcomprador) VALUES ('7001', 'Acme SA', 980.25, 'Proveedor Ltd')")
             db.Execute("INSERT INTO FACTURAS (interno, factura) VALUES ('7001', 'F1'); INSERT INTO FACTURAS (interno, factura) VALUES ('7001', 'F2')")
             Dim campos As New Dictionary(Of String, String)
-            Dim vista As String = Nothing
+            Dim vista As String = Nothing, impreso As String = Nothing
             Dim reloj As New Timer With {.Interval = 100}
             AddHandler reloj.Tick,
                 Sub()
@@ -24,6 +24,7 @@ Public Class GeneracionReportesGalnoniaTests
                     For Each nombre In {"txtOrdenInterna", "txtCliente", "txtProveedor", "txtValorFob", "txtFactura", "txtFechaInicioOperacion"}
                         campos(nombre) = f.Controls(nombre).Text
                     Next
+                    impreso = f.Controls("ReportViewer1").Text
                     Clic(f.Controls("lblVistaPrevia"))
                     Dim v = Application.OpenForms.Cast(Of Form)().Single(Function(x) x.Name = "frmVistaPrevia")
                     vista = v.Controls.OfType(Of ReportViewer)().Single().Text
@@ -43,6 +44,7 @@ Public Class GeneracionReportesGalnoniaTests
             Assert.Contains("Factura: F1,F2", vista)
             Assert.Contains("Cliente: Acme SA", vista)
             Assert.Contains("NroOrdenInterna: 7001", vista)
+            Assert.Contains("Factura: F1,F2", impreso)
         End Using
     End Sub
 

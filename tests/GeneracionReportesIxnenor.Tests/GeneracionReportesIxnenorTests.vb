@@ -67,9 +67,7 @@ Public Class GeneracionReportesIxnenorTests
             Assert.Contains("Cliente: Acme SA", vista)
             Assert.Contains("Factura2: F1,F2", vista)
             Assert.Contains("Mercaderia: Tornillos M6", vista)
-            Dim sql As New BaseDatos.clsSQL(db.ConnectionString)
-            sql.EjecutarQuery("select MercaderiaImpresionCaratula from caratula where interno = '24001'")
-            Assert.Equal("Tornillos M6", sql.DataSet.Tables(0).Rows(0)(0))
+            Assert.Equal("Tornillos M6", db.Scalar("select MercaderiaImpresionCaratula from caratula where interno = '24001'"))
         End Using
     End Sub
 

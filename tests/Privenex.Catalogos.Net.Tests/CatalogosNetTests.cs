@@ -124,7 +124,7 @@ public class CatalogosNetTests : IDisposable
         bool? igual = null, menor = null, sinRegistro = null;
         Servir("7</>", url => { Settings.Default["UrlVersionApp"] = url; igual = Utils.EstaActualizado(); });
         Servir("8</>notas", url => { Settings.Default["UrlVersionApp"] = url; menor = Utils.EstaActualizado(); });
-        Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\Privenex 2000");
+        Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\Privenex 2000\Zaltano");
         Servir("1</>", url => { Settings.Default["UrlVersionApp"] = url; sinRegistro = Utils.EstaActualizado(); });
         Assert.Equal((true, false, false), (igual.Value, menor.Value, sinRegistro.Value));
     }

@@ -28,7 +28,7 @@ public class ImportarInternosTests : IClassFixture<BaseInternos>
         foreach (string t in Tablas) db.Execute("DELETE FROM " + t);
         foreach (string i in new[] { "I-1", "I-2", "I-3" })
         {
-            db.Execute($"INSERT INTO caratula (interno, idsubreg, factura7, fechaalta) VALUES ('{i}', 'IC04', 'Cliente {i}', '2026-12-0{4 * (i[2] - '1') + 1}')");
+            db.Execute($"INSERT INTO caratula (interno, idsubreg, factura7, fechaalta) VALUES ('{i}', 'IC04', 'Cliente {i}', '2026-12-0{4 * (i[2] - '1') + 1} 12:00:00')");
             db.Execute($"INSERT INTO subitems (interno, idarticulo, ncm) VALUES ('{i}', 'A1', '8471.30.12')");
             db.Execute($"INSERT INTO subitems (interno, idarticulo, ncm) VALUES ('{i}', 'A2', '8516.40.00')");
             db.Execute($"INSERT INTO FACTURAS (interno, factura) VALUES ('{i}', 'F-{i}')");

@@ -1,0 +1,7 @@
+-- Avisos_Delete: removes an Avisos row.
+CREATE PROCEDURE dbo.Avisos_Delete
+    @Id int
+AS
+    DELETE FROM [Avisos]
+    WHERE [id] = @Id
+GO

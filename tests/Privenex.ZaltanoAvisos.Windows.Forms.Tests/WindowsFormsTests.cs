@@ -34,10 +34,10 @@ public class WindowsFormsTests
             grid.DataGridView.CurrentCell = grid.DataGridView.Rows[1].Cells[3];
             Assert.Same(largo, grid.SelectedAvisos);
             Assert.Contains("Ncm can not exceed 15 characters", largo.Error);
-            Assert.Contains("Ncm can not exceed 15 characters", edit.ErrorOf("uxNcm"));
 
             edit.Controls["uxPaisorigen"].Text = "ARGENT";
             Assert.Contains("Paisorigen can not exceed 5 characters", edit.ErrorOf("uxPaisorigen"));
+            Assert.Contains("Ncm can not exceed 15 characters", edit.ErrorOf("uxNcm"));
             edit.Controls["uxNcm"].Text = "8471.30.12";
             Assert.Equal("", edit.ErrorOf("uxNcm"));
         }

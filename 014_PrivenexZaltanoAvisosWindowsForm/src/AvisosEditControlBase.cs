@@ -119,6 +119,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			// This is subscribed after InitializeComponent because uxBindingSource is created
 			// there.
 			uxBindingSource.CurrentItemChanged += new System.EventHandler(uxBindingSource_currentItemChanged);
+			ErrorProviderDataSource.Attach(this.uxErrorProvider);
 
 		}
 		

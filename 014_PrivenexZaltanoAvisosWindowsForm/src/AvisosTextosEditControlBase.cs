@@ -86,6 +86,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			InitializeComponent();
 			// Must come after InitializeComponent, which creates uxBindingSource.
 			uxBindingSource.CurrentItemChanged += new EventHandler(uxBindingSource_currentItemChanged);
+			ErrorProviderDataSource.Attach(this.uxErrorProvider);
 		}
 		
 		#endregion Constructor

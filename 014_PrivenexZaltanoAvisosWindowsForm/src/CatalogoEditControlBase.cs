@@ -95,6 +95,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			InitializeComponent();
 			// This must follow InitializeComponent, which is where uxBindingSource is created.
 			uxBindingSource.CurrentItemChanged += new EventHandler(uxBindingSource_currentItemChanged);
+			ErrorProviderDataSource.Attach(this.uxErrorProvider);
 		}
 		
 		#endregion Constructor

@@ -2592,6 +2592,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 			// CurrentItemChanged also fires when a property of the current item changes. Combined
 			// with OnPropertyChanged bindings, this re-validates the record after every edit.
 			this.uxBindingSource.CurrentItemChanged += new EventHandler(uxBindingSource_currentItemChanged);
+			ErrorProviderDataSource.Attach(this.uxErrorProvider);
 		}
 		
 		/// <summary>

@@ -36,11 +36,21 @@ namespace BusquedaExtra.Tests
             reloj.Start();
         }
 
+        private static Exception _error;
+
+        static Programa()
+        {
+            // A failure inside a form's event ends the program (and the test) instead of waiting on an error dialog.
+            Application.ThreadException += (s, e) => { _error = _error ?? e.Exception; Application.Exit(); };
+        }
+
         /// <summary>Program.Main(args); accion gets the lookup form and its grid once it shows.</summary>
         public static void Correr(Action<Form, GridView> accion, params string[] args)
         {
+            _error = null;
             AlMostrarse("Form1", f => accion(f, (GridView)((GridControl)f.Controls["gridControl1"]).MainView));
             Program.Main(args);
+            if (_error != null) throw new Exception("Error en el programa", _error);
         }
 
         public static string Clave() => Privenex.Util.Registro.GetSetting("Sistema_zaltano3", "Busqueda", "Key", "");
@@ -58,5 +68,22 @@ namespace BusquedaExtra.Tests
         }
 
         public static object Celda(GridView v, int fila, string columna) => v.GetRowCellValue(fila, v.Columns[columna]);
+
+        public static Control Ctl(Form f, string nombre) => f.Controls.Find(nombre, true).Single();
+
+        /// <summary>A toolbar button of the edit dialogs, clicked.</summary>
+        public static void Boton(Form f, string nombre) => ((ToolStrip)Ctl(f, "toolStripMenu")).Items[nombre].PerformClick();
+
+        /// <summary>Program.Main for catalogue C1; accion gets FrmEdicion, opened with F6 on the first article.</summary>
+        public static void Editar(Action<Form> accion)
+        {
+            Correr((f, v) =>
+            {
+                AlMostrarse("FrmEdicion", e => { accion(e); e.Close(); });
+                v.FocusedRowHandle = 0;
+                Tecla(f, Keys.F6);
+                f.Close();
+            }, "catalogos", "C1");
+        }
     }
 }

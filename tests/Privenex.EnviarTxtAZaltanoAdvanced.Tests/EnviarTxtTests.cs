@@ -40,25 +40,28 @@ public class EnviarTxtTests
         var txt = Path.Combine(carpeta, "despacho.txt");
         File.WriteAllText(txt, contenido);
         mono_runtime_set_main_args(4, new[] { "Privenex.EnviarTxtAZaltanoAdvanced.exe", "7", usuario, txt });
+        Exception fallo = null;
         var reloj = new Timer { Interval = 100 };
         reloj.Tick += (s, e) =>
         {
             var dialogo = Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Visible && !(f is Form1) && !(f is ProgressDialog));
             if (dialogo == null) return;
             reloj.Stop();
-            alDialogo?.Invoke(dialogo);
+            try { alDialogo?.Invoke(dialogo); } catch (Exception ex) { fallo = ex; }
             dialogo.Close();
         };
         reloj.Start();
         Program.Main();
         reloj.Dispose();
+        if (fallo != null) throw fallo;
     }
 
     [Fact]
     public void UnTxtConLineasSeSubeYSeAbreElPortalConAutoLogin()
     {
         File.Delete(abierto);
-        Ejecutar("juan", "", f => Assert.Fail("no debe mostrarse " + f.Text));
+        if (Directory.Exists(api.CarpetaRecibidos)) Directory.Delete(api.CarpetaRecibidos, true);
+        Ejecutar("juan", "LINEA1;A\r\nLINEA2;B\r\n", f => Assert.Fail("no debe mostrarse " + f.Text));
 
         Assert.Contains(Directory.GetFiles(api.CarpetaRecibidos), r => File.ReadAllText(r) == "LINEA1;A\r\nLINEA2;B\r\n");
         Assert.Equal(ZaltanoAdvancedService.ObtenerUrlAutoLogin("juan"), File.ReadAllText(abierto).Trim());
@@ -72,7 +75,7 @@ public class EnviarTxtTests
         Ejecutar("juan", "", f => { mensaje = f.Controls["lblMensaje"].Text; texto = f.Controls["txtTexto"].Text; });
 
         Assert.Equal("Hubo errores de validación en el txt", mensaje);
-        Assert.Equal("X", texto);
+        Assert.Equal("El archivo esta vacio", texto);
     }
 
     [Fact]

@@ -34,11 +34,14 @@ public class WindowsFormsTests
             grid.DataGridView.CurrentCell = grid.DataGridView.Rows[1].Cells[3];
             Assert.Same(largo, grid.SelectedAvisos);
             Assert.Contains("Ncm can not exceed 15 characters", largo.Error);
+            Application.DoEvents();
+            Assert.Contains("Ncm can not exceed 15 characters", edit.ErrorOf("uxNcm"));
 
             edit.Controls["uxPaisorigen"].Text = "ARGENT";
+            Application.DoEvents();
             Assert.Contains("Paisorigen can not exceed 5 characters", edit.ErrorOf("uxPaisorigen"));
-            Assert.Contains("Ncm can not exceed 15 characters", edit.ErrorOf("uxNcm"));
             edit.Controls["uxNcm"].Text = "8471.30.12";
+            Application.DoEvents();
             Assert.Equal("", edit.ErrorOf("uxNcm"));
         }
     }

@@ -1,5 +1,4 @@
 using System;
-using System.Data.SqlClient;
 using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
@@ -33,16 +32,6 @@ public class TemporalesWebTests : IDisposable
     private static int Main(params string[] args) =>
         (int)typeof(Program).GetMethod("Main", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, new object[] { args });
 
-    private object Valor(string sql)
-    {
-        using (var cn = new SqlConnection(db.ConnectionString))
-        using (var cmd = new SqlCommand(sql, cn))
-        {
-            cn.Open();
-            return cmd.ExecuteScalar();
-        }
-    }
-
     // Answers the login window, when it shows, with what the user would type (null: Cancelar).
     private static Timer Responder(string password, Action alMostrarse = null)
     {
@@ -66,15 +55,15 @@ public class TemporalesWebTests : IDisposable
     {
         using (Responder("secreto"))
             Assert.Equal(0, Main("juan", "I-100"));
-        Assert.Equal("secreto", Valor("SELECT Valor FROM TablaSistema WHERE Propiedad = 'temporaleswebPSW'"));
-        Assert.Equal(3, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
-        Assert.Equal(15.0, Convert.ToDouble(Valor("SELECT SUM(cantidad) FROM descargas_ws WHERE interno = 'I-100'")));
+        Assert.Equal("secreto", db.Scalar("SELECT Valor FROM TablaSistema WHERE Propiedad = 'temporaleswebPSW'"));
+        Assert.Equal(3, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
+        Assert.Equal(15.0, Convert.ToDouble(db.Scalar("SELECT SUM(cantidad) FROM descargas_ws WHERE interno = 'I-100'")));
 
         bool pidio = false;
         using (Responder(null, () => pidio = true))
             Assert.Equal(0, Main("juan", "I-100"));
         Assert.False(pidio);
-        Assert.Equal(3, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
+        Assert.Equal(3, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
     }
 
     [Fact]
@@ -82,7 +71,7 @@ public class TemporalesWebTests : IDisposable
     {
         using (Responder(null))
             Assert.Equal(3, Main("juan", "I-100"));
-        Assert.Equal(0, Convert.ToInt32(Valor("SELECT COUNT(*) FROM descargas_ws")));
+        Assert.Equal(0, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM descargas_ws")));
     }
 
     [Fact]

@@ -1,5 +1,4 @@
 using System;
-using System.Collections.Generic;
 using System.Windows.Forms;
 using Privenex.Util.Crud;
 
@@ -23,7 +22,7 @@ namespace Busqueda_Avanzada
 
         public FrmEdicion(Icarticulos_vista_resultado articulo)
         {
-            _articulo = articulo as catarticulos ?? SqlFactoryDA.getcatarticulosDA().selectById(articulo.IdCatalogo, articulo.IDARTICULO);
+            _articulo = (catarticulos)articulo;
             InitializeComponent();
         }
 

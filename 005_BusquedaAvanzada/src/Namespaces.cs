@@ -9,3 +9,4 @@ namespace Privenex.Persistence.TableGateway { }
 namespace Privenex.Util.Sql { }
 namespace DevExpress.XtraGrid.Helpers { }
 namespace DevExpress.XtraGrid.Views.BandedGrid { }
+namespace DevExpress.XtraTreeList.Nodes { }

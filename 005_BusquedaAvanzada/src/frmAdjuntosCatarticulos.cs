@@ -207,8 +207,8 @@ namespace Busqueda_Avanzada
             DecorateGui.setFocus(Controls);
             DecorateGui.setEnterEventAllControl(Controls);
             setTitulo();
-            // In Insert mode the parent's selected object is the article (frmInsert casts it to an
-            // Icarticulos_vista_resultado), so it is not read as an attachment here.
+            // In Insert mode the parent's selected object is the article (frmInsert casts it to
+            // catarticulos), so it is not read as an attachment here.
             if (_paramMode != CRUD.Insert)
             {
                 _AdjuntosCatarticulos = (AdjuntosCatarticulos)_parent.getSelectedObject();

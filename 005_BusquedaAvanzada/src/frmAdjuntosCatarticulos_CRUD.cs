@@ -74,9 +74,9 @@ namespace Busqueda_Avanzada
                     Cursor cursorOld = this.Cursor;
                     this.Cursor = Cursors.WaitCursor;
 
-                    // In this mode the parent's selection is the article (a search row), and the new attachment
+                    // In this mode the parent's selection is the article, and the new attachment
                     // takes its article and catalogue keys.
-                    Icarticulos_vista_resultado catarticulosTmp = (Icarticulos_vista_resultado)_parent.getSelectedObject();
+                    catarticulos catarticulosTmp = (catarticulos)_parent.getSelectedObject();
 
                     AdjuntosCatarticulos _o = new AdjuntosCatarticulos();
 

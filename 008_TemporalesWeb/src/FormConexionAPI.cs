@@ -32,10 +32,10 @@ namespace TemporalesWeb
 
         private void btnCancelar_Click(object sender, EventArgs e)
         {
-            Cancelar = true;
             Close();
         }
 
+        // Closed without a good login (Cancelar or the window's close box): the program stops asking.
         protected override void OnFormClosed(FormClosedEventArgs e)
         {
             Cancelar |= DialogResult != DialogResult.OK;

@@ -5,26 +5,11 @@ using Privenex.ZaltanoAvisos.Entities.Validation;
 namespace Privenex.ZaltanoAvisos.Entities
 {
 	/// <summary>
-	/// The contract every entity keeps: its state, tracking key, list and validation.
+	/// What the generated entities and the entity factory name an entity by; its members are
+	/// EntityBase's.
 	/// </summary>
 	public interface IEntity
 	{
-		string TableName { get; }
-		string[] TableColumns { get; }
-		EntityState EntityState { get; set; }
-		string EntityTrackingKey { get; set; }
-		object ParentCollection { get; set; }
-		bool IsDirty { get; }
-		bool IsDeleted { get; }
-		bool IsNew { get; }
-		bool IsValid { get; }
-		string Error { get; }
-		bool SuppressEntityEvents { get; set; }
-		bool IsEntityTracked { get; set; }
-		void AcceptChanges();
-		void CancelChanges();
-		void MarkToDelete();
-		void Validate();
 	}
 
 	/// <summary>
@@ -70,7 +55,6 @@ namespace Privenex.ZaltanoAvisos.Entities
 
 		[Browsable(false)] public bool IsDirty { get { return EntityState != EntityState.Unchanged; } }
 		[Browsable(false)] public bool IsDeleted { get { return EntityState == EntityState.Deleted; } }
-		[Browsable(false)] public bool IsNew { get { return EntityState == EntityState.Added; } }
 		[Browsable(false)] public bool SuppressEntityEvents { get; set; }
 		[Browsable(false)] public bool IsEntityTracked { get; set; }
 
@@ -110,7 +94,7 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// <summary>Runs every rule; the broken ones show in Error and the column indexer.</summary>
 		public virtual void Validate()
 		{
-			ValidationRules.ValidateRules();
+			ValidationRules.ValidateRules(null);
 		}
 
 		[Browsable(false)]

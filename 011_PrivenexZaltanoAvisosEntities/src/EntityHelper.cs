@@ -28,17 +28,12 @@ namespace Privenex.ZaltanoAvisos.Entities
 
 	public static class EntityUtil
 	{
-		/// <summary>Converts a value (DBNull as null) to the type, nullable types included.</summary>
+		/// <summary>Converts a value (DBNull as null) to the type.</summary>
 		public static object ChangeType(object value, Type conversionType)
 		{
 			if (value == null || value is DBNull)
 				return null;
-			Type target = Nullable.GetUnderlyingType(conversionType) ?? conversionType;
-			if (target.IsInstanceOfType(value))
-				return value;
-			if (target.IsEnum)
-				return Enum.Parse(target, value.ToString());
-			return Convert.ChangeType(value, target, System.Globalization.CultureInfo.InvariantCulture);
+			return Convert.ChangeType(value, conversionType, System.Globalization.CultureInfo.InvariantCulture);
 		}
 	}
 

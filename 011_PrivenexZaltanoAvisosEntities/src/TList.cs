@@ -1,6 +1,5 @@
 using System;
 using System.Collections;
-using System.Collections.Generic;
 using System.ComponentModel;
 
 namespace Privenex.ZaltanoAvisos.Entities
@@ -13,32 +12,19 @@ namespace Privenex.ZaltanoAvisos.Entities
 	[Serializable]
 	public class TList<T> : BindingList<T>, ICloneable, ICloneableEx where T : EntityBase, new()
 	{
-		[NonSerialized]
-		private T addedNew;
-
 		public TList() { }
-
-		public TList(IList<T> items)
-		{
-			foreach (T item in items)
-				Add(item);
-		}
 
 		protected override object AddNewCore()
 		{
 			T entity = (T)base.AddNewCore();
 			entity.bindingIsNew = true;
-			addedNew = entity;
 			return entity;
 		}
 
 		public override void EndNew(int itemIndex)
 		{
-			if (addedNew != null && itemIndex >= 0 && itemIndex < Count && Items[itemIndex] == addedNew)
-			{
-				addedNew.bindingIsNew = false;
-				addedNew = null;
-			}
+			if (itemIndex >= 0 && itemIndex < Count)
+				Items[itemIndex].bindingIsNew = false;
 			base.EndNew(itemIndex);
 		}
 
@@ -55,15 +41,6 @@ namespace Privenex.ZaltanoAvisos.Entities
 			base.SetItem(index, item);
 		}
 
-		public override void CancelNew(int itemIndex)
-		{
-			T item = addedNew != null && itemIndex >= 0 && itemIndex < Count ? Items[itemIndex] : null;
-			bool wasNew = item != null && item.bindingIsNew;
-			base.CancelNew(itemIndex);
-			if (item != null && !Items.Contains(item))
-				Dropped(item, wasNew);
-		}
-
 		protected override void RemoveItem(int index)
 		{
 			T item = Items[index];
@@ -72,13 +49,11 @@ namespace Privenex.ZaltanoAvisos.Entities
 			Dropped(item, wasNew);
 		}
 
-		/// <summary>An entity left the list; a binding row that leaves it is a cancelled add
-		/// (wasNew is read before the base class ends the add on removal).</summary>
+		/// <summary>An entity left the list; a binding row that leaves it (CancelNew removes it
+		/// here too) is a cancelled add (wasNew is read before the base class ends the add on removal).</summary>
 		private void Dropped(T item, bool wasNew)
 		{
 			item.ParentCollection = null;
-			if (item == addedNew)
-				addedNew = null;
 			if (wasNew)
 			{
 				item.bindingIsNew = false;
@@ -92,7 +67,6 @@ namespace Privenex.ZaltanoAvisos.Entities
 		{
 			foreach (T item in Items)
 				item.ParentCollection = null;
-			addedNew = null;
 			base.ClearItems();
 		}
 
@@ -104,39 +78,10 @@ namespace Privenex.ZaltanoAvisos.Entities
 				OnListChanged(new ListChangedEventArgs(ListChangedType.ItemChanged, index));
 		}
 
-		/// <summary>True when an entity of the list is added, changed or deleted.</summary>
-		public bool IsDirty
-		{
-			get
-			{
-				foreach (T item in Items)
-					if (item.IsDirty) return true;
-				return false;
-			}
-		}
-
-		public void AcceptChanges()
-		{
-			foreach (T item in Items)
-				item.AcceptChanges();
-		}
-
-		public T[] ToArray()
-		{
-			T[] array = new T[Count];
-			CopyTo(array, 0);
-			return array;
-		}
-
 		#region Copy
-		public TList<T> Copy()
-		{
-			return (TList<T>)Clone(new Hashtable());
-		}
-
 		public object Clone()
 		{
-			return Copy();
+			return Clone(new Hashtable());
 		}
 
 		/// <summary>A list of copies; an entity already copied elsewhere in the graph is reused.</summary>

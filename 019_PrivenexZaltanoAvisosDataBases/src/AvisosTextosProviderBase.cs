@@ -36,38 +36,14 @@ namespace Privenex.ZaltanoAvisos.Data.Bases
 			return GetById(transactionManager, key.Id, start, pageLength, out count);
 		}
 
-		/// <summary>Reads rows (id, texto) from start, at most pageLength, as AvisosProviderBaseCore.Fill does.</summary>
+		/// <summary>Reads rows (id, texto) from start, at most pageLength.</summary>
 		public static TList<AvisosTextos> Fill(IDataReader reader, TList<AvisosTextos> rows, int start, int pageLength)
 		{
-			NetTiersProvider currentProvider = DataRepository.Provider;
-			for (int i = 0; i < start; i++)
-				if (!reader.Read())
-					return rows;
-			for (int i = 0; i < pageLength && reader.Read(); i++)
+			return Fill(reader, rows, start, pageLength, delegate(AvisosTextos c, IDataReader r)
 			{
-				string key = null;
-				AvisosTextos c;
-				if (currentProvider.UseEntityFactory)
-				{
-					key = "AvisosTextos|" + (int)reader[0];
-					c = EntityManager.LocateOrCreate<AvisosTextos>(key, "AvisosTextos", currentProvider.EntityCreationalFactoryType, currentProvider.EnableEntityTracking);
-				}
-				else
-					c = new AvisosTextos();
-				if (!currentProvider.EnableEntityTracking || c.EntityState == EntityState.Added
-					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.PreserveChanges && c.EntityState == EntityState.Unchanged)
-					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.DiscardChanges && c.EntityState != EntityState.Unchanged))
-				{
-					c.SuppressEntityEvents = true;
-					c.Id = (int)reader[0];
-					c.Texto = reader.IsDBNull(1) ? null : (string)reader[1];
-					c.EntityTrackingKey = key;
-					c.AcceptChanges();
-					c.SuppressEntityEvents = false;
-				}
-				rows.Add(c);
-			}
-			return rows;
+				c.Id = (int)r[0];
+				c.Texto = r.IsDBNull(1) ? null : (string)r[1];
+			});
 		}
 
 		/// <summary>Loads the Avisos of the text into AvisosCollection (and, when deep, their own relations).</summary>

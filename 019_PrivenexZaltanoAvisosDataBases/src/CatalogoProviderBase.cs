@@ -33,40 +33,16 @@ namespace Privenex.ZaltanoAvisos.Data.Bases
 			return GetByIdcatalogo(transactionManager, key.Idcatalogo, start, pageLength, out count);
 		}
 
-		/// <summary>Reads rows (idcatalogo, descripcion, sufijoAA) from start, at most pageLength, as AvisosProviderBaseCore.Fill does.</summary>
+		/// <summary>Reads rows (idcatalogo, descripcion, sufijoAA) from start, at most pageLength.</summary>
 		public static TList<Catalogo> Fill(IDataReader reader, TList<Catalogo> rows, int start, int pageLength)
 		{
-			NetTiersProvider currentProvider = DataRepository.Provider;
-			for (int i = 0; i < start; i++)
-				if (!reader.Read())
-					return rows;
-			for (int i = 0; i < pageLength && reader.Read(); i++)
+			return Fill(reader, rows, start, pageLength, delegate(Catalogo c, IDataReader r)
 			{
-				string key = null;
-				Catalogo c;
-				if (currentProvider.UseEntityFactory)
-				{
-					key = "Catalogo|" + (string)reader[0];
-					c = EntityManager.LocateOrCreate<Catalogo>(key, "Catalogo", currentProvider.EntityCreationalFactoryType, currentProvider.EnableEntityTracking);
-				}
-				else
-					c = new Catalogo();
-				if (!currentProvider.EnableEntityTracking || c.EntityState == EntityState.Added
-					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.PreserveChanges && c.EntityState == EntityState.Unchanged)
-					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.DiscardChanges && c.EntityState != EntityState.Unchanged))
-				{
-					c.SuppressEntityEvents = true;
-					c.Idcatalogo = (string)reader[0];
-					c.OriginalIdcatalogo = c.Idcatalogo;
-					c.Descripcion = reader.IsDBNull(1) ? null : (string)reader[1];
-					c.SufijoAa = reader.IsDBNull(2) ? null : (string)reader[2];
-					c.EntityTrackingKey = key;
-					c.AcceptChanges();
-					c.SuppressEntityEvents = false;
-				}
-				rows.Add(c);
-			}
-			return rows;
+				c.Idcatalogo = (string)r[0];
+				c.OriginalIdcatalogo = c.Idcatalogo;
+				c.Descripcion = r.IsDBNull(1) ? null : (string)r[1];
+				c.SufijoAa = r.IsDBNull(2) ? null : (string)r[2];
+			});
 		}
 
 		/// <summary>A catalogue has no relation the providers load.</summary>

@@ -3,22 +3,18 @@ using System.Data.Common;
 
 namespace Privenex.ZaltanoAvisos.Data
 {
-	/// <summary>The command a provider is about to run (or ran), the method's name and its entity or list.</summary>
+	/// <summary>
+	/// What the generated providers hand OnDataRequesting/OnDataRequested: the command, the method's
+	/// name and its entity or list. Nothing in the program reads them, so nothing is kept.
+	/// </summary>
 	public class CommandEventArgs : EventArgs
 	{
-		public CommandEventArgs(DbCommand command, string methodName) : this(command, methodName, null) { }
+		public CommandEventArgs(DbCommand command, string methodName)
+		{
+		}
 
 		public CommandEventArgs(DbCommand command, string methodName, object entity)
 		{
-			Command = command;
-			MethodName = methodName;
-			Entity = entity;
 		}
-
-		public DbCommand Command { get; private set; }
-		public string MethodName { get; private set; }
-		public object Entity { get; private set; }
 	}
-
-	public delegate void CommandEventHandler(object sender, CommandEventArgs e);
 }

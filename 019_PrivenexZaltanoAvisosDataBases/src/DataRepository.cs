@@ -5,17 +5,11 @@ using Privenex.ZaltanoAvisos.Data.Bases;
 namespace Privenex.ZaltanoAvisos.Data
 {
 	/// <summary>
-	/// The providers the program loaded, and the current one whose table providers it uses.
+	/// The current provider, whose table providers the program uses.
 	/// </summary>
 	public static class DataRepository
 	{
-		private static readonly ProviderCollection providers = new ProviderCollection();
 		private static NetTiersProvider provider;
-
-		public static ProviderCollection Providers
-		{
-			get { return providers; }
-		}
 
 		/// <summary>The current provider; set by setProvider or the first LoadProvider.</summary>
 		public static NetTiersProvider Provider
@@ -28,22 +22,11 @@ namespace Privenex.ZaltanoAvisos.Data
 			}
 		}
 
-		/// <summary>Adds the provider under its name (replacing one of that name); with setAsDefault it becomes current.</summary>
+		/// <summary>With setAsDefault (or when none is loaded yet) the provider becomes current.</summary>
 		public static void LoadProvider(NetTiersProvider newProvider, bool setAsDefault)
 		{
-			lock (providers)
-			{
-				if (providers[newProvider.Name] != null)
-					providers.Remove(newProvider.Name);
-				providers.Add(newProvider);
-			}
 			if (setAsDefault || provider == null)
 				provider = newProvider;
-		}
-
-		public static void LoadProvider(NetTiersProvider newProvider)
-		{
-			LoadProvider(newProvider, false);
 		}
 
 		public static void setProvider(NetTiersProvider newProvider)

@@ -1,26 +1,25 @@
 using System;
+using System.Data;
+using Privenex.ZaltanoAvisos.Data.Bases;
 using Privenex.ZaltanoAvisos.Entities;
 
 namespace Privenex.ZaltanoAvisos.Data
 {
 	/// <summary>
-	/// The base of every table provider: the operations each provider implements, their
-	/// shorter overloads, Save by the entity's state, the deep load/save gates and the
-	/// data-request events.
+	/// The base of every table provider: the operations each provider implements, the
+	/// shorter overloads the program calls, Save by the entity's state, the reader-to-entity
+	/// Fill, the deep load/save gates and the data-request hooks.
 	/// </summary>
 	public abstract class EntityProviderBase<TEntity, TKey> where TEntity : EntityBase, IEntityId<TKey>, new() where TKey : IEntityKey, new()
 	{
-		public event CommandEventHandler DataRequesting;
-		public event CommandEventHandler DataRequested;
-
+		/// <summary>Called before a provider runs a command; nothing in the program listens.</summary>
 		protected virtual void OnDataRequesting(CommandEventArgs e)
 		{
-			if (DataRequesting != null) DataRequesting(this, e);
 		}
 
+		/// <summary>Called after a provider ran a command; nothing in the program listens.</summary>
 		protected virtual void OnDataRequested(CommandEventArgs e)
 		{
-			if (DataRequested != null) DataRequested(this, e);
 		}
 
 		#region The operations of each provider
@@ -38,29 +37,14 @@ namespace Privenex.ZaltanoAvisos.Data
 		#endregion
 
 		#region Overloads
-		public TEntity Get(TKey key) { return Get(null, key, 0, int.MaxValue); }
-		public TEntity Get(TransactionManager transactionManager, TKey key) { return Get(transactionManager, key, 0, int.MaxValue); }
-
 		public TList<TEntity> GetAll() { int count; return GetAll(null, 0, int.MaxValue, out count); }
-		public TList<TEntity> GetAll(TransactionManager transactionManager) { int count; return GetAll(transactionManager, 0, int.MaxValue, out count); }
 
-		public TList<TEntity> GetPaged(string whereClause, string orderBy, int start, int pageLength, out int count) { return GetPaged(null, whereClause, orderBy, start, pageLength, out count); }
-
-		public TList<TEntity> Find(string whereClause) { int count; return Find(null, whereClause, 0, int.MaxValue, out count); }
 		public TList<TEntity> Find(TransactionManager transactionManager, string whereClause) { int count; return Find(transactionManager, whereClause, 0, int.MaxValue, out count); }
 
 		public bool Insert(TEntity entity) { return Insert(null, entity); }
-		public bool Update(TEntity entity) { return Update(null, entity); }
-		public bool Delete(TKey key) { return Delete(null, key); }
-		public bool Delete(TEntity entity) { return Delete(null, entity); }
 		public bool Delete(TransactionManager transactionManager, TEntity entity) { return Delete(transactionManager, entity.EntityId); }
-		public void BulkInsert(TList<TEntity> entities) { BulkInsert(null, entities); }
 
-		public void DeepLoad(TEntity entity) { DeepLoad(null, entity, false, DeepLoadType.ExcludeChildren, Type.EmptyTypes, new DeepSession()); }
-		public void DeepLoad(TEntity entity, bool deep) { DeepLoad(null, entity, deep, DeepLoadType.ExcludeChildren, Type.EmptyTypes, new DeepSession()); }
 		public void DeepLoad(TransactionManager transactionManager, TEntity entity, bool deep, DeepLoadType deepLoadType, params Type[] childTypes) { DeepLoad(transactionManager, entity, deep, deepLoadType, childTypes, new DeepSession { ChildTypes = childTypes }); }
-		public bool DeepSave(TEntity entity) { return DeepSave(null, entity, DeepSaveType.ExcludeChildren, Type.EmptyTypes, new DeepSession()); }
-		public bool DeepSave(TransactionManager transactionManager, TEntity entity, DeepSaveType deepSaveType, params Type[] childTypes) { return DeepSave(transactionManager, entity, deepSaveType, childTypes, new DeepSession { ChildTypes = childTypes }); }
 		#endregion
 
 		#region Save
@@ -77,16 +61,44 @@ namespace Privenex.ZaltanoAvisos.Data
 			}
 			return entity;
 		}
-
-		public TList<TEntity> Save(TList<TEntity> entities) { return Save(null, entities); }
-
-		public virtual TList<TEntity> Save(TransactionManager transactionManager, TList<TEntity> entities)
-		{
-			foreach (TEntity entity in entities.ToArray())
-				Save(transactionManager, entity);
-			return entities;
-		}
 		#endregion
+
+		/// <summary>
+		/// Reads rows from start, at most pageLength, as AvisosProviderBaseCore.Fill does: with the
+		/// entity factory a row is the tracked entity of its key (the first column), and read writes
+		/// the columns into it unless tracking and the load policy keep it as it stands.
+		/// </summary>
+		protected static TList<TEntity> Fill(IDataReader reader, TList<TEntity> rows, int start, int pageLength, Action<TEntity, IDataReader> read)
+		{
+			NetTiersProvider currentProvider = DataRepository.Provider;
+			for (int i = 0; i < start; i++)
+				if (!reader.Read())
+					return rows;
+			for (int i = 0; i < pageLength && reader.Read(); i++)
+			{
+				string key = null;
+				TEntity c;
+				if (currentProvider.UseEntityFactory)
+				{
+					key = EntityLocator.ConstructKeyFromPkItems(typeof(TEntity), reader[0]);
+					c = EntityManager.LocateOrCreate<TEntity>(key, typeof(TEntity).Name, currentProvider.EntityCreationalFactoryType, currentProvider.EnableEntityTracking);
+				}
+				else
+					c = new TEntity();
+				if (!currentProvider.EnableEntityTracking || c.EntityState == EntityState.Added
+					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.PreserveChanges && c.EntityState == EntityState.Unchanged)
+					|| (currentProvider.CurrentLoadPolicy == LoadPolicy.DiscardChanges && c.EntityState != EntityState.Unchanged))
+				{
+					c.SuppressEntityEvents = true;
+					read(c, reader);
+					c.EntityTrackingKey = key;
+					c.AcceptChanges();
+					c.SuppressEntityEvents = false;
+				}
+				rows.Add(c);
+			}
+			return rows;
+		}
 
 		#region Deep load and save gates
 		/// <summary>

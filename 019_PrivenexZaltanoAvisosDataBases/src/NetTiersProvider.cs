@@ -19,7 +19,6 @@ namespace Privenex.ZaltanoAvisos.Data.Bases
 			base.Initialize(name, config);
 			UseEntityFactory = Flag(config["UseEntityFactory"], true);
 			EnableEntityTracking = Flag(config["EnableEntityTracking"], true);
-			EnableMethodAuthorization = Flag(config["EnableMethodAuthorization"], false);
 			if (!string.IsNullOrEmpty(config["LoadPolicy"]))
 				CurrentLoadPolicy = (LoadPolicy)Enum.Parse(typeof(LoadPolicy), config["LoadPolicy"], true);
 			if (!string.IsNullOrEmpty(config["EntityCreationalFactoryType"]))
@@ -33,7 +32,6 @@ namespace Privenex.ZaltanoAvisos.Data.Bases
 
 		public bool UseEntityFactory { get; set; } = true;
 		public bool EnableEntityTracking { get; set; } = true;
-		public bool EnableMethodAuthorization { get; set; }
 		public LoadPolicy CurrentLoadPolicy { get; set; } = LoadPolicy.DiscardChanges;
 		public Type EntityCreationalFactoryType { get; set; }
 

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
-using Privenex.ZaltanoAvisos.Entities;
 
 namespace Privenex.ZaltanoAvisos.Data
 {
@@ -33,19 +32,11 @@ namespace Privenex.ZaltanoAvisos.Data
 
 	/// <summary>
 	/// The parameters of a dynamic Find and the WHERE text over them (FilterExpression, empty for
-	/// every row). Add(column, value) appends "column = @ParamN" joined by AND.
+	/// every row).
 	/// </summary>
 	public class SqlFilterParameterCollection : List<SqlFilterParameter>, IFilterParameterCollection
 	{
 		public string FilterExpression { get; set; } = string.Empty;
-
-		public void Add(Enum column, object value)
-		{
-			ColumnEnumAttribute info = (ColumnEnumAttribute)Attribute.GetCustomAttribute(column.GetType().GetField(column.ToString()), typeof(ColumnEnumAttribute));
-			string name = "@Param" + Count;
-			Add(new SqlFilterParameter(name, info.DbType, value));
-			FilterExpression += (FilterExpression.Length > 0 ? " AND " : "") + "[" + info.Name + "] = " + name;
-		}
 
 		public SqlFilterParameterCollection GetParameters()
 		{

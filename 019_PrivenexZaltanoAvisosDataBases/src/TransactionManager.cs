@@ -32,11 +32,6 @@ namespace Privenex.ZaltanoAvisos.Data
 			get { return transaction != null; }
 		}
 
-		public void BeginTransaction()
-		{
-			BeginTransaction(IsolationLevel.ReadCommitted);
-		}
-
 		public void BeginTransaction(IsolationLevel isolationLevel)
 		{
 			if (IsOpen)

@@ -22,32 +22,22 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		{
 			_connectionString = connectionString;
 			_useStoredProcedure = useStoredProcedure;
-			ProviderInvariantName = providerInvariantName;
 		}
 
-		public string ConnectionString { get { return _connectionString; } }
-		public bool UseStoredProcedure { get { return _useStoredProcedure; } }
-		public string ProviderInvariantName { get; private set; }
-
-		private int NonQuery(TransactionManager transactionManager, Database database, DbCommand command, string method, object entity)
+		private static int NonQuery(TransactionManager transactionManager, Database database, DbCommand command)
 		{
-			OnDataRequesting(new CommandEventArgs(command, method, entity));
-			int results = transactionManager != null ? Utility.ExecuteNonQuery(transactionManager, command) : Utility.ExecuteNonQuery(database, command);
-			OnDataRequested(new CommandEventArgs(command, method, entity));
-			return results;
+			return transactionManager != null ? Utility.ExecuteNonQuery(transactionManager, command) : Utility.ExecuteNonQuery(database, command);
 		}
 
 		/// <summary>Reads the command's rows from start (at most pageLength); count from a second result, else -1.</summary>
-		private TList<AvisosTextos> Read(TransactionManager transactionManager, Database database, DbCommand command, string method, int start, int pageLength, out int count)
+		private static TList<AvisosTextos> Read(TransactionManager transactionManager, Database database, DbCommand command, int start, int pageLength, out int count)
 		{
 			TList<AvisosTextos> rows = new TList<AvisosTextos>();
-			OnDataRequesting(new CommandEventArgs(command, method, rows));
 			using (IDataReader reader = transactionManager != null ? Utility.ExecuteReader(transactionManager, command) : Utility.ExecuteReader(database, command))
 			{
 				Fill(reader, rows, start, pageLength);
 				count = reader.NextResult() && reader.Read() ? reader.GetInt32(0) : -1;
 			}
-			OnDataRequested(new CommandEventArgs(command, method, rows));
 			return rows;
 		}
 
@@ -56,7 +46,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			SqlDatabase database = new SqlDatabase(_connectionString);
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_Delete", _useStoredProcedure);
 			database.AddInParameter(commandWrapper, "@Id", DbType.Int32, _id);
-			int results = NonQuery(transactionManager, database, commandWrapper, "Delete", null);
+			int results = NonQuery(transactionManager, database, commandWrapper);
 			if (DataRepository.Provider.EnableEntityTracking)
 				EntityManager.StopTracking(EntityLocator.ConstructKeyFromPkItems(typeof(AvisosTextos), _id));
 			return Convert.ToBoolean(results);
@@ -83,7 +73,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 				else
 					throw new ArgumentException("Unable to use this part of the where clause in this version of Find: " + clause);
 			}
-			return Read(transactionManager, database, commandWrapper, "Find", start, pageLength, out count);
+			return Read(transactionManager, database, commandWrapper, start, pageLength, out count);
 		}
 
 		public override TList<AvisosTextos> Find(TransactionManager transactionManager, IFilterParameterCollection parameters, string orderBy, int start, int pageLength, out int count)
@@ -93,7 +83,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_Find_Dynamic", typeof(AvisosTextosColumn), sqlParams, orderBy, start, pageLength);
 			foreach (SqlFilterParameter param in sqlParams)
 				database.AddInParameter(commandWrapper, param.Name, param.DbType, param.GetValue());
-			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, "Find", 0, int.MaxValue, out count);
+			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, 0, int.MaxValue, out count);
 			if (count < 0)
 				count = rows.Count;
 			return rows;
@@ -103,7 +93,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		{
 			SqlDatabase database = new SqlDatabase(_connectionString);
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_Get_List", _useStoredProcedure);
-			return Read(transactionManager, database, commandWrapper, "GetAll", start, pageLength, out count);
+			return Read(transactionManager, database, commandWrapper, start, pageLength, out count);
 		}
 
 		public override TList<AvisosTextos> GetPaged(TransactionManager transactionManager, string whereClause, string orderBy, int start, int pageLength, out int count)
@@ -114,7 +104,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			database.AddInParameter(commandWrapper, "@OrderBy", DbType.String, orderBy);
 			database.AddInParameter(commandWrapper, "@PageIndex", DbType.Int32, start);
 			database.AddInParameter(commandWrapper, "@PageSize", DbType.Int32, pageLength);
-			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, "GetPaged", 0, int.MaxValue, out count);
+			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, 0, int.MaxValue, out count);
 			if (count < 0)
 				count = rows.Count;
 			return rows;
@@ -125,7 +115,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			SqlDatabase database = new SqlDatabase(_connectionString);
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_GetById", _useStoredProcedure);
 			database.AddInParameter(commandWrapper, "@Id", DbType.Int32, _id);
-			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, "GetById", start, pageLength, out count);
+			TList<AvisosTextos> rows = Read(transactionManager, database, commandWrapper, start, pageLength, out count);
 			if (rows.Count > 1)
 				throw new DataException("Cannot find the unique instance of the class.");
 			return rows.Count == 1 ? rows[0] : null;
@@ -146,7 +136,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_Insert", _useStoredProcedure);
 			database.AddOutParameter(commandWrapper, "@Id", DbType.Int32, 4);
 			database.AddInParameter(commandWrapper, "@Texto", DbType.String, entity.Texto);
-			int results = NonQuery(transactionManager, database, commandWrapper, "Insert", entity);
+			int results = NonQuery(transactionManager, database, commandWrapper);
 			entity.Id = Convert.ToInt32(database.GetParameterValue(commandWrapper, "@Id"));
 			entity.AcceptChanges();
 			return Convert.ToBoolean(results);
@@ -158,7 +148,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			DbCommand commandWrapper = StoredProcedureProvider.GetCommandWrapper(database, "dbo.AvisosTextos_Update", _useStoredProcedure);
 			database.AddInParameter(commandWrapper, "@Id", DbType.Int32, entity.Id);
 			database.AddInParameter(commandWrapper, "@Texto", DbType.String, entity.Texto);
-			int results = NonQuery(transactionManager, database, commandWrapper, "Update", entity);
+			int results = NonQuery(transactionManager, database, commandWrapper);
 			if (DataRepository.Provider.EnableEntityTracking)
 				EntityManager.StopTracking(entity.EntityTrackingKey);
 			entity.AcceptChanges();

@@ -83,7 +83,6 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
             }
             finally
             {
-                closeConnection();
                 closeCmd(cmd);
                 checkOK();
             }

@@ -15,7 +15,6 @@ namespace Privenex.Persistence.Connection
     {
         protected string _message = "";
         private SqlConnection _connection;
-        private Exception _error;
 
         /// <summary>The dataaccessconfig.ini entity whose connection this object uses.</summary>
         public string Entidad { get; set; } = "CATALOGOS";
@@ -39,10 +38,9 @@ namespace Privenex.Persistence.Connection
             return new SqlCommand(sql, _connection);
         }
 
-        /// <summary>Records and logs a failure; the message is kept in _message.</summary>
+        /// <summary>Logs a failure; the message is kept in _message.</summary>
         protected void setError(Exception e, string mensaje)
         {
-            _error = e;
             _message = e.Message;
             Logger.Error(GetType().Name + ": " + mensaje + " " + e.Message, e);
         }
@@ -63,11 +61,10 @@ namespace Privenex.Persistence.Connection
             if (dr != null && !dr.IsClosed) dr.Close();
         }
 
-        /// <summary>Ends an operation: the connection is released and a recorded failure is cleared (it was logged).</summary>
+        /// <summary>Ends an operation: the connection is released.</summary>
         protected void checkOK()
         {
             closeConnection();
-            _error = null;
         }
     }
 }

@@ -75,8 +75,3 @@ namespace DevExpress.XtraTreeList
         public void EndInit() { }
     }
 }
-
-namespace DevExpress.XtraTreeList.Nodes
-{
-    public class TreeListNode : TreeNode { }
-}

@@ -171,7 +171,6 @@ namespace DevExpress.XtraGrid.Views.Base
     {
         internal Action Cambio;
         public new void Add(ViewColumnFilterInfo info) { base.Add(info); Cambio?.Invoke(); }
-        public new void Clear() { base.Clear(); Cambio?.Invoke(); }
     }
 
     public class ViewColumnFilterInfo
@@ -227,7 +226,6 @@ namespace DevExpress.XtraGrid.Views.Base
         internal bool FindPanelVisible { get; private set; }
 
         public void ShowFindPanel() { FindPanelVisible = true; MostrarPaneles(); }
-        public void HideFindPanel() { FindPanelVisible = false; MostrarPaneles(); }
 
         /// <summary>The text typed in the find panel.</summary>
         public string FindFilterText
@@ -378,8 +376,6 @@ namespace DevExpress.XtraGrid.Views.Base
             if (_vista == null || column == null || rowHandle < 0 || rowHandle >= _vista.Count) return null;
             return _vista[rowHandle][column.FieldName];
         }
-
-        public object GetRowCellValue(int rowHandle, string fieldName) { return GetRowCellValue(rowHandle, Columns[fieldName]); }
 
         public string GetRowCellDisplayText(int rowHandle, GridColumn column)
         {

@@ -49,11 +49,6 @@ namespace Microsoft.Practices.EnterpriseLibrary.Data
             AddParameter(command, name, dbType, 0, ParameterDirection.Input, value);
         }
 
-        public void AddInParameter(DbCommand command, string name, DbType dbType)
-        {
-            AddParameter(command, name, dbType, 0, ParameterDirection.Input, null);
-        }
-
         public void AddOutParameter(DbCommand command, string name, DbType dbType, int size)
         {
             AddParameter(command, name, dbType, size, ParameterDirection.Output, null);

@@ -6,7 +6,7 @@ using System.IO;
 
 namespace Excel
 {
-    public interface IExcelDataReader : IDisposable
+    public interface IExcelDataReader
     {
         bool IsFirstRowAsColumnNames { get; set; }
         DataSet AsDataSet();
@@ -70,11 +70,6 @@ namespace Excel
             public void Close()
             {
                 _reader.Close();
-            }
-
-            public void Dispose()
-            {
-                _reader.Dispose();
             }
         }
     }

@@ -9,8 +9,8 @@ using System.Text;
 namespace Microsoft.Office.Interop.Excel
 {
     public enum XlFileFormat { xlCSV = 6 }
-    public enum XlSaveAsAccessMode { xlNoChange = 1, xlShared = 2, xlExclusive = 3 }
-    public enum XlDirection { xlUp = -4162, xlToRight = -4161, xlToLeft = -4159, xlDown = -4121 }
+    public enum XlSaveAsAccessMode { xlExclusive = 3 }
+    public enum XlDirection { xlToLeft = -4159 }
 
     public interface Application
     {

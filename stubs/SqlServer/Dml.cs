@@ -36,7 +36,7 @@ sealed partial class Session
         foreach (var e in els)
             if (e is SelectScalarExpression sc)
             {
-                stat.Add(g.TypeOf(sc.Expression, (QuerySpecification)spec));
+                stat.Add(g.TypeOf(sc.Expression, ((QuerySpecification)spec).FromClause?.TableReferences));
                 names.Add(sc.ColumnName?.Value ?? (sc.Expression is ColumnReferenceExpression { MultiPartIdentifier: not null } c ? Last(c) : ""));
             }
             else for (int k = stars == 1 ? meta.Count - (els.Count - 1) : 0; k > 0; k--) { stat.Add(null); names.Add(null); }
@@ -80,11 +80,11 @@ sealed partial class Session
         Done(f, 0xC3, n);
     }
 
-    string Sets(IList<SetClause> sets, G g, Func<string, string, string> one, string table = null) => string.Join(", ", sets.Select(sc =>
+    string Sets(IList<SetClause> sets, G g, Func<string, string, string> one, List<ColInfo> info = null) => string.Join(", ", sets.Select(sc =>
     {
         if (sc is not AssignmentSetClause a || a.Column == null) throw new TsqlError(102, "Unsupported SET clause");
         var col = Last(a.Column); var val = g.E(a.NewValue);
-        if (table != null && Columns(table).FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase))?.T.Kind == "date") val = $"tdate({val})";
+        if (info?.FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase))?.T.Kind == "date") val = $"tdate({val})";
         if (a.AssignmentKind == AssignmentKind.AddEquals) val = $"tadd({G.Q(col)},{val})";
         else if (a.AssignmentKind == AssignmentKind.SubtractEquals) val = $"({G.Q(col)} - {val})";
         return G.Q(col) + " = " + one(col, val);
@@ -102,13 +102,14 @@ sealed partial class Session
     void Update(UpdateSpecification u, G g, Frame f)
     {
         var tn = G.RawName(u.Target); var tq = u.Target is NamedTableReference nt ? g.T(nt.SchemaObject) : G.Q(tn);
+        g.Scope = u.FromClause?.TableReferences.Prepend(u.Target) ?? new[] { u.Target };
         var where = u.WhereClause != null ? g.B(u.WhereClause.SearchCondition) : null; string sql;
-        if (u.FromClause == null) sql = $"UPDATE {tq} SET {Sets(u.SetClauses, g, (c, v) => v, tn)}{(where != null ? " WHERE " + where : "")}";
+        if (u.FromClause == null) sql = $"UPDATE {tq} SET {Sets(u.SetClauses, g, (c, v) => v, Columns(tn))}{(where != null ? " WHERE " + where : "")}";
         else
         {
             var from = string.Join(", ", u.FromClause.TableReferences.Select(g.TR)); var (real, inner) = Target(tn, u.FromClause);
             if (real != null)
-                sql = $"UPDATE {real} AS \"__t\" SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from} WHERE {inner}.rowid = \"__t\".rowid{(where != null ? " AND " + where : "")})", tn)}"
+                sql = $"UPDATE {real} AS \"__t\" SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from} WHERE {inner}.rowid = \"__t\".rowid{(where != null ? " AND " + where : "")})", Columns(tn))}"
                     + $" WHERE \"__t\".rowid IN (SELECT {inner}.rowid FROM {from}{(where != null ? " WHERE " + where : "")})";
             else
                 sql = $"UPDATE {tq} SET {Sets(u.SetClauses, g, (c, v) => $"(SELECT {v} FROM {from}{(where != null ? " WHERE " + where : "")})")}"
@@ -120,6 +121,7 @@ sealed partial class Session
     void Delete(DeleteSpecification d, G g, Frame f)
     {
         var tn = G.RawName(d.Target); var tq = d.Target is NamedTableReference nt ? g.T(nt.SchemaObject) : G.Q(tn);
+        g.Scope = d.FromClause?.TableReferences.Prepend(d.Target) ?? new[] { d.Target };
         var where = d.WhereClause != null ? " WHERE " + g.B(d.WhereClause.SearchCondition) : ""; string sql;
         if (d.FromClause == null) sql = $"DELETE FROM {tq}{where}";
         else
@@ -185,15 +187,15 @@ sealed partial class Session
         if (seed != null && long.TryParse(seed is Literal sl ? sl.Value : "1", out var sv) && sv != 1)
             Sql($"INSERT INTO {(temp ? "temp." : "")}sqlite_sequence(name, seq) VALUES (@n, @s)", new() { ["@n"] = qname.Trim('"'), ["@s"] = sv - 1 });
     }
-    string ColDef(ColumnDefinition cd, G g, out bool ident, bool adding = false)
+    string ColDef(ColumnDefinition cd, G g, out bool ident)
     {
         var t = cd.DataType == null ? SqlT.NVarChar : G.TypeRef(cd.DataType); ident = cd.IdentityOptions != null;
         var sb = G.Q(cd.ColumnIdentifier.Value) + " " + (ident ? "integer PRIMARY KEY AUTOINCREMENT" : t.Decl);
         var dflt = cd.DefaultConstraint?.Expression ?? cd.Constraints.OfType<DefaultConstraintDefinition>().FirstOrDefault()?.Expression;
         foreach (var c in cd.Constraints)
         {
-            if (c is NullableConstraintDefinition { Nullable: false } && !ident && !(adding && dflt == null)) sb += " NOT NULL";
-            if (c is UniqueConstraintDefinition u && !ident && !adding) sb += u.IsPrimaryKey ? " PRIMARY KEY" : " UNIQUE";
+            if (c is NullableConstraintDefinition { Nullable: false } && !ident) sb += " NOT NULL";
+            if (c is UniqueConstraintDefinition u && !ident) sb += u.IsPrimaryKey ? " PRIMARY KEY" : " UNIQUE";
         }
         if (dflt != null) { var dg = new G(this, new Frame()); sb += " DEFAULT (" + dg.E(dflt) + ")"; if (dg.P.Count > 0) throw new TsqlError(102, "Unsupported DEFAULT"); }
         if (t.IsStr && !ident) sb += " COLLATE TSQL";
@@ -235,7 +237,7 @@ sealed partial class Session
         return script.Batches.SelectMany(b => b.Statements).OfType<ProcedureStatementBody>().First();
     });
 
-    int Call(string name, List<Arg> args, List<(int, Arg, Var)> outs, bool rpc)
+    int Call(string name, List<Arg> args, List<(int, Arg, Var)> outs)
     {
         name = name.Split('.').Last().Trim('[', ']');
         if (IgnoredProcs.Contains(name, StringComparer.OrdinalIgnoreCase)) return 0;
@@ -244,9 +246,9 @@ sealed partial class Session
         if (dyn)
         {
             src = SqlT.Str(args[0].V);
-            var decl = args.Count > 1 && (args[1].Name == null || args[1].Name.Equals("@params", StringComparison.OrdinalIgnoreCase)) ? SqlT.Str(args[1].V) : null;
+            first = args.Count > 1 && (args[1].Name == null || args[1].Name.Equals("@params", StringComparison.OrdinalIgnoreCase)) ? 2 : 1;
+            var decl = first == 2 ? SqlT.Str(args[1].V) : null;
             ps = string.IsNullOrWhiteSpace(decl) ? new List<ProcedureParameter>() : ParseProc("CREATE PROCEDURE __x " + decl + " AS RETURN 0").Parameters;
-            first = args.Count > 1 && args[1].Name is null or "@params" ? 2 : 1;
         }
         else
         {
@@ -285,7 +287,7 @@ sealed partial class Session
         var name = pr.ProcedureReference.ProcedureVariable != null ? SqlT.Str(Var(f, pr.ProcedureReference.ProcedureVariable.Name).V) : G.Name(pr.ProcedureReference.ProcedureReference.Name);
         var args = pr.Parameters.Select(p => { var (v, t) = Eval(p.ParameterValue, f); return new Arg { Name = p.Variable?.Name, V = v, T = t, Output = p.IsOutput }; }).ToList();
         var outs = new List<(int, Arg, Var)>();
-        var status = Call(name, args, outs, false);
+        var status = Call(name, args, outs);
         foreach (var (i, a, v) in outs)
             if (pr.Parameters[i].ParameterValue is VariableReference vr) { var target = Var(f, vr.Name); target.V = target.T.Clr(v.V); }
         if (spec.Variable != null) Var(f, spec.Variable.Name).V = (long)status;

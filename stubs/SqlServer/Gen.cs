@@ -9,19 +9,14 @@ sealed class TsqlError : Exception { public int Number; public TsqlError(int n, 
 sealed class G
 {
     readonly Session s; readonly Frame f; public readonly Dictionary<string, object> P = new();
+    public IEnumerable<TableReference> Scope;   // the tables whose columns a condition being translated sees
     public G(Session s, Frame f) { this.s = s; this.f = f; }
     public const string Now = "strftime('%Y-%m-%d %H:%M:%f','now','localtime')";
 
     public string Bind(object v) { var n = "@p" + P.Count; P[n] = Sqlite.Store(v); return n; }
     public static string Q(string id) => "\"" + id.Replace("\"", "\"\"") + "\"";
     public static string Name(SchemaObjectName so) => so.BaseIdentifier.Value;
-    public string T(SchemaObjectName so)
-    {
-        var schema = so.SchemaIdentifier?.Value;
-        if (schema != null && (schema.Equals("sys", StringComparison.OrdinalIgnoreCase) || schema.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase)))
-            return Q(schema.ToLowerInvariant() + "_" + so.BaseIdentifier.Value.ToLowerInvariant());
-        return Q(so.BaseIdentifier.Value);
-    }
+    public string T(SchemaObjectName so) => Q(Name(so));
     public static SqlT TypeRef(DataTypeReference d)
     {
         if (d is SqlDataTypeReference sd)
@@ -128,7 +123,6 @@ sealed class G
             "DB_NAME" => Bind(s.Database),
             "ERROR_MESSAGE" => Bind(s.LastError?.Message), "ERROR_NUMBER" => Bind(s.LastError?.Number),
             "ERROR_SEVERITY" => "16", "ERROR_STATE" => "1", "ERROR_LINE" => "1", "ERROR_PROCEDURE" => Bind(s.CurrentProc),
-            "@@IDENTITY" => Bind(s.LastIdentity),
             _ => n.ToLowerInvariant() + "(" + Args() + ")"
         };
         if (fc.OverClause != null)
@@ -144,17 +138,24 @@ sealed class G
     // ---------- predicates ----------
     public string B(BooleanExpression b) => b switch
     {
-        BooleanComparisonExpression c => $"({E(c.FirstExpression)} {Cmp(c.ComparisonType)} {E(c.SecondExpression)})",
+        BooleanComparisonExpression c => Operands(o => $"({o[0]} {Cmp(c.ComparisonType)} {o[1]})", c.FirstExpression, c.SecondExpression),
         BooleanBinaryExpression bb => $"({B(bb.FirstExpression)} {(bb.BinaryExpressionType == BooleanBinaryExpressionType.And ? "AND" : "OR")} {B(bb.SecondExpression)})",
         BooleanNotExpression n => $"(NOT {B(n.Expression)})",
         BooleanParenthesisExpression p => "(" + B(p.Expression) + ")",
         BooleanIsNullExpression n => $"({E(n.Expression)} IS {(n.IsNot ? "NOT " : "")}NULL)",
         LikePredicate l => $"({E(l.FirstExpression)} {(l.NotDefined ? "NOT " : "")}LIKE {E(l.SecondExpression)}{(l.EscapeExpression != null ? " ESCAPE " + E(l.EscapeExpression) : "")})",
-        InPredicate i => $"({E(i.Expression)} {(i.NotDefined ? "NOT " : "")}IN ({(i.Subquery != null ? Query(i.Subquery.QueryExpression) : string.Join(",", i.Values.Select(E)))}))",
+        InPredicate i => Operands(o => $"({o[0]} {(i.NotDefined ? "NOT " : "")}IN ({(i.Subquery != null ? Query(i.Subquery.QueryExpression) : string.Join(",", o.Skip(1)))}))", i.Values.Prepend(i.Expression).ToArray()),
         ExistsPredicate x => $"EXISTS ({Query(x.Subquery.QueryExpression)})",
-        BooleanTernaryExpression t => $"({E(t.FirstExpression)} {(t.TernaryExpressionType == BooleanTernaryExpressionType.NotBetween ? "NOT " : "")}BETWEEN {E(t.SecondExpression)} AND {E(t.ThirdExpression)})",
+        BooleanTernaryExpression t => Operands(o => $"({o[0]} {(t.TernaryExpressionType == BooleanTernaryExpressionType.NotBetween ? "NOT " : "")}BETWEEN {o[1]} AND {o[2]})", t.FirstExpression, t.SecondExpression, t.ThirdExpression),
         _ => throw new TsqlError(102, "Unsupported condition: " + b.GetType().Name)
     };
+    // A predicate over compared operands; a string meeting a datetime is read as one, as SQL Server
+    // converts it (datetimes are stored as text).
+    string Operands(Func<string[], string> sql, params ScalarExpression[] es)
+    {
+        var ts = es.Select(e => TypeOf(e, Scope)).ToList();
+        return sql(es.Select((e, i) => ts[i] is { IsStr: true } && ts.Any(t => t?.Kind == "date") ? $"tdate({E(e)})" : E(e)).ToArray());
+    }
     static string Cmp(BooleanComparisonType t) => t switch
     {
         BooleanComparisonType.Equals => "=", BooleanComparisonType.GreaterThan => ">", BooleanComparisonType.LessThan => "<",
@@ -183,11 +184,13 @@ sealed class G
 
     string Spec(QuerySpecification q)
     {
+        var outer = Scope; Scope = q.FromClause?.TableReferences;
         var sb = "SELECT " + (q.UniqueRowFilter == UniqueRowFilter.Distinct ? "DISTINCT " : "") + string.Join(", ", q.SelectElements.Select(Elem));
         if (q.FromClause != null) sb += " FROM " + string.Join(", ", q.FromClause.TableReferences.Select(TR));
         if (q.WhereClause != null) sb += " WHERE " + B(q.WhereClause.SearchCondition);
         if (q.GroupByClause != null) sb += " GROUP BY " + string.Join(",", q.GroupByClause.GroupingSpecifications.Select(g => g is ExpressionGroupingSpecification eg ? E(eg.Expression) : throw new TsqlError(102, "Unsupported GROUP BY")));
         if (q.HavingClause != null) sb += " HAVING " + B(q.HavingClause.SearchCondition);
+        Scope = outer;
         return sb;
     }
     string Elem(SelectElement e) => e switch
@@ -231,14 +234,14 @@ sealed class G
         NamedTableReference n => Name(n.SchemaObject), VariableTableReference v => v.Variable.Name,
         _ => throw new TsqlError(102, "Unsupported target: " + t.GetType().Name)
     };
-    public SqlT TypeOf(ScalarExpression e, QuerySpecification ctx)
+    public SqlT TypeOf(ScalarExpression e, IEnumerable<TableReference> ctx)
     {
         switch (e)
         {
             case ColumnReferenceExpression c when c.MultiPartIdentifier != null:
                 {
                     var ids = c.MultiPartIdentifier.Identifiers; string col = ids[^1].Value, q = ids.Count > 1 ? ids[^2].Value : null;
-                    foreach (var t in Tables(ctx?.FromClause?.TableReferences))
+                    foreach (var t in Tables(ctx))
                     {
                         if (q != null && !q.Equals(t.alias, StringComparison.OrdinalIgnoreCase)) continue;
                         var hit = s.Columns(t.name).FirstOrDefault(x => x.Name.Equals(col, StringComparison.OrdinalIgnoreCase));
@@ -265,12 +268,12 @@ sealed class G
                     if (x?.Kind == "date" || y?.Kind == "date") return SqlT.DateTime;
                     return x == null || y == null ? null : SqlT.Wider(x, y);
                 }
-            case SearchedCaseExpression c: return c.WhenClauses.Select(w => TypeOf(w.ThenExpression, ctx)).Concat(new[] { c.ElseExpression == null ? null : TypeOf(c.ElseExpression, ctx) }).Aggregate((SqlT)null, (a, b) => a == null ? b : b == null ? a : SqlT.Wider(a, b));
-            case SimpleCaseExpression c: return c.WhenClauses.Select(w => TypeOf(w.ThenExpression, ctx)).Concat(new[] { c.ElseExpression == null ? null : TypeOf(c.ElseExpression, ctx) }).Aggregate((SqlT)null, (a, b) => a == null ? b : b == null ? a : SqlT.Wider(a, b));
+            case SearchedCaseExpression c: return c.WhenClauses.Select(w => w.ThenExpression).Append(c.ElseExpression).Select(x => TypeOf(x, ctx)).Aggregate((SqlT)null, SqlT.Wider);
+            case SimpleCaseExpression c: return c.WhenClauses.Select(w => w.ThenExpression).Append(c.ElseExpression).Select(x => TypeOf(x, ctx)).Aggregate((SqlT)null, SqlT.Wider);
             case IIfCall i: return TypeOf(i.ThenExpression, ctx) ?? TypeOf(i.ElseExpression, ctx);
             case CoalesceExpression c: return TypeOf(c.Expressions[0], ctx);
             case NullIfExpression n: return TypeOf(n.FirstExpression, ctx);
-            case ScalarSubquery sq when sq.QueryExpression is QuerySpecification qs && qs.SelectElements[0] is SelectScalarExpression se: return TypeOf(se.Expression, qs);
+            case ScalarSubquery sq when sq.QueryExpression is QuerySpecification qs && qs.SelectElements[0] is SelectScalarExpression se: return TypeOf(se.Expression, qs.FromClause?.TableReferences);
             case LeftFunctionCall or RightFunctionCall: return SqlT.NVarChar;
             case ParameterlessCall pc: return pc.ParameterlessCallType == ParameterlessCallType.CurrentTimestamp ? SqlT.DateTime : SqlT.Of("nvarchar", 128);
             case FunctionCall fc:
@@ -282,7 +285,7 @@ sealed class G
                         case "COUNT_BIG": case "ROW_NUMBER": case "RANK": case "DENSE_RANK": return SqlT.BigInt;
                         case "GETDATE": case "SYSDATETIME": case "GETUTCDATE": return SqlT.DateTime;
                         case "DATEADD": return fc.Parameters.Count > 2 && TypeOf(fc.Parameters[2], ctx) is { Kind: "date" } dt ? dt : SqlT.DateTime;
-                        case "SCOPE_IDENTITY": case "IDENT_CURRENT": case "@@IDENTITY": return SqlT.Ident;
+                        case "SCOPE_IDENTITY": case "IDENT_CURRENT": return SqlT.Ident;
                         case "NEWID": return SqlT.Of("uniqueidentifier");
                         case "ISNULL": return Arg0() ?? (fc.Parameters.Count > 1 ? TypeOf(fc.Parameters[1], ctx) : null);
                         case "SUM": { var t = Arg0(); return t?.Kind == "int" ? (t.N == "bigint" ? SqlT.BigInt : SqlT.Int) : t?.Kind == "dec" ? SqlT.Of("decimal", 0, 38, t.S) : t; }

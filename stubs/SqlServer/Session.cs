@@ -2,7 +2,6 @@
 // procedures and sp_executesql on SQLite: the procedural parts (DECLARE, SET, IF, WHILE, RETURN,
 // EXEC, TRY/CATCH, transactions) are interpreted here, each DML/DDL statement is translated.
 using System.Collections.Concurrent;
-using System.Globalization;
 using Microsoft.Data.Sqlite;
 using Microsoft.SqlServer.TransactSql.ScriptDom;
 
@@ -38,7 +37,7 @@ sealed partial class Session : IDisposable
     public void Rpc(string name, List<Arg> args)
     {
         Failed = false; var outs = new List<(int, Arg, Var)>(); int status = 0;
-        try { status = Call(name, args, outs, true); }
+        try { status = Call(name, args, outs); }
         catch (Exception e) { Fail(e); }
         Out.ReturnStatus(status);
         if (!Failed) foreach (var (i, a, v) in outs) Out.ReturnValue(i, a.Name, v.T, v.V);
@@ -48,8 +47,7 @@ sealed partial class Session : IDisposable
     {
         Failed = true;
         var (n, m) = Describe(e);
-        Out?.Error(n, m);
-        if (Out == null) throw new TsqlError(n, m);
+        Out.Error(n, m);
     }
     public static (int, string) Describe(Exception e)
     {

@@ -2,7 +2,6 @@
 // declared column types as "name_len_scale" (SQLite drops what is in parentheses) and converted
 // between SQLite storage, CLR values and TDS.
 using System.Globalization;
-using System.Numerics;
 
 namespace SqlServerStandIn;
 
@@ -37,7 +36,6 @@ sealed class SqlT
     };
     public bool IsStr => Kind == "str";
     public int IntSize => N switch { "bigint" => 8, "smallint" => 2, "tinyint" => 1, _ => 4 };
-    public bool IsTextType => IsStr || Kind == "guid";
 
     // Numeric precedence for arithmetic result types.
     public static SqlT Wider(SqlT a, SqlT b)
@@ -107,7 +105,7 @@ sealed class SqlT
 
 static class Sqlite
 {
-    public static string Date(DateTime d) => d.ToString(d.TimeOfDay == TimeSpan.Zero ? "yyyy-MM-dd 00:00:00.000" : "yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture);
+    public static string Date(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture);
     // CLR value to what SQLite stores.
     public static object Store(object v) => v switch
     {

@@ -15,7 +15,6 @@ sealed class TdsConn
     readonly NetworkStream ns; readonly Session s; int packetSize = 4096;
     readonly MemoryStream o = new(); readonly BinaryWriter w;
     static readonly byte[] Collation = { 0x09, 0x04, 0xD0, 0x00, 0x34 };
-    public bool InProc;
 
     public TdsConn(TcpClient c, Session session) { ns = c.GetStream(); s = session; s.Out = this; w = new BinaryWriter(o, Encoding.Unicode); }
 
@@ -25,7 +24,7 @@ sealed class TdsConn
         {
             var (type, msg) = Read();
             if (msg == null) return;
-            o.SetLength(0); InProc = false;
+            o.SetLength(0);
             var r = new BinaryReader(new MemoryStream(msg), Encoding.Unicode);
             switch (type)
             {
@@ -103,7 +102,7 @@ sealed class TdsConn
 
     // ---- tokens the session sends ----
     public void Done(byte token, ushort status, ushort cmd, long count) { w.Write(token); w.Write(status); w.Write(cmd); w.Write(count); }
-    public void StmtDone(ushort cmd, long count, bool withCount, bool inProc) => Done(inProc || InProc ? (byte)0xFF : (byte)0xFD, (ushort)(1 | (withCount ? 0x10 : 0)), cmd, count);
+    public void StmtDone(ushort cmd, long count, bool withCount, bool inProc) => Done(inProc ? (byte)0xFF : (byte)0xFD, (ushort)(1 | (withCount ? 0x10 : 0)), cmd, count);
     public void Error(int number, string msg, byte cls = 16) => Token(0xAA, () =>
     {
         w.Write(number); w.Write((byte)1); w.Write(cls); UsVar(msg); BVar("STANDIN"); BVar(s.CurrentProc ?? ""); w.Write(1);
@@ -205,7 +204,6 @@ sealed class TdsConn
 
     void Rpc(BinaryReader r)
     {
-        InProc = true;
         int nameLen = r.ReadUInt16(); string name;
         if (nameLen == 0xFFFF) { int id = r.ReadUInt16(); name = id == 10 ? "sp_executesql" : "#" + id; }
         else name = Encoding.Unicode.GetString(r.ReadBytes(nameLen * 2));

@@ -1,4 +1,5 @@
 using System;
+using System.Configuration;
 using System.IO;
 using System.Linq;
 using System.Net;
@@ -13,7 +14,6 @@ using Privenex.Catalogos.Net;
 using Privenex.Catalogos.Net.ReporteNCM;
 using Privenex.Tests;
 using Xunit;
-using Settings = Privenex.Catalogos.Net.Properties.Settings;
 
 public class CatalogosNetTests : IDisposable
 {
@@ -25,6 +25,10 @@ public class CatalogosNetTests : IDisposable
     }
 
     public void Dispose() => db.Dispose();
+
+    // The library's own settings (internal), as its App.config would give them.
+    private static readonly ApplicationSettingsBase Settings = (ApplicationSettingsBase)typeof(Utils).Assembly
+        .GetType("Privenex.Catalogos.Net.Properties.Settings").GetProperty("Default").GetValue(null);
 
     private void Posicion(string ncm, decimal die, decimal ganancias = 0)
     {
@@ -85,7 +89,7 @@ public class CatalogosNetTests : IDisposable
 
         using (var ws = new ServidorClasifica(datos))
         {
-            Settings.Default["UrlClasificaWebService"] = ws.Url;
+            Settings["UrlClasificaWebService"] = ws.Url;
             var delWebService = new ReporteNCMWebServiceFactory().Crear().generarReporteNcm("CAT1");
             Assert.Equal(deLaBase.Select(f => f.idArticulo), delWebService.Select(f => f.idArticulo));
             Assert.Equal(Enumerable.Range(0, 30).Select(i => (decimal)i), delWebService.Select(f => f.porcDerImpoExtrazona));
@@ -122,10 +126,10 @@ public class CatalogosNetTests : IDisposable
         const string clave = @"HKEY_LOCAL_MACHINE\SOFTWARE\Privenex 2000\Zaltano";
         Registry.SetValue(clave, "version", "7");
         bool? igual = null, menor = null, sinRegistro = null;
-        Servir("7</>", url => { Settings.Default["UrlVersionApp"] = url; igual = Utils.EstaActualizado(); });
-        Servir("8</>notas", url => { Settings.Default["UrlVersionApp"] = url; menor = Utils.EstaActualizado(); });
+        Servir("7</>", url => { Settings["UrlVersionApp"] = url; igual = Utils.EstaActualizado(); });
+        Servir("8</>notas", url => { Settings["UrlVersionApp"] = url; menor = Utils.EstaActualizado(); });
         Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\Privenex 2000\Zaltano");
-        Servir("1</>", url => { Settings.Default["UrlVersionApp"] = url; sinRegistro = Utils.EstaActualizado(); });
+        Servir("1</>", url => { Settings["UrlVersionApp"] = url; sinRegistro = Utils.EstaActualizado(); });
         Assert.Equal((true, false, false), (igual.Value, menor.Value, sinRegistro.Value));
     }
 

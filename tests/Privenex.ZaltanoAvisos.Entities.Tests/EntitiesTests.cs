@@ -62,6 +62,11 @@ public class EntitiesTests
         Assert.Empty(list);
         Assert.Equal(1, cancelled);
         Assert.Null(row.ParentCollection);
+        row = (Avisos)source.AddNew();
+        row.CancelAddNew += (s, e) => cancelled++;
+        list.CancelNew(0); // as a grid's CurrencyManager does
+        Assert.Empty(list);
+        Assert.Equal(2, cancelled);
 
         row = (Avisos)source.AddNew();
         ((IEditableObject)row).BeginEdit(); // as a grid does on editing the new row

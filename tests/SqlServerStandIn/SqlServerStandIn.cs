@@ -44,7 +44,6 @@ namespace Privenex.Tests
                 $"\"{dll}\" --port {port} --data \"{db.dataFile}\" --db \"{Path.Combine(root, "db")}\" --parent {Process.GetCurrentProcess().Id}")
             { UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true, WorkingDirectory = root };
             db.process = Process.Start(psi);
-            db.process.OutputDataReceived += (s, e) => { };
             db.process.ErrorDataReceived += (s, e) => { if (e.Data != null) Console.Error.WriteLine("[sql stand-in] " + e.Data); };
             db.process.BeginOutputReadLine(); db.process.BeginErrorReadLine();
             db.ConnectionString = $"Data Source=127.0.0.1,{port};Initial Catalog=Privenex;User ID=sa;Password=StandIn1;Pooling=false";
@@ -58,15 +57,14 @@ namespace Privenex.Tests
         }
 
         /// <summary>Writes a dataaccessconfig.ini pointing each entity at the stand-in and sets PRIVENEX_DATAACCESSCONFIG to it.</summary>
-        public string WriteDataAccessConfig(params string[] entities)
+        public void WriteDataAccessConfig(params string[] entities)
         {
             var sb = new StringBuilder();
             foreach (var e in entities) sb.Append("[").Append(e).Append("]\r\nTipo=SQLServer\r\nConnectionString=").Append(ConnectionString).Append("\r\n\r\n");
-            var path = Path.Combine(Path.GetTempPath(), "dataaccessconfig-" + Port + ".ini");
-            File.WriteAllText(path, sb.ToString());
-            Environment.SetEnvironmentVariable("PRIVENEX_DATAACCESSCONFIG", path);
-            return path;
+            File.WriteAllText(IniFile, sb.ToString());
+            Environment.SetEnvironmentVariable("PRIVENEX_DATAACCESSCONFIG", IniFile);
         }
+        string IniFile => Path.Combine(Path.GetTempPath(), "dataaccessconfig-" + Port + ".ini");
 
         /// <summary>Runs SQL (seed rows, checks) and returns the rows affected.</summary>
         public int Execute(string sql)
@@ -87,8 +85,7 @@ namespace Privenex.Tests
             try { if (process != null && !process.HasExited) { process.Kill(); process.WaitForExit(5000); } } catch (Exception) { }
             foreach (var f in new[] { dataFile, dataFile + "-wal", dataFile + "-shm" })
                 try { if (f != null && File.Exists(f)) File.Delete(f); } catch (IOException) { }
-            var ini = Path.Combine(Path.GetTempPath(), "dataaccessconfig-" + Port + ".ini");
-            if (File.Exists(ini)) File.Delete(ini);
+            if (File.Exists(IniFile)) File.Delete(IniFile);
         }
     }
 }

@@ -8,26 +8,29 @@ using TemporalesApi;
 using TemporalesWeb;
 using Xunit;
 
-public class TemporalesWebTests : IDisposable
+// Biblioteca reads DamNet's INTERNOS once a process, so the tests share one database and each starts from empty tables.
+public class BaseInternos : IDisposable
 {
-    private readonly SqlServerStandIn db = SqlServerStandIn.Start();
+    public readonly SqlServerStandIn db = SqlServerStandIn.Start();
+    public BaseInternos() { db.WriteDataAccessConfig("INTERNOS"); }
+    public void Dispose() => db.Dispose();
+}
+
+public class TemporalesWebTests : IClassFixture<BaseInternos>, IDisposable
+{
+    private readonly SqlServerStandIn db;
     private readonly ServidorTemporales api = new ServidorTemporales("datos-ejemplo.json");
 
-    public TemporalesWebTests()
+    public TemporalesWebTests(BaseInternos b)
     {
-        db.WriteDataAccessConfig("INTERNOS");
-        ConexionTemporalesWeb_SQL.ConnectionString = db.ConnectionString;
-        ConexionTemporalesUSR_SQL.ConnectionString = db.ConnectionString;
+        db = b.db;
+        db.Execute("DELETE FROM TablaSistema; DELETE FROM descargas_ws");
         Biblioteca.Properties.Settings.Default["UrlApiTemporales"] = api.Url;
         TablaSistema.ActualizarLista();
         FormConexionAPI.Cancelar = false;
     }
 
-    public void Dispose()
-    {
-        api.Dispose();
-        db.Dispose();
-    }
+    public void Dispose() => api.Dispose();
 
     private static int Main(params string[] args) =>
         (int)typeof(Program).GetMethod("Main", BindingFlags.NonPublic | BindingFlags.Static).Invoke(null, new object[] { args });

@@ -10,7 +10,7 @@ namespace Biblioteca
     public static class ConexionTemporalesUSR_SQL
     {
 
-        static string connectionString = ConexionTemporalesWeb_SQL.ConexionSQL();
+        static string connectionString = ConnectionString;
         static SqlCommand command = new SqlCommand();
         static SqlConnection connection = new SqlConnection(connectionString);
 
@@ -22,8 +22,8 @@ namespace Biblioteca
 
         public static string ConnectionString
         {
-            get { return connectionString; }
-            set { connection.ConnectionString = connectionString = value; }
+            get { return ConexionTemporalesWeb_SQL.ConexionSQL(); }
+            set { connectionString = value; }
         }
 
         public static System.Collections.Generic.Dictionary<string, string> CargarTablaSistema()

@@ -10,7 +10,7 @@ namespace Biblioteca
 {
     public static class ConexionTemporalesWeb_SQL
     {
-        static string connectionString = ConexionSQL();
+        static string connectionString = ConnectionString;
 
         static SqlCommand command = new SqlCommand();
         static SqlConnection connection = new SqlConnection(connectionString);
@@ -23,8 +23,8 @@ namespace Biblioteca
 
         public static string ConnectionString
         {
-            get { return connectionString; }
-            set { connection.ConnectionString = connectionString = value; }
+            get { return ConexionSQL(); }
+            set { connectionString = value; }
         }
 
         public static string ConexionSQL()

@@ -33,19 +33,12 @@ namespace Privenex.ZaltanoAvisos.Entities.Validation
 
 		public class MaxLengthRuleArgs : ValidationRuleArgs
 		{
-			public MaxLengthRuleArgs(string propertyName, int maxLength) : this(propertyName, propertyName, maxLength) { }
-
 			public MaxLengthRuleArgs(string propertyName, string friendlyName, int maxLength) : base(propertyName, friendlyName)
 			{
 				MaxLength = maxLength;
 			}
 
 			public int MaxLength { get; private set; }
-
-			public override string ToString()
-			{
-				return base.ToString() + "!" + MaxLength;
-			}
 		}
 	}
 }

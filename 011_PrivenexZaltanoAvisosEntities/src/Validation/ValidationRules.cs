@@ -22,11 +22,6 @@ namespace Privenex.ZaltanoAvisos.Entities.Validation
 			_rules.Add(new ValidationRuleInfo(_target, handler, args));
 		}
 
-		public void AddRule(ValidationRuleHandler handler, string propertyName)
-		{
-			_rules.Add(new ValidationRuleInfo(_target, handler, propertyName));
-		}
-
 		/// <summary>Runs the rules of one property (all when propertyName is null).</summary>
 		public bool ValidateRules(string propertyName)
 		{
@@ -39,11 +34,6 @@ namespace Privenex.ZaltanoAvisos.Entities.Validation
 					_broken.Add(rule);
 			}
 			return IsValid;
-		}
-
-		public bool ValidateRules()
-		{
-			return ValidateRules(null);
 		}
 
 		public bool IsValid

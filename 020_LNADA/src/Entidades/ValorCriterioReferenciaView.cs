@@ -4,7 +4,7 @@ namespace LNADA.Entidades
 {
     /// <summary>
     /// Criterion value with its standard, the country groups and the tariff positions it applies to
-    /// (the shape of Privenex.Clasifica's view). Both lists start empty and Norma starts null.
+    /// (Privenex.Clasifica's view, with the members LNADA reads). Both lists start empty and Norma starts null.
     /// </summary>
     public class ValorCriterioReferenciaView
     {
@@ -14,8 +14,6 @@ namespace LNADA.Entidades
         public List<GrupoView> Grupos { get; set; }
         public List<ClaveValor> Posiciones { get; set; }
         public ClaveValor Norma { get; set; }
-        public string Fecha { get; set; }
-        public string Descripcion { get; set; }
         public bool Historico { get; set; }
 
         public ValorCriterioReferenciaView()

@@ -99,6 +99,11 @@ Public Class frmNotaEntrega
         Catch ex As Exception
 
         End Try
+        ' The dialog wrote its rows into the six columns while none had focus, so they reach the
+        ' print report here.
+        For Each txt As TextBox In New TextBox() {txtMarca, txtNumero2, txtCantidad, txtEnvase, txtContenido, txtKilos}
+            ActualizarCampo(txt.Tag, txt.Text)
+        Next
         ' Moving focus off the column stops the closed dialog from handing focus back, which would
         ' raise GotFocus and open it again.
         txtPrecintos.Focus()
@@ -141,8 +146,8 @@ Public Class frmNotaEntrega
     End Sub
 
     Private Sub pictImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictImprimir.Click
-        ' Prints the hidden viewer. It holds only the values ActualizarCampo sent when a changed
-        ' field lost focus.
+        ' Prints the hidden viewer. It holds the values ActualizarCampo sent when a changed field
+        ' lost focus and the product columns once the dialog closed.
         ReportViewer1.PrintDialog()
     End Sub
 

@@ -88,6 +88,11 @@ Public Class frmAutorizacionImportacionExportacion
         Catch ex As Exception
 
         End Try
+        ' The dialog wrote its rows into the six product boxes while none had focus, so they reach
+        ' the print report here.
+        For Each Caja As TextBox In New TextBox() {txtNombre, txtCertificado, txtCantidad, txtLoteSerie, txtFechaVencimiento, txtValorFCA}
+            ActualizarCampo(Caja.Tag, Caja.Text)
+        Next
     End Sub
     Private Sub txt_LostFocusProductos(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Caja As TextBox = CType(sender, TextBox)
@@ -146,8 +151,8 @@ Public Class frmAutorizacionImportacionExportacion
     End Sub
 
     ''' <summary>
-    ''' Prints this form's hidden viewer, which holds only the values pushed when a box lost focus
-    ''' after being changed.
+    ''' Prints this form's hidden viewer, which holds the values pushed when a box lost focus after
+    ''' being changed and the product boxes once the product dialog closed.
     ''' </summary>
     Private Sub pictImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictImprimir.Click
         Me.ReportViewer1.PrintDialog()

@@ -14,7 +14,7 @@ Public Class AutorizacionImportacionExportacionTests
     End Function
 
     <Fact>
-    Public Sub LasFilasDeAgregarProductosVuelvenUnaPorLineaYLleganALaVistaPrevia()
+    Public Sub LasFilasDeAgregarProductosVuelvenUnaPorLineaYLleganAlImpresoYALaVistaPrevia()
         Dim form = Predeterminado("frmAutorizacionImportacionExportacion")
         form.Show()
         Dim mostrado As String = Nothing
@@ -52,6 +52,10 @@ Public Class AutorizacionImportacionExportacionTests
         Assert.Equal("L7" & n & "L9" & n, form.Controls("txtLoteSerie").Text)
         Assert.Equal("12/2027" & n & "01/2028" & n, form.Controls("txtFechaVencimiento").Text)
         Assert.Equal("1500" & n & "800" & n, form.Controls("txtValorFCA").Text)
+        ' What Imprimir prints: the hidden viewer.
+        Dim impreso = form.Controls.Find("ReportViewer1", True).OfType(Of ReportViewer)().Single().Text
+        Assert.Contains("Nombre: Amoxicilina" & n & "Ibuprofeno", impreso)
+        Assert.Contains("FechaVto: 12/2027" & n & "01/2028", impreso)
 
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Controls("lblVistaPrevia"), {EventArgs.Empty})
         form.Close()

@@ -14,7 +14,7 @@ Public Class NotaEntregaTests
     End Function
 
     <Fact>
-    Public Sub LasFilasDeAgregarVuelvenUnaPorLineaYLleganALaVistaPrevia()
+    Public Sub LasFilasDeAgregarVuelvenUnaPorLineaYLleganAlImpresoYALaVistaPrevia()
         Dim form = Predeterminado("frmNotaEntrega")
         form.Show()
         Dim reloj As New Timer With {.Interval = 100}
@@ -48,6 +48,10 @@ Public Class NotaEntregaTests
         Assert.Equal("Caja" & n & "Bolsa" & n, form.Controls("txtEnvase").Text)
         Assert.Equal("Tornillos" & n & "Arandelas" & n, form.Controls("txtContenido").Text)
         Assert.Equal("25" & n & "3" & n, form.Controls("txtKilos").Text)
+        ' What Imprimir prints: the hidden viewer.
+        Dim impreso = form.Controls.Find("ReportViewer1", True).OfType(Of ReportViewer)().Single().Text
+        Assert.Contains("Marca: ACME" & n & "SOL", impreso)
+        Assert.Contains("Kilos: 25" & n & "3", impreso)
 
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.Controls("lblVistaPrevia"), {EventArgs.Empty})
         Dim vista = Abierto("frmNotaEntregaVistaPrevia")

@@ -631,6 +631,12 @@ namespace Privenex.CargaMasiva.Net.BO
                 
                 if (objColumnas.CODIGOEAN > -1)
                     objArticuloCatalogo.codigoean = objArticulo.codigoean;
+
+                if (objColumnas.MARCA > -1)
+                    objArticuloCatalogo.MARCA = objArticulo.MARCA;
+
+                if (objColumnas.Modelo > -1)
+                    objArticuloCatalogo.Modelo = objArticulo.Modelo;
                   
                 objArticuloCatalogo.Existe_en_Catalogo = true;
 

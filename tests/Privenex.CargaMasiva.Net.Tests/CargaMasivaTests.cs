@@ -113,6 +113,18 @@ public class CargaMasivaTests : IDisposable
     }
 
     [Fact]
+    public void LaMarcaDeLaPlanillaEntraAlSufijoDeUnArticuloYaCatalogado()
+    {
+        db.Execute("INSERT INTO sufijos (posicion, SUFIJO, DETALLE) VALUES ('8471.30.12.100A', 'AA', 'Marca')");
+        db.Execute("INSERT INTO catarticulos (IdCatalogo, IDARTICULO, ncm) VALUES ('C1', 'A-1', '8471.30.12.100A')");
+        Abrir(new object[] { "Codigo", "Marca" }, new object[] { "A-1", "Acme" });
+        Mapear(0, "IdArticulo");
+        Mapear(1, "MARCA");
+
+        Assert.Equal("AA(Acme)-", Procesar(validarNcm: false).Single().Sufijos);
+    }
+
+    [Fact]
     public void ElCaminoPorExcelInstaladoDaLaMismaTabla()
     {
         object[][] filas = { new object[] { "Codigo", "Detalle" }, new object[] { "A-1", "Uno; con punto y coma" }, new object[] { "A-2", "Dos" } };

@@ -358,6 +358,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA {
 				}
 				sc.Parameters.AddWithValue("@ArchivoNombre", DBNull.Value);
 				sc.Parameters.AddWithValue("@Descripcion", DBNull.Value);
+				sc.Parameters.AddWithValue("@ArchivoBinario", DBNull.Value);
 				dr = sc.ExecuteReader();
 				while(dr.Read()){
 					AdjuntosCatarticulos adjuntoscatarticulos = loadAdjuntosMinimoCatarticulos(dr);
@@ -596,6 +597,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA {
 				}
 				sc.Parameters.AddWithValue("@ArchivoNombre", DBNull.Value);
 				sc.Parameters.AddWithValue("@Descripcion", DBNull.Value);
+				sc.Parameters.AddWithValue("@ArchivoBinario", DBNull.Value);
 				dr = sc.ExecuteReader();
 				while(dr.Read()){
 					AdjuntosCatarticulos adjuntoscatarticulos = loadAdjuntosMinimoCatarticulos(dr);

@@ -1069,21 +1069,21 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 				cmd = getSqlCommandSP("sp_Desripcion_AnexoLoadDynamically");
 				
 				
-				 	// All four filters are sent as given, so a null string goes out as an unset
-				 	// parameter value rather than as DBNull.
+				 	// All four filters are sent as given, except that a null string goes out as
+				 	// DBNull.
 				 	cmd.Parameters.AddWithValue("@IdDescripcion",iddescripcion);
 
 				
 
-					cmd.Parameters.AddWithValue("@IdCatalogo",idcatalogo);
+					cmd.Parameters.AddWithValue("@IdCatalogo",(object)idcatalogo ?? DBNull.Value);
 
 					
 
-					cmd.Parameters.AddWithValue("@IdArticulo",idarticulo);
+					cmd.Parameters.AddWithValue("@IdArticulo",(object)idarticulo ?? DBNull.Value);
 
 					
 
-					cmd.Parameters.AddWithValue("@Descripcion_Anexo",descripcion_anexo);
+					cmd.Parameters.AddWithValue("@Descripcion_Anexo",(object)descripcion_anexo ?? DBNull.Value);
 
 					
 
@@ -1351,8 +1351,8 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 		}
 
 		/// <summary>
-		/// Runs insert, update or delete from one method, but every outcome is recorded only in a
-		/// local DataQuery, so callers never see the error code or message set here.
+		/// Runs insert, update or delete from one method; a failure is recorded in a local
+		/// DataQuery and rethrown as a new Exception carrying the message.
 		/// </summary>
 		public void Actualizacion(Desripcion_Anexo objDescripcion_Anexos,
 								  TipoActualizacion OpcionActualizacion)
@@ -1392,12 +1392,18 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 				Objcommand.CommandType = CommandType.StoredProcedure;
 
 			
-				// Only catalogue, article and text are bound for every option, so @IdDescripcion
-				// is never passed here, neither as the output of the insert nor as the key of the
-				// update or delete.
-				Objcommand.Parameters.AddWithValue("@IdCatalogo", objDescripcion_Anexos.IdCatalogo);
-				Objcommand.Parameters.AddWithValue("@IdArticulo", objDescripcion_Anexos.IdArticulo);
-				Objcommand.Parameters.AddWithValue("@Descripcion_Anexo", objDescripcion_Anexos.Descripcion_Anexo);
+				// @IdDescripcion is bound as the key of the update or delete, but not as the
+				// output of the insert; catalogue, article and text are bound except for delete.
+				if (OpcionActualizacion != TipoActualizacion.Adicionar)
+				{
+					Objcommand.Parameters.AddWithValue("@IdDescripcion", objDescripcion_Anexos.IdDescripcion);
+				}
+				if (OpcionActualizacion != TipoActualizacion.Eliminar)
+				{
+					Objcommand.Parameters.AddWithValue("@IdCatalogo", objDescripcion_Anexos.IdCatalogo);
+					Objcommand.Parameters.AddWithValue("@IdArticulo", objDescripcion_Anexos.IdArticulo);
+					Objcommand.Parameters.AddWithValue("@Descripcion_Anexo", objDescripcion_Anexos.Descripcion_Anexo);
+				}
 				
 
 
@@ -1417,6 +1423,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 			{
 				Respuesta.CodigoError = -1;
 				Respuesta.MensajeError = ex.Message;
+				throw new Exception(ex.Message);
 			}
 		}
 
@@ -1436,11 +1443,10 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 
 				Objcommand.Parameters.AddWithValue("@idcatalogo" ,IdCatalogo);
 				Objcommand.Parameters.AddWithValue("@idarticulo" ,IdArticulo);
-				// The description text is bound to @IdDescripcion and @Descripcion_Anexo is sent
-				// as null; the lookup therefore depends on how the procedure treats those two
-				// parameters.
-				Objcommand.Parameters.AddWithValue("@IdDescripcion" ,Descripcion_Anexo);
-				Objcommand.Parameters.AddWithValue("@Descripcion_Anexo" ,DBNull.Value);
+				// The description text is bound to @Descripcion_Anexo and @IdDescripcion is sent
+				// as null.
+				Objcommand.Parameters.AddWithValue("@IdDescripcion" ,DBNull.Value);
+				Objcommand.Parameters.AddWithValue("@Descripcion_Anexo" ,Descripcion_Anexo);
 
 
 

@@ -333,11 +333,11 @@ namespace Busqueda_Avanzada
             switch (this.entidad.ToString().ToLower())
             {
                 case "catalogos":
-                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]).ToString();
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"])?.ToString();
                     break;
 
                 case "despachos":
-                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["DESPACHO"]).ToString();
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["DESPACHO"])?.ToString();
                     break;
 
                 case "despacho_liquidaciones":
@@ -345,16 +345,16 @@ namespace Busqueda_Avanzada
                     break;
 
                 case "cuentas":
-                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Clave"]).ToString();
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Clave"])?.ToString();
                     break;
 
                 case "clientes":
                 case "proveedores":
-                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Generadorid"]).ToString();
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Generadorid"])?.ToString();
                     break;
 
                 case "carpetas":
-                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Carpeta"]).ToString();
+                    sal = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["Carpeta"])?.ToString();
                     break;
 
                 default:
@@ -421,7 +421,7 @@ namespace Busqueda_Avanzada
             }
             else if (keyData == Keys.F6)
             {
-                if (this.gridView1.FocusedRowHandle != -999997 && entidad.ToLower() == "catalogos")
+                if (this.gridView1.FocusedRowHandle != -999997 && entidad.ToLower() == "catalogos" && this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]) != null)
                 {
                     string d = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]).ToString();
                     

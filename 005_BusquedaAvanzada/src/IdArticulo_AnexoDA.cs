@@ -144,6 +144,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 
                 cmd.ExecuteNonQuery();
 
+                if (Convert.ToInt32(returnValue.Value) > 0)
+                {
+                    Logger.Error("Error");
+                    return null;
+                }
+
                 IdArticulo_Anexos articulo_anexo = new IdArticulo_Anexos();
                 articulo_anexo.IdCatalogo = idcatalogo;
                 articulo_anexo.IdArticulo = idarticulo;

@@ -91,9 +91,9 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
         public PAIS create(string id,
                 string descripcion)
         {
-            // Uses the same insert procedure as insert but ignores its return code. The result is
-            // built from the arguments, not read back from the database. Null means the call
-            // threw.
+            // Uses the same insert procedure as insert. A positive return code is logged and
+            // gives null. The result is built from the arguments, not read back from the
+            // database. Null means the call threw or the procedure reported failure.
             SqlCommand cmd = null;
             try {
                 cmd = getSqlCommandSP("sp_PAISInsert");
@@ -103,6 +103,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 prm_op.Direction = ParameterDirection.ReturnValue;
 
                 cmd.ExecuteNonQuery();
+                int retorno = Convert.ToInt32(prm_op.Value);
+                if (retorno>0)
+                {
+                    Log.Logger.Error("Error");
+                    return null;
+                }
                 PAIS pais = new PAIS();
 		        pais.id              = id;
 				pais.descripcion     = descripcion;

@@ -107,8 +107,8 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
         }
 
         /// <summary>
-        /// Returns an object built from the arguments, not read back from the database; the
-        /// procedure's return code is not checked here.
+        /// Returns an object built from the arguments, not read back from the database; a
+        /// positive procedure return code yields null.
         /// </summary>
         public catalogo create(string idcatalogo, string descripcion, string sufijoaa)
         {
@@ -126,6 +126,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 
                 cmd.ExecuteNonQuery();
 
+                if (Convert.ToInt32(returnPar.Value) > 0)
+                {
+                    Logger.Error("Error");
+                    return null;
+                }
+
                 catalogo item = new catalogo();
                 item.idcatalogo = idcatalogo;
                 item.descripcion = descripcion;
@@ -135,7 +141,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
             catch (Exception e)
             {
                 setError(e, _message);
-                // Null signals that the insert threw.
+                // Null signals that the insert failed.
                 return null;
             }
             finally
@@ -240,8 +246,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
         }
 
         /// <summary>
-        /// The catalogo argument is not passed to the procedure; this behaves exactly like
-        /// deleteById.
+        /// The key of the catalogo argument is passed to the procedure.
         /// </summary>
         public int delete(catalogo catalogo)
         {
@@ -249,6 +254,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
             try
             {
                 cmd = getSqlCommandSP("sp_catalogoDelete");
+                cmd.Parameters.AddWithValue("@idcatalogo", catalogo.idcatalogo);
                 return cmd.ExecuteNonQuery();
             }
             catch (Exception e)

@@ -35,7 +35,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 oCmd.Parameters.AddWithValue("@articulo", articulo);
 
                 // The reader sits in a using block, so it is closed even when the loop throws. The
-                // command and its connection are not released in this method.
+                // command and its connection are released in the finally block.
                 using (SqlDataReader dr = oCmd.ExecuteReader())
                 {
                     List<informacionComp> lst = new List<informacionComp>();
@@ -61,6 +61,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 // and callers must check for null before looping over the result.
                 System.Windows.Forms.MessageBox.Show(exc.ToString());
                 return null;
+            }
+            finally
+            {
+                closeConnection();
+                closeCmd(oCmd);
+                checkOK();
             }
             
         }
@@ -90,6 +96,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                     // A new command is built for each item because the parameter names repeat. The
                     // insert lists no columns, so the order catalogue, article, id, descripcion,
                     // valor has to match the column order of articulo_informacion.
+                    closeCmd(oCmd);
                     oCmd = getSqlCommandText("insert into articulo_informacion values (@catalogo,@articulo,@id,@descripcion,@valor)");
                     oCmd.Parameters.AddWithValue("@catalogo", catalogo);
                     oCmd.Parameters.AddWithValue("@articulo", articulo);
@@ -106,6 +113,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 // The exception is dropped, so false is the only sign of failure. Nothing is
                 // logged, and nothing is shown to the user.
                 return false;
+            }
+            finally
+            {
+                closeConnection();
+                closeCmd(oCmd);
+                checkOK();
             }
         }
         /// <summary>

@@ -323,8 +323,9 @@ namespace Busqueda_Avanzada
                     frmInsert();
                     e.Handled = true;
                     break;
-                // Delete removes the attachment and closes without a confirmation prompt.
+                // In Delete mode, Delete removes the attachment and closes without a confirmation prompt.
                 case Keys.Delete:
+                    if (_paramMode != CRUD.Delete) break;
                     e.Handled = true;
                     frmDelete();
                     this.Close();

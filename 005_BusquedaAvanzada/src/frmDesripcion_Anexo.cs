@@ -226,9 +226,9 @@ namespace Busqueda_Avanzada
             //Cargar de datos, como solo es modificar no inserta.
             if (_paramMode != CRUD.INSERT)
             {
-                // Inside this check the cast throws when the parent's selection is not a
-                // Desripcion_Anexo.
-                _Desripcion_Anexo = (Desripcion_Anexo)_parent.getSelectedObject();
+                // Inside this check a selection that is not a Desripcion_Anexo leaves the field
+                // null.
+                _Desripcion_Anexo = _parent.getSelectedObject() as Desripcion_Anexo;
                 if (_Desripcion_Anexo != null)
                 {
                 }
@@ -333,7 +333,8 @@ namespace Busqueda_Avanzada
                     e.Handled = true;
                     break;
                 case System.Windows.Forms.Keys.Delete:
-                    // Delete removes the record in any mode, not only in delete mode.
+                    // Delete removes the record only in delete mode.
+                    if (_paramMode != CRUD.DELETE) break;
                     frmDelete();
                     this.Close();
                     e.Handled = true;

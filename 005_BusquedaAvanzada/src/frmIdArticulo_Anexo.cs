@@ -183,7 +183,7 @@ namespace Busqueda_Avanzada
             switch (e.KeyCode)
             {
                 case Keys.Insert:  frmInsert(); e.Handled = true; break;
-                case Keys.Delete:  frmDelete(); Close(); e.Handled = true; break;
+                case Keys.Delete:  if (_paramMode == CRUD.DELETE) { frmDelete(); Close(); e.Handled = true; } break;
                 case Keys.F11:     frmEnter(); e.Handled = true; break;
                 // Handled is set before closing because the form is gone once frmClose returns.
                 case Keys.Escape:  e.Handled = true; frmClose(); break;
@@ -210,13 +210,13 @@ namespace Busqueda_Avanzada
         {
             switch (_paramMode)
             {
-                // On success, frmClose runs after frmInsert has set cancel to false, so the parent
-                // is left with cancel set to true.
-                case CRUD.INSERT: if (frmInsert()>=0) { frmClose(); }  break;
-                case CRUD.UPDATE: if (frmUpdate()>=0) { frmClose(); } break;
-                // Delete ignores the outcome and always closes; because frmClose runs last, the
-                // parent ends with cancel set to true.
-                case CRUD.DELETE: frmDelete(); frmClose(); break;
+                // On success, the form closes after frmInsert has set cancel to false, so the parent
+                // is left with cancel set to false.
+                case CRUD.INSERT: if (frmInsert()>=0) { Close(); }  break;
+                case CRUD.UPDATE: if (frmUpdate()>=0) { Close(); } break;
+                // Delete ignores the outcome and always closes; frmDelete leaves the parent with
+                // cancel set to false.
+                case CRUD.DELETE: frmDelete(); Close(); break;
                 case CRUD.READ:   if (frmInsert()>=0) { Close(); _parent.cancel(false); } break;
             }
         }
@@ -237,12 +237,12 @@ namespace Busqueda_Avanzada
                     newone.IdArticulo = old.IdArticulo;
                     newone.IdArticulo_Anexo = txtIdArticulo_Anexo.Text;
 
-                    // The change is a delete of the old row followed by an insert of a new one,
-                    // since the code is replaced rather than edited in place. The old row is
-                    // removed before the new one is written, so if the insert throws, the old link
-                    // is already gone.
-                    SqlFactoryDA.getIdArticulo_AnexoDA().delete(old);
+                    // The change is an insert of a new row followed by a delete of the old one,
+                    // since the code is replaced rather than edited in place. The new row is
+                    // written before the old one is removed, so if the insert throws, the old link
+                    // is kept.
                     _IdArticulo_AnexoDA.insert(newone);
+                    SqlFactoryDA.getIdArticulo_AnexoDA().delete(old);
                 }
                 return 1;
             }
@@ -250,7 +250,7 @@ namespace Busqueda_Avanzada
             {
                 MyLog.getLog().Error("frmIdArticulo_Anexo->frmUpdate() error:" + ex.Message);
                 MessageBox.Show(ex.Message, "frmIdArticulo_Anexo->frmUpdate()");
-                return 1;
+                return -1;
             }
             finally
             {
@@ -270,12 +270,12 @@ namespace Busqueda_Avanzada
                     Icarticulos_vista_resultado obj= ((Icarticulos_vista_resultado)_parent.getSelectedObject());
                     IdArticulo_Anexos iobj =  new IdArticulo_Anexos();
 
-                    iobj.IdCatalogo = obj.IdCatalogo;
-                    iobj.IdArticulo = obj.IDARTICULO;
+                    iobj.IdCatalogo = obj != null ? obj.IdCatalogo : txtIdCatalogo.Text;
+                    iobj.IdArticulo = obj != null ? obj.IDARTICULO : txtIdArticulo.Text;
                     iobj.IdArticulo_Anexo = txtIdArticulo_Anexo.Text;
 
-                    // The new link takes catalogue and item from the parent's search row, so the
-                    // parent must still hold that row when this runs.
+                    // The new link takes catalogue and item from the parent's search row, or from
+                    // the text boxes when there is none.
                     return _IdArticulo_AnexoDA.insert(iobj);
                 }
                 else

@@ -1,6 +1,7 @@
 using System;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 using static BusquedaExtra.Tests.Programa;
@@ -155,6 +156,14 @@ namespace BusquedaExtra.Tests
                         Clic(Ctl(e, "btnAgregarCodigo"));
                     }
                     Assert.Equal(1, ((ListBox)Ctl(e, "lstCodigos")).Items.Count);
+                    // Supr while editing the code, then Esc: nothing is deleted.
+                    AlMostrarse("frmIdArticulo_Anexo", d =>
+                    {
+                        foreach (Keys tecla in new[] { Keys.Delete, Keys.Escape })
+                            typeof(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(d, new object[] { new KeyEventArgs(tecla) });
+                    });
+                    Clic(Ctl(e, "btnModificarCodigo"));
+                    Assert.Equal(1, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM IdArticulo_Anexo")));
                     AlMostrarse("frmIdArticulo_Anexo", d => Boton(d, "strBtnDelete"));
                     Clic(Ctl(e, "btnQuitarCodigo"));
                 });

@@ -126,6 +126,12 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
 
                 cmd.ExecuteNonQuery();
 
+                if (Convert.ToInt32(returnValue.Value) > 0)
+                {
+                    Logger.Error("Error");
+                    return null;
+                }
+
                 mapeo_pais mapeo_pais = new mapeo_pais();
                 mapeo_pais.idPais = idpais;
                 mapeo_pais.Pais_Externo = pais_externo;

@@ -33,7 +33,7 @@ namespace Biblioteca
                 if (!string.IsNullOrEmpty(token))
                 {
                     List<V_Subitems_transferencia_Zaltano> descargasItems = GetDataAPI(token, usuario).Result;
-                    if (descargasItems.Count > 0)
+                    if (descargasItems != null && descargasItems.Count > 0)
                     {
                         foreach (var item in descargasItems)
                         {

@@ -45,10 +45,7 @@ namespace Biblioteca
         {
             if (ImportarDATA_SQL(interno, lista).Result)
             {
-                if (AgregarDescarga(lista).Result)
-                {
-                    return Task.FromResult(true);
-                }
+                return Task.FromResult(true);
             }
             return Task.FromResult(false);
         }
@@ -62,9 +59,8 @@ namespace Biblioteca
                 command.CommandText = "SELECT *    FROM  [descargas_ws] WHERE interno = @interno";
                 command.Parameters.AddWithValue("@interno", ws.Interno);
                 connection.Open();
-                command.ExecuteNonQuery();
 
-                return Task.FromResult(true);
+                return Task.FromResult(command.ExecuteScalar() != null);
             }
 
             catch (Exception ex)

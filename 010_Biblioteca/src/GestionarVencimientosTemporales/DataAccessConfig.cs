@@ -39,6 +39,7 @@ namespace GestionarVencimientosTemporales
             }
             catch (Exception ex)
             {
+                if (ex.InnerException == null) throw;
                 throw ex.InnerException;
             }
         }

@@ -505,6 +505,10 @@ namespace Privenex.ZaltanoAvisos.Entities
 		///</summary>
 		public bool IsPropertyChanged(AvisosTextosColumn column)
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			switch(column)
 			{
 				case AvisosTextosColumn.Id:
@@ -536,6 +540,10 @@ namespace Privenex.ZaltanoAvisos.Entities
 		///<returns></returns>
 		public bool HasDataChanged()
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			bool hasChanged = false;
 			// Both fields are always checked, so every difference is counted.
 			hasChanged |= !(entityData.Id.Equals(_originalData.Id));

@@ -585,8 +585,8 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 				var textBox = e.Control as TextBox;
 				if (textBox != null)
 				{
-					// The editing TextBox is reused between cells. These settings stay on it, so a
-					// later edit in another text column can still show the last suggestion list.
+					// The editing TextBox is reused between cells. These settings stay on it, so
+					// they are switched off when another text column is edited.
 					textBox.AutoCompleteMode= AutoCompleteMode.SuggestAppend;
 					// Cells[1] is the Catalogo column because of the order given to AddRange.
 					// Reordering the columns makes the article suggestions read from a different
@@ -595,6 +595,10 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 					textBox.AutoCompleteCustomSource = AutoCompleteLoad(uxAvisosDataGridView.CurrentRow.Cells[1]);
 					textBox.AutoCompleteSource = AutoCompleteSource.CustomSource;
 				}
+			}
+			else if (e.Control is TextBox)
+			{
+				((TextBox)e.Control).AutoCompleteMode = AutoCompleteMode.None;
 			}
 		}							
 		

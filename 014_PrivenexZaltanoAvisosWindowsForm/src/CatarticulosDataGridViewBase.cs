@@ -176,7 +176,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 		/// </summary>
 		/// <value>The columns.</value>
 		[Category(".netTiers"),
-		DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)]
+		DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public DataGridViewColumnCollection Columns
 		{
 			// This is visible to designer serialization, so column edits made on a derived control

@@ -104,13 +104,13 @@ namespace Privenex.CargaMasiva.Net
                     DataTable dt = new DataTable();
 
 
-                    // The first Read loads the header row so the column names exist before any
-                    // data row is read.
-                    parser.Read();
+                    // The first Read loads the header row together with the first data row, so the
+                    // column names exist before any data is copied.
+                    bool hayFila = parser.Read();
                     for (int i = 0; i < parser.ColumnCount; i++) // GetColumnName will throw an exception if
                         dt.Columns.Add(parser.GetColumnName(i)); // FirstRowHasHeader is False.  
 
-                    while (parser.Read())
+                    while (hayFila)
                     {
                         DataRow dr = dt.NewRow();
                         // Rows with more fields than the header are cut down to the header width,
@@ -120,6 +120,7 @@ namespace Privenex.CargaMasiva.Net
                             dr[i] = parser[i];
                         }
                         dt.Rows.Add(dr);
+                        hayFila = parser.Read();
                     }
                     // The whole workbook becomes a single table, because the CSV export holds only
                     // one sheet.

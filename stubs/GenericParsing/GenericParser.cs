@@ -38,7 +38,7 @@ namespace GenericParsing
             return _header[index];
         }
 
-        /// <summary>Moves to the next data row; with FirstRowHasHeader the first row read is the header.</summary>
+        /// <summary>Moves to the next data row; with FirstRowHasHeader the first call reads the header, then the first data row.</summary>
         public bool Read()
         {
             while (true)
@@ -47,7 +47,7 @@ namespace GenericParsing
                 if (line == null) return false;
                 if (SkipEmptyRows && line.Trim() == "") continue;
                 _row = Split(line);
-                if (FirstRowHasHeader && _header == null) _header = _row;
+                if (FirstRowHasHeader && _header == null) { _header = _row; continue; }
                 return true;
             }
         }

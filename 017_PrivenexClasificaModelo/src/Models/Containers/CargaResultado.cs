@@ -237,9 +237,9 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         }
 
         /// <summary>
-        /// The loads count as overlapping when any corner of either box lies inside or on the other
-        /// box. Both directions are checked because one box can hold the other without any of its
-        /// own corners falling inside it.
+        /// The loads count as overlapping when their boxes share any point, bounds included. Both
+        /// directions of the corner checks are needed because one box can hold the other without
+        /// any of its own corners falling inside it.
         /// </summary>
         public bool SeSuperponen(CargaResultado Carga)
         {
@@ -275,6 +275,12 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
             if (Toca(this, Carga.GetAristaSuperior3()))
                 return true;
             if (Toca(this, Carga.GetAristaSuperior4()))
+                return true;
+
+            // Boxes can cross without any corner of either lying inside the other.
+            if (x <= Carga.x + Carga.CargaContainer.Ancho && Carga.x <= x + CargaContainer.Ancho
+                && y <= Carga.y + Carga.CargaContainer.Alto && Carga.y <= y + CargaContainer.Alto
+                && z <= Carga.z + Carga.CargaContainer.Largo && Carga.z <= z + CargaContainer.Largo)
                 return true;
 
             return false;

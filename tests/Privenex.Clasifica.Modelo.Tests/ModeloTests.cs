@@ -86,6 +86,13 @@ public class ModeloTests
         var r = grande.AgregarCarga(Caja(60, 100));
         Assert.True(r.SoportaPeso);
         Assert.False(r.Agregada);
+        Assert.False(grande.AgregarCarga(Caja(60, 100)).Agregada);
+
+        // Boxes of other sizes go where they cross no box already loaded.
+        var mixto = new ContainerResultado { Container = c.Container };
+        foreach (var (ancho, alto, largo) in new[] { (10, 10, 10), (50, 10, 50), (30, 30, 30), (60, 10, 10) })
+            Assert.True(mixto.AgregarCarga(new CargaContainer { ID = ancho, Ancho = ancho, Alto = alto, Largo = largo, Peso = 1 }).Agregada);
+        Assert.DoesNotContain(mixto.Cargas, a => mixto.Cargas.Any(o => o != a && a.SeSuperponen(o)));
 
         r = c.AgregarCarga(Caja(10, 900));
         Assert.False(r.SoportaPeso);

@@ -141,8 +141,8 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
                     else
                     {
                         Posible = PrimeroNivel.TieneLugarArriba();
-                        PrimeroFila = Posible;
-                        PrimeroNivel = Posible;
+                        if (Posible != null) { PrimeroNivel = Posible; }
+                        PrimeroFila = PrimeroNivel;
 
                         EsDerecha = false;
                         EsAdelante = false;
@@ -169,7 +169,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
 
 
 
-                        if (EntraCarga(NuevaCargaResultado, false))
+                        if (EntraCarga(NuevaCargaResultado, true))
                         {
                             if (TipoUbicaciones == TipoUbicacion.Derecha)
                             {
@@ -212,7 +212,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
                             else if (TipoUbicaciones == TipoUbicacion.Arriba)
                             {
                                 // If the item does not fit on top either, every item with a free
-                                // top is tried, this time with an overlap check.
+                                // top is tried, again with the overlap check.
                                 Resultado.Agregada = false;
                                 foreach (CargaResultado CarEnc in Cargas)
                                 {
@@ -222,6 +222,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
 
                                         if (EntraCarga(NuevaCargaResultado, true))
                                         {
+                                            CarEnc.CaraArriba.Add(NuevaCargaResultado);
                                             Cargas.Add(NuevaCargaResultado);
                                             Resultado.Agregada = true;
                                             return Resultado;

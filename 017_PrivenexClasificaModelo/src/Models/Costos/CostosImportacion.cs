@@ -114,7 +114,7 @@ namespace Privenex.Clasifica.Modelo.Models.Costos
         /// The ForeignKey attribute decides which column backs this navigation, so check it against
         /// DivisaIDSeguro before changing either.
         /// </summary>
-        [ForeignKey("DivisaIDFOB")]
+        [ForeignKey("DivisaIDSeguro")]
         public virtual Divisa DivisaSeguro { get; set; }
 
         public float? TipoCambioDivisaSeguro { get; set; }

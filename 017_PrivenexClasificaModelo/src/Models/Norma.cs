@@ -106,6 +106,8 @@ namespace Privenex.Clasifica.Modelo.Models
             this.Dumping = new List<DumpingNCM>();
             this.Archivos = new List<ArchivoNorma>();
             this.Paises = new List<Pais>();
+            this.ImpuestosInternos = new List<ImpuestosInternos>();
+            this.Modificaciones = new List<ModificacionNorma>();
         }
 
         // Convertir Norma a ClaveValor

@@ -20,9 +20,8 @@ namespace LNADA.DA.Access
         }
 
         /// <summary>
-        /// When the table has rows it is only dropped and not created again, so the next insert
-        /// runs against a missing table. When it is missing or empty, CREATE runs, and it fails if
-        /// an empty table already exists.
+        /// When the table has rows it is dropped and then created again. When it is missing or
+        /// empty, CREATE runs, and it fails if an empty table already exists.
         /// </summary>
         public void crearTablaExcepcionesObservacionZaltano5()
         {
@@ -41,17 +40,14 @@ namespace LNADA.DA.Access
                             cmd.ExecuteNonQuery();
                         }
                     }
-                    else
+                    using (OleDbCommand cmd = new OleDbCommand())
                     {
-                        using (OleDbCommand cmd = new OleDbCommand())
-                        {
-                            cmd.Connection = con;
-                            // ExcepcionObservacion is a memo column, so observation text is not
-                            // limited to 100 characters like the other text columns.
-                            cmd.CommandText = "CREATE TABLE ExcepcionesObservacionZaltano (NombreObservacion varchar(100), ExcepcionObservacion memo, ExcepcionID int, Posicion varchar(100))";
-                            cmd.CommandType = CommandType.Text;
-                            cmd.ExecuteNonQuery();
-                        }
+                        cmd.Connection = con;
+                        // ExcepcionObservacion is a memo column, so observation text is not
+                        // limited to 100 characters like the other text columns.
+                        cmd.CommandText = "CREATE TABLE ExcepcionesObservacionZaltano (NombreObservacion varchar(100), ExcepcionObservacion memo, ExcepcionID int, Posicion varchar(100))";
+                        cmd.CommandType = CommandType.Text;
+                        cmd.ExecuteNonQuery();
                     }
                 }
             }
@@ -62,8 +58,8 @@ namespace LNADA.DA.Access
         }
 
         /// <summary>
-        /// No connection is assigned to the command, so ExecuteReader throws, the error is logged,
-        /// and this always returns false.
+        /// Returns true when the table exists and has at least one row. If the query fails, the
+        /// error is logged and this returns false.
         /// </summary>
         private bool TABLAExcepcionesObservacionZaltano()
         {
@@ -75,6 +71,7 @@ namespace LNADA.DA.Access
                     con.Open();
                     using (OleDbCommand cmd = new OleDbCommand())
                     {
+                        cmd.Connection = con;
                         cmd.CommandText = "SELECT * FROM ExcepcionesObservacionZaltano";
                         cmd.CommandType = CommandType.Text;
                         dataReader = cmd.ExecuteReader();

@@ -146,7 +146,7 @@ namespace LNADA.DA.Access
                         using (OleDbCommand cmd = new OleDbCommand())
                         {
                             cmd.Connection = con;
-                            cmd.CommandText = "ALTER TABLE dbo.LNAPIFECHADEDATOS ADD fechaCatalogos datetime NULL";
+                            cmd.CommandText = "ALTER TABLE LNAPIFECHADEDATOS ADD fechaCatalogos datetime NULL";
                             cmd.CommandType = CommandType.Text;
                             cmd.ExecuteNonQuery();
                         }

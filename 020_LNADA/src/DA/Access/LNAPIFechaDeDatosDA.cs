@@ -171,11 +171,9 @@ namespace LNADA.DA.Access
                     }
                     using (OleDbCommand cmd = new OleDbCommand())
                     {
-                        // The explicit Date type makes a null fecha go out as a typed parameter.
-                        // If it was set on a column that does not allow nulls, the insert would
-                        // fail after the delete has already removed the old row.
+                        // A null fecha goes out as DBNull, so the new row is written with no date.
                         OleDbParameter xParam = new OleDbParameter("@fecha", OleDbType.Date);
-                        xParam.Value = fecha;
+                        xParam.Value = (object)fecha ?? DBNull.Value;
                         cmd.Connection = DBConexion;
                         cmd.CommandText = "insert into LNAPIFechaDeDatos (fecha) VALUES (@fecha)";
                         cmd.Parameters.Add(xParam);

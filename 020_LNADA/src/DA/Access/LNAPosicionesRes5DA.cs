@@ -140,7 +140,7 @@ namespace LNADA.DA.Access
                     cmd.CommandText = ("Insert Into LNAPosicionesRes5 (Posicion, anexo,comodin) Values (@Posicion, @anexo,0)");
 
                     // The try wraps the whole loop, so the first failed insert stops loading
-                    // silently, and the label shows how many rows got in.
+                    // and the error reaches the caller; the label shows how many rows got in.
                     try
                     {
                         foreach (LNAPosicionesRes5 pos in Posiciones)
@@ -157,7 +157,8 @@ namespace LNADA.DA.Access
                     }
                     catch (Exception ex)
                     {
-
+                        Utils.setError(ex, "Insert Into LNAPosicionesRes5");
+                        throw;
                     }
                 }
             }

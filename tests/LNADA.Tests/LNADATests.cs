@@ -71,5 +71,8 @@ public class LNADATests : IDisposable
         Assert.Equal("0||A", Fila("SELECT tieneLNA, anexoLNA, anexoLNAanterior FROM catarticulos WHERE IDARTICULO = 'A1'"));
         Assert.Equal("1|C|", Fila("SELECT tieneLNA, anexoLNA, anexoLNAanterior FROM catarticulos WHERE IDARTICULO = 'A2'"));
         Assert.Equal(new DateTime(2026, 12, 15), new LNADA.DA.SQlServer.LNAPIFechaDeDatos().getFechaLNA());
+        // A data date saved on its own keeps the catalogue date.
+        new LNADA.DA.SQlServer.LNAPIFechaDeDatos().retornarFechaLNA_BD(new DateTime(2026, 12, 16));
+        Assert.Equal("1", Fila("SELECT COUNT(fechaCatalogos) FROM LNAPIFechaDeDatos"));
     }
 }

@@ -126,11 +126,14 @@ namespace LNADA.DA.SQlServer
                 using (SqlConnection conn = new SqlConnection(_connection))
                 {
                     conn.Open();
+                    object fechaCatalogos = null;
 
                     using (SqlCommand comm = new SqlCommand())// borrar la fecha para volves a crear 
                     {
                         comm.Connection = conn;
                         comm.CommandType = CommandType.Text; 
+                        comm.CommandText = "select top 1 fechaCatalogos from LNAPIFechaDeDatos";
+                        fechaCatalogos = comm.ExecuteScalar();
                         comm.CommandText = "delete from LNAPIFechaDeDatos";
                         comm.ExecuteNonQuery();
                     }
@@ -141,8 +144,11 @@ namespace LNADA.DA.SQlServer
                         // Value is set to null, not DBNull.Value, when fecha has no value, so the
                         // insert fails after the delete and the table is left empty.
                         parm.Value = fecha;
-                        comm.CommandText = "insert into LNAPIFechaDeDatos (fecha) VALUES (@fecha)";
+                        comm.CommandText = "insert into LNAPIFechaDeDatos (fecha, fechaCatalogos) VALUES (@fecha, @fechaCatalogos)";
                         comm.Parameters.Add(parm);
+                        SqlParameter parmCatalogos = new SqlParameter("@fechaCatalogos", SqlDbType.DateTime);
+                        parmCatalogos.Value = fechaCatalogos ?? DBNull.Value;
+                        comm.Parameters.Add(parmCatalogos);
                         comm.ExecuteNonQuery();
                     }
 

@@ -160,7 +160,7 @@ namespace LNADA.DA.SQLServer
                             // Rounded to 5 decimals before storage, for example 1.234567 becomes
                             // 1.23457.
                             command.Parameters.AddWithValue("@Valor", Math.Round(row.Valor, 5));
-                            command.Parameters.AddWithValue("@unidad", row.Unidad);
+                            command.Parameters.AddWithValue("@unidad", (object)row.Unidad ?? DBNull.Value);
                             command.Parameters.AddWithValue("@IDNormas", row.Norma.ID);
 
                             // Historico is stored as the single character "1" or "0" to fit the

@@ -716,8 +716,8 @@ namespace LNA
         }
 
         /// <summary>
-        /// Each call adds a new row and does not replace the old one. getFechaLNA reads only the
-        /// first row returned, so later dates may not be the ones it shows.
+        /// Each call adds a new row and does not replace the old one. getFechaLNA reads the
+        /// latest fecha stored.
         /// </summary>
         public static void retornarFechaLNA_BD(DateTime fecha)
         {
@@ -738,7 +738,7 @@ namespace LNA
         }
 
         /// <summary>
-        /// Returns null when the table has no rows or the first fecha is null. Otherwise the text
+        /// Returns null when the table has no rows or no fecha is set. Otherwise the text
         /// uses DateTime.ToString under the current culture, so its format varies between machines.
         /// </summary>
         public static string getFechaLNA()
@@ -752,7 +752,7 @@ namespace LNA
                     conn.Open();
                     comando.Connection = conn;
                     comando.CommandType = CommandType.Text;
-                    comando.CommandText = "select fecha from LNAPIFECHADEDATOS";
+                    comando.CommandText = "select top 1 fecha from LNAPIFECHADEDATOS order by fecha desc";
                     comando.CommandTimeout = 90;
                     dr = comando.ExecuteReader();
                     if (dr.Read())

@@ -556,9 +556,10 @@ namespace LNA
         /// <remarks>Esta tabla contiene la fecha de actualizacion de datos desde el servidor, dependiendo si esta fecha varia, es que se accedera a los servidores nuevamente</remarks>
         public static void retornarFechaLNA_BD(DateTime fecha)
         {
-            // Each call inserts a new row, leaving fechaCatalogos NULL, instead of overwriting the
-            // existing date.
-            string sql = "insert into LNAPIFechaDeDatos (fecha) VALUES (@fecha)";
+            // Overwrites the date in the existing rows; a row is inserted, leaving fechaCatalogos
+            // NULL, only when the table is empty.
+            string sql = "if exists (select * from LNAPIFechaDeDatos) update LNAPIFechaDeDatos set fecha=@fecha "
+                       + "else insert into LNAPIFechaDeDatos (fecha) VALUES (@fecha)";
             using (SqlConnection conection = new SqlConnection(connectionString))
             {
                 using (SqlCommand command = new SqlCommand(sql, conection))

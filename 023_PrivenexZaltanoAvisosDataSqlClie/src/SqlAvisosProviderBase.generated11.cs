@@ -618,7 +618,14 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			} 
 			
 			// write the DataTable rows to the destination table
-			bulkCopy.WriteToServer(dt);		
+			try
+			{
+				bulkCopy.WriteToServer(dt);
+			}
+			finally
+			{
+				bulkCopy.Close();
+			}
 			
 			// accept the changes of the inserted entities
 			foreach (Avisos entity in entities)

@@ -1035,7 +1035,14 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			
 			// With an empty list or no Added entities, an empty table is written and nothing
 			// reaches the server.
-			sqlbc.WriteToServer(dt);
+			try
+			{
+				sqlbc.WriteToServer(dt);
+			}
+			finally
+			{
+				sqlbc.Close();
+			}
 			
 			// Entities are marked unchanged only after WriteToServer returns. If the copy throws,
 			// they all stay Added and can be retried.

@@ -119,8 +119,10 @@ namespace Privenex.Catalogos.Net
             // On an empty grid this returns null. Update, delete and select then do nothing.
             if (dgv.RowCount > 0)
             {
-                // The row comes from CurrentCell, not SelectedRows, so the keyboard focus row
-                // decides the target.
+                // A selected row, such as one chosen by right-click, decides the target; otherwise
+                // the row of CurrentCell does.
+                if (dgv.SelectedRows.Count > 0)
+                    return (AdjuntosCatarticulos)dgv.SelectedRows[0].Tag;
                 DataGridViewCell cellSelectedValue = dgv.CurrentCell;
                 return (AdjuntosCatarticulos)dgv.Rows[cellSelectedValue.RowIndex].Tag;
             }

@@ -80,7 +80,7 @@ namespace Privenex.Catalogos.Net
 			this.txtBuscar.Focus();
 			// Runs after the prefill because setting Text already filters once. This call covers
 			// an empty starting code.
-			Filtrar(this._Posicion);
+			Filtrar(this.txtBuscar.Text);
 		}
 
 		#endregion

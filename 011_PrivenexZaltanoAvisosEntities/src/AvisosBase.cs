@@ -760,11 +760,13 @@ namespace Privenex.ZaltanoAvisos.Entities
 		
 		public bool IsPropertyChanged( AvisosColumn column )
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
            switch (column) 
 		   {
 				case AvisosColumn.Id:
-					// Call only after AcceptChanges has set _originalData, because these
-					// comparisons read it directly.
 					return (entityData.Id != _originalData.Id);
 				case AvisosColumn.Catalogo:
 					return (entityData.Catalogo != _originalData.Catalogo);
@@ -793,9 +795,12 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// </summary>
 		public bool HasDataChanged()
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			bool propertiesHaveChanged = false;
 					
-			// The same precondition applies here: AcceptChanges must have run first.
 			propertiesHaveChanged = propertiesHaveChanged || (this.entityData.Id != _originalData.Id);
 			propertiesHaveChanged = propertiesHaveChanged || (this.entityData.Catalogo != _originalData.Catalogo);
 			propertiesHaveChanged = propertiesHaveChanged || (this.entityData.Articulo != _originalData.Articulo);

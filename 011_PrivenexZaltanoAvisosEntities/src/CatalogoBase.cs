@@ -526,10 +526,13 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// <returns>true if the property has been changed; otherwise false.</returns>
 		public bool IsPropertyChanged(CatalogoColumn column)
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			switch(column)
 			{
 				case CatalogoColumn.Idcatalogo:
-					// Throws if AcceptChanges has never run, because _originalData is still null.
 					return this.entityData.Idcatalogo != this._originalData.Idcatalogo;
 				case CatalogoColumn.Descripcion:
 					return this.entityData.Descripcion != this._originalData.Descripcion;
@@ -557,8 +560,11 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// <returns><c>true</c> if this instance is dirty; otherwise, <c>false</c>.</returns>
 		public bool HasDataChanged()
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			bool result = false;
-			 // Needs the snapshot from AcceptChanges, just as IsPropertyChanged does.
 			 result = result || this.entityData.Idcatalogo != this._originalData.Idcatalogo;
 			 result = result || this.entityData.Descripcion != this._originalData.Descripcion;
 			 result = result || this.entityData.SufijoAa != this._originalData.SufijoAa;

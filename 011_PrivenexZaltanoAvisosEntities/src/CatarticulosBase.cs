@@ -2113,13 +2113,16 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// <returns>Returns true it the specified column is dirty, false if not.</returns>		
 		public bool IsPropertyChanged(CatarticulosColumn column)
 		{
+			if (_originalData == null)
+			{
+				return true;
+			}
 			// Unknown or unlisted columns fall through to default and report unchanged (false).
 			switch(column)
 			{
 				case CatarticulosColumn.IdCatalogo:
 					// Each case compares the current value with the snapshot from the last
-					// AcceptChanges. _originalData is null until AcceptChanges has run at least
-					// once, so this method needs that call first or the member access fails.
+					// AcceptChanges; before the first one every column counts as changed.
 					return entityData.IdCatalogo != _originalData.IdCatalogo;
 				case CatarticulosColumn.Idarticulo:
 					return entityData.Idarticulo != _originalData.Idarticulo;
@@ -2234,8 +2237,11 @@ namespace Privenex.ZaltanoAvisos.Entities
 		/// <returns>Returns true if the instance is dirty, false if not.</returns>
 		public bool HasDataChanged()
 		{
-			// The || short-circuits, so once one column differs, the rest are not compared. Like
-			// IsPropertyChanged, this needs _originalData set by a prior AcceptChanges.
+			// The || short-circuits, so once one column differs, the rest are not compared.
+			if (_originalData == null)
+			{
+				return true;
+			}
 			bool isEntityChanged = false;
 			
 			isEntityChanged = isEntityChanged || entityData.IdCatalogo != _originalData.IdCatalogo;

@@ -382,7 +382,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 		/// </summary>
 		/// <value>The columns.</value>
 		[CategoryAttribute(@".netTiers")]
-		[DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public DataGridViewColumnCollection Columns
 		{
 			get { return uxAvisosDataGridView.Columns; }

@@ -151,7 +151,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 		///<summary>
 		/// Gets the DataGridView columns.
 		///</summary>
-		[Category(".netTiers"), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)]
+		[Category(".netTiers"), DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public DataGridViewColumnCollection Columns
 		{
 			get { return this.uxAvisosTextosDataGridView.Columns; }

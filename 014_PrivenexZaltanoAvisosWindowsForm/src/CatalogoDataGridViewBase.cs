@@ -173,7 +173,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 		///  Gets the columns of the DataGridView control.
 		/// </summary>
 		[System.ComponentModel.Category(".netTiers")]
-		[DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Content)]
 		public DataGridViewColumnCollection Columns
 		{
 			get { return uxCatalogoDataGridView.Columns;  }

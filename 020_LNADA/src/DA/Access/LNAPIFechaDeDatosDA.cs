@@ -140,7 +140,7 @@ namespace LNADA.DA.Access
                         cmd.Connection = DBConexion;
                         cmd.CommandText = "update LNAPIFechaDeDatos set fechaCatalogos=@fecha";
                         cmd.CommandType = CommandType.Text;
-                        cmd.Parameters.AddWithValue("@fecha", fecha);
+                        cmd.Parameters.AddWithValue("@fecha", (object)fecha ?? DBNull.Value);
                         cmd.ExecuteNonQuery();
                     }
                 }
@@ -152,8 +152,8 @@ namespace LNADA.DA.Access
         }
 
         /// <summary>
-        /// Deleting first keeps exactly one row in the table. The inserted row leaves
-        /// fechaCatalogos empty, so the catalogue date has to be written again after this.
+        /// Deleting first keeps exactly one row in the table. The catalogue date is read first
+        /// and written back into the new row.
         /// </summary>
         public void retornarFechaLNA_BD(DateTime? fecha)
         {
@@ -162,10 +162,13 @@ namespace LNADA.DA.Access
                 using (OleDbConnection DBConexion = new OleDbConnection(_connection))
                 {
                     DBConexion.Open();
+                    object fechaCatalogos = null;
                     using (OleDbCommand cmd = new OleDbCommand())
                     {
                         cmd.Connection = DBConexion;
                         cmd.CommandType = CommandType.Text;
+                        cmd.CommandText = "select top 1 fechaCatalogos from LNAPIFechaDeDatos";
+                        fechaCatalogos = cmd.ExecuteScalar();
                         cmd.CommandText = "delete from LNAPIFechaDeDatos";
                         cmd.ExecuteNonQuery();
                     }
@@ -175,8 +178,11 @@ namespace LNADA.DA.Access
                         OleDbParameter xParam = new OleDbParameter("@fecha", OleDbType.Date);
                         xParam.Value = (object)fecha ?? DBNull.Value;
                         cmd.Connection = DBConexion;
-                        cmd.CommandText = "insert into LNAPIFechaDeDatos (fecha) VALUES (@fecha)";
+                        cmd.CommandText = "insert into LNAPIFechaDeDatos (fecha, fechaCatalogos) VALUES (@fecha, @fechaCatalogos)";
                         cmd.Parameters.Add(xParam);
+                        OleDbParameter xCatalogos = new OleDbParameter("@fechaCatalogos", OleDbType.Date);
+                        xCatalogos.Value = fechaCatalogos ?? DBNull.Value;
+                        cmd.Parameters.Add(xCatalogos);
                         cmd.ExecuteNonQuery();
                     }
                 }

@@ -101,9 +101,7 @@ namespace LNADA.DA.SQlServer
                         comm.Connection = conn;
                         comm.CommandText = "update LNAPIFechaDeDatos set fechaCatalogos=@fecha";
                         comm.CommandType = CommandType.Text;
-                        // A null fecha passed to AddWithValue is not sent as DBNull, so the
-                        // command fails and the error is logged.
-                        comm.Parameters.AddWithValue("@fecha", fecha);
+                        comm.Parameters.AddWithValue("@fecha", (object)fecha ?? DBNull.Value);
                         comm.ExecuteNonQuery();
                     }
 
@@ -141,9 +139,7 @@ namespace LNADA.DA.SQlServer
                     {
                         comm.Connection = conn;
                         SqlParameter parm = new SqlParameter("@fecha", SqlDbType.DateTime);
-                        // Value is set to null, not DBNull.Value, when fecha has no value, so the
-                        // insert fails after the delete and the table is left empty.
-                        parm.Value = fecha;
+                        parm.Value = (object)fecha ?? DBNull.Value;
                         comm.CommandText = "insert into LNAPIFechaDeDatos (fecha, fechaCatalogos) VALUES (@fecha, @fechaCatalogos)";
                         comm.Parameters.Add(parm);
                         SqlParameter parmCatalogos = new SqlParameter("@fechaCatalogos", SqlDbType.DateTime);

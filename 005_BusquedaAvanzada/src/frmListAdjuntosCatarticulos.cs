@@ -114,6 +114,10 @@ namespace Busqueda_Avanzada
         {
             if (dgv.RowCount > 0)
             {
+                // A selected row, such as one chosen by right-click, decides the target; otherwise
+                // the row of CurrentCell does.
+                if (dgv.SelectedRows.Count > 0)
+                    return (AdjuntosCatarticulos)dgv.SelectedRows[0].Tag;
                 AdjuntosCatarticulos el;
                 DataGridViewCell dgvc = dgv.CurrentCell;
                 el = (AdjuntosCatarticulos)dgv.Rows[dgvc.RowIndex].Tag;
@@ -256,8 +260,8 @@ namespace Busqueda_Avanzada
 
         public int frmUpdate()
         {
-            // The row under CurrentCell is used, not SelectedRows. The result is null when the
-            // grid is empty, and then no dialog opens.
+            // The selected row is used, or else the row under CurrentCell. The result is null
+            // when the grid is empty, and then no dialog opens.
             _selectedObject = getTagFromSelectedRow();
             if (_selectedObject != null)
             {
@@ -491,6 +495,7 @@ namespace Busqueda_Avanzada
             this.dgv.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect;
             this.dgv.Size = new System.Drawing.Size(757, 322);
             this.dgv.TabIndex = 110;
+            this.dgv.CellMouseClick += new System.Windows.Forms.DataGridViewCellMouseEventHandler(this.dgv_CellMouseClick);
             this.dgv.CellMouseDoubleClick += new System.Windows.Forms.DataGridViewCellMouseEventHandler(this.dgv_CellMouseDoubleClick);
             // 
             // label25

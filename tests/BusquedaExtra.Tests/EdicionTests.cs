@@ -119,6 +119,32 @@ namespace BusquedaExtra.Tests
             }
         }
 
+        [Fact]
+        public void ElAdjuntoElegidoConClicDerechoEsElQueSeBorra()
+        {
+            using (var db = ConArticulo())
+            {
+                foreach (string nombre in new[] { "uno.pdf", "dos.pdf" })
+                    db.Execute("INSERT INTO AdjuntosCatarticulos (IdCatalogo, IDARTICULO, ArchivoNombre) VALUES ('C1', 'A-100', '" + nombre + "')");
+                Editar(e =>
+                {
+                    AlMostrarse("frmListAdjuntosCatarticulos", l =>
+                    {
+                        var grilla = (DataGridView)Ctl(l, "dgv");
+                        grilla.CurrentCell = grilla.Rows[0].Cells[0];
+                        typeof(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(grilla,
+                            new object[] { new DataGridViewCellMouseEventArgs(0, 1, 0, 0, new MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)) });
+                        AlMostrarse("frmAdjuntosCatarticulos", a => Boton(a, "strBtnDelete"));
+                        Boton(l, "strBtnDelete");
+                        l.Close();
+                    });
+                    Clic(Ctl(e, "btnAdjuntos"));
+                });
+
+                Assert.Equal("uno.pdf", db.Scalar("SELECT ArchivoNombre FROM AdjuntosCatarticulos"));
+            }
+        }
+
         /// <summary>Answers the next save dialog with the path.</summary>
         private static void GuardarComo(string ruta)
         {

@@ -384,11 +384,16 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 oCmd.Parameters.AddWithValue("@observacion7", observacion7);
                 oCmd.Parameters.AddWithValue("@observacion8", observacion8);
                 oCmd.Parameters.AddWithValue("@observacion9", observacion9);
-                // This ReturnValue parameter is filled in after execution, but nothing in this
-                // method reads it.
+                // A positive return value from the procedure means the insert failed; it is
+                // logged and null is returned, as in insert.
                 SqlParameter returnValue = oCmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
                 returnValue.Direction = System.Data.ParameterDirection.ReturnValue;
                 oCmd.ExecuteNonQuery();
+                if (Convert.ToInt32(returnValue.Value) > 0)
+                {
+                    Privenex.Util.Log.Logger.Error("Error");
+                    return null;
+                }
                 // The object is built from the input arguments, not read back from the database,
                 // so any defaults or changes the procedure applies are not reflected in it. LNA,
                 // EstadoMercaderia and the anexo fields are not set here.

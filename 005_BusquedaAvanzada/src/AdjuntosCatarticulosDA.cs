@@ -665,11 +665,11 @@ namespace Privenex.CargaMasiva.Net.DAL.DA {
 			try {
 				sc = base.getSqlCommandSP("sp_AdjuntosCatarticulosLoadDynamically");
 				sc.Parameters.AddWithValue("@ID", id);
-				sc.Parameters.AddWithValue("@IdCatalogo", idcatalogo);
-				sc.Parameters.AddWithValue("@IDARTICULO", idarticulo);
-				sc.Parameters.AddWithValue("@ArchivoNombre", archivonombre);
-				sc.Parameters.AddWithValue("@Descripcion", descripcion);
-				sc.Parameters.AddWithValue("@ArchivoBinario", archivobinario);
+				sc.Parameters.AddWithValue("@IdCatalogo", (object)idcatalogo ?? DBNull.Value);
+				sc.Parameters.AddWithValue("@IDARTICULO", (object)idarticulo ?? DBNull.Value);
+				sc.Parameters.AddWithValue("@ArchivoNombre", (object)archivonombre ?? DBNull.Value);
+				sc.Parameters.AddWithValue("@Descripcion", (object)descripcion ?? DBNull.Value);
+				sc.Parameters.AddWithValue("@ArchivoBinario", (object)archivobinario ?? DBNull.Value);
 				dr = sc.ExecuteReader();
 				while(dr.Read()){
 					AdjuntosCatarticulos adjuntoscatarticulos = loadAdjuntosMinimoCatarticulos(dr);

@@ -582,7 +582,14 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 			
 			// The whole table is sent in one call; if it throws, no entity below has its changes
 			// accepted.
-			bulkCopy.WriteToServer(table);
+			try
+			{
+				bulkCopy.WriteToServer(table);
+			}
+			finally
+			{
+				bulkCopy.Close();
+			}
 			
 			
 			// States are marked accepted only after the copy succeeds, so entities stay Added when

@@ -328,7 +328,7 @@ namespace Busqueda_Avanzada
 
         private void Seleccionar()
         {
-            if (this.gridView1.FocusedRowHandle == -999997) return; //Esta variable corresponde al autofilter.
+            if (this.gridView1.FocusedRowHandle == GridControl.AutoFilterRowHandle) return; //Esta variable corresponde al autofilter.
             string sal;
             switch (this.entidad.ToString().ToLower())
             {
@@ -421,7 +421,7 @@ namespace Busqueda_Avanzada
             }
             else if (keyData == Keys.F6)
             {
-                if (this.gridView1.FocusedRowHandle != -999997 && entidad.ToLower() == "catalogos" && this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]) != null)
+                if (this.gridView1.FocusedRowHandle != GridControl.AutoFilterRowHandle && entidad.ToLower() == "catalogos" && this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]) != null)
                 {
                     string d = this.gridView1.GetRowCellValue(this.gridView1.FocusedRowHandle, this.gridView1.Columns["IDARTICULO"]).ToString();
                     

@@ -59,16 +59,16 @@ Public Class frmNotaEntrega
     End Sub
 
     Private Sub txt_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        ' Enter (13) moves to the next field, and from txtDNI wraps back to txtNumero. Escape (27)
+        ' Enter moves to the next field, and from txtDNI wraps back to txtNumero. Escape
         ' ends the whole application.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If CType(sender, TextBox).Name = "txtDNI" Then
                 txtNumero.Focus()
             Else
                 Windows.Forms.SendKeys.Send(vbTab)
             End If
 
-        ElseIf e.KeyCode = 27 Then
+        ElseIf e.KeyCode = Keys.Escape Then
             End
         End If
 

@@ -18,8 +18,8 @@ Module Main
             Dim DatosConexionNet As Privenex.DamNet.DatosConexionNet = dam.getDatosConexion("INTERNOS")
 
 
-            ' Only a connection of type 2 is accepted; otherwise the tool stops with exit code 0.
-            If Not DatosConexionNet Is Nothing AndAlso DatosConexionNet.Tipo = 2 Then cs = DatosConexionNet.ConnectionStringNet Else MsgBox("No se encontro INTERNOS, o el tipo no es SQL") : Return 0
+            ' Only a SqlServer connection is accepted; otherwise the tool stops with exit code 0.
+            If Not DatosConexionNet Is Nothing AndAlso DatosConexionNet.Tipo = Privenex.DamNet.Tipos.SqlServer Then cs = DatosConexionNet.ConnectionStringNet Else MsgBox("No se encontro INTERNOS, o el tipo no es SQL") : Return 0
 
 
             GeneracionReportesFenrinex.Sistema.getInstancia.ConnectionString = cs

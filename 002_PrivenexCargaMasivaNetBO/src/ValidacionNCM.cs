@@ -15,19 +15,19 @@ namespace Privenex.CargaMasiva.Net.BO
         public static bool  Validar(string ncm,ref string ncmCompleto)
         {
             PosicionArancelariaDA posicionArancelariaDA = SqlFactoryDA.getPosicionDA();
-            int posicionDestino = ncm.Length;
-            string anterior;
+            int largoNcm = ncm.Length;
+            string posicion;
             string letra;
-            switch (posicionDestino) { 
+            switch (largoNcm) { 
                 // 11 digits: an 8-digit position plus a 3-character suffix looked up against the
                 // 8-digit position. Example: 84713012ABC becomes "8471.30.12" and "ABC".
                 case 11:
                     if (ncm.Any(c => !char.IsDigit(c)))
                         return false;
 
-                    anterior = ncm.Substring(0, 4) + "." + ncm.Substring(4, 2) + "." + ncm.Substring(6, 2);
+                    posicion = ncm.Substring(0, 4) + "." + ncm.Substring(4, 2) + "." + ncm.Substring(6, 2);
                     letra = ncm.Substring(8, 3);
-                   return posicionArancelariaDA.ValidarNcmYBuscarLetra(anterior, letra, ref ncmCompleto);
+                   return posicionArancelariaDA.ValidarNcmYBuscarLetra(posicion, letra, ref ncmCompleto);
 
                 case 12:
                     string anexoNCM = ncm.Substring(0, 10);
@@ -46,9 +46,9 @@ namespace Privenex.CargaMasiva.Net.BO
                     if (ncmSinPuntos.Any(c => !char.IsDigit(c)))
                         return false;
 
-                    anterior = ncm.Substring(0, 10);
+                    posicion = ncm.Substring(0, 10);
                     letra = ncm.Substring(11, 3);
-                    return posicionArancelariaDA.ValidarNcmYBuscarLetra(anterior, letra, ref ncmCompleto);
+                    return posicionArancelariaDA.ValidarNcmYBuscarLetra(posicion, letra, ref ncmCompleto);
                 case 15:
                     // 15 characters: the first 14 must follow the dotted pattern. The last
                     // character is not checked before the existence lookup.

@@ -19,7 +19,7 @@ namespace Busqueda_Avanzada
             return null;
         }
 
-        public static List<AgentesBusqueda> selectAll(int idCatalogo)
+        public static List<AgentesBusqueda> selectAll(int tipoAgente)
         {
             // Declared outside the using blocks so the finally can close the reader on every path,
             // including after an exception.
@@ -41,7 +41,7 @@ namespace Busqueda_Avanzada
                         // turns into a message box and a null result.
                         cmd.CommandTimeout = 20;//Tiempo maximo de espera para retornar la consulta
 
-                        cmd.Parameters.AddWithValue("@TipoAgente", idCatalogo);
+                        cmd.Parameters.AddWithValue("@TipoAgente", tipoAgente);
 
                         dr = cmd.ExecuteReader();
                         while (dr.Read())

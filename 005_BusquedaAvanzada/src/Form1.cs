@@ -29,7 +29,7 @@ namespace Busqueda_Avanzada
 	{
 		private string entidad;
         private string pIdCatalogo ;
-        private int aaa;
+        private int teclaPulsada;
         private DevExpress.XtraGrid.GridControl gridControl1;
         private DevExpress.XtraGrid.Views.Grid.GridView gridView1;
         private DevExpress.XtraEditors.SimpleButton cmdAceptar;
@@ -478,9 +478,9 @@ namespace Busqueda_Avanzada
                 this.Close();
             }
          
-            if (this.aaa == 0)
+            if (this.teclaPulsada == 0)
             {
-                this.aaa = 1;
+                this.teclaPulsada = 1;
             }
         }
 

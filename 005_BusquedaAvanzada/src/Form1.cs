@@ -430,7 +430,7 @@ namespace Busqueda_Avanzada
                 
                     if (dat != null)
                     {
-                        FrmEdicion ft = new FrmEdicion((Icarticulos_vista_resultado)dat);
+                        FrmEdicion ft = new FrmEdicion(dat);
                         ft.ShowDialog();
 
                         cargarcatArticulos(BusquedaExtra.Argumentos.IdCatalogo);

@@ -182,17 +182,17 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 // ReturnValue parameters when execution completes.
                 SqlParameter returnValue = oCmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
                 returnValue.Direction = System.Data.ParameterDirection.ReturnValue;
-                oCmd.ExecuteNonQuery(); int id = Convert.ToInt32(returnValue.Value);
+                oCmd.ExecuteNonQuery(); int retorno = Convert.ToInt32(returnValue.Value);
 
                 // A positive return value from the procedure is taken here as a failure. It is
                 // logged, and -1 is returned instead.
-                if (id > 0)
+                if (retorno > 0)
                 {
                     Privenex.Util.Log.Logger.Error("Error");
                     return -1;
                 }
                 else
-                    return Convert.ToInt32(returnValue.Value);
+                    return retorno;
             }
             catch (System.Exception exc)
             {
@@ -1182,8 +1182,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                                 // box.
                                 using (System.IO.StreamReader sr = new System.IO.StreamReader(System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "QueryAccess\\catarticulosLoadByIdCatalogoParaExcel.txt")))
                                 {
-                                    var query = sr.ReadToEnd();
-                                    oCommand.CommandText = query;
+                                    oCommand.CommandText = sr.ReadToEnd();
                                 }
                             }
                             catch (Exception exc)
@@ -1264,10 +1263,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                         setError(exc, _message);
                         return null;
                     }
-                    // This cast needs catarticulos to implement Icarticulos_vista_resultado.
-                    // Otherwise it throws InvalidCastException, which the outer catch turns into a
-                    // null return.
-                    lstVO.Add((Icarticulos_vista_resultado)vo);
+                    lstVO.Add(vo);
                 }
                 return lstVO;
             }

@@ -106,7 +106,7 @@ Public Class frmGalnonia
     Private Sub txt_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             ' Tab moves focus to the next field, which fires txt_LostFocus and applies the edit.
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
         End If
 
         ' Keeps the enlarged panel copy in sync while typing.

@@ -11,8 +11,7 @@ namespace Privenex.Fenrador.Desktop
         {
             CreateDirectory();
             string sNameFile= GetNameFile();
-            string sReturn = "";
-            sReturn = sReturn + DateTime.Now.ToString() + " - " + sLog + Environment.NewLine;
+            string sReturn = DateTime.Now.ToString() + " - " + sLog + Environment.NewLine;
             var sw = new System.IO.StreamWriter(Path+"/"+sNameFile,true);
             sw.Write(sReturn);
             sw.Close();
@@ -20,8 +19,7 @@ namespace Privenex.Fenrador.Desktop
 
         private static string GetNameFile()
         {
-            string sReturn= "Log_Vendor.TemporalesWeb._"+DateTime.Now.Year.ToString()+"_"+ DateTime.Now.Month.ToString()+"_"+ DateTime.Now.Day.ToString()+".txt";
-            return sReturn;
+            return "Log_Vendor.TemporalesWeb._"+DateTime.Now.Year.ToString()+"_"+ DateTime.Now.Month.ToString()+"_"+ DateTime.Now.Day.ToString()+".txt";
         }
 
         private static void CreateDirectory()

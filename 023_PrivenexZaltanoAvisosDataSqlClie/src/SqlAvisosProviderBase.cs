@@ -129,7 +129,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Gets a row from the Avisos object by its primary keys if it exists.
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> instance.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> instance.</param>
 		/// <param name="whereClause">A SQL formatted WHERE Clause. Example: "AddressID=@AddressID". You can omit the 'WHERE' keyword.</param>
 		/// <param name="start">The row at which to start reading.</param>
 		/// <param name="pageLength">Number of rows to return.</param>
@@ -310,7 +310,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Gets a TList&lt;Avisos&gt; object using supplied transaction if any
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="start">The row at which to start reading.</param>
 		/// <param name="pageLength">Number of rows to return.</param>
 		/// <param name="count">The total number of records.</param>
@@ -361,7 +361,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Gets a page of <see cref="Privenex.ZaltanoAvisos.Entities.Avisos"/> objects the current page in the collection resulting from the supplied filter.
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/>.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/>.</param>
 		/// <param name="whereClause">A <see cref="System.String"/> instance that contains the WHERE clause for the paged collection.</param>
 		/// <param name="orderBy">A <see cref="System.String"/> instance that contains the ORDER BY clause for the paged collection.</param>
 		/// <param name="start">An <see cref="System.Int32"/> value that contains the first record to retrieve for the paged collection.</param>
@@ -428,7 +428,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Gets rows from the datasource based on the IX_AvisosIdAvisosTextos index.
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="_idAvisosTextos"></param>
 		/// <param name="start">The row at which to start reading.</param>
 		/// <param name="pageLength">Number of rows to return.</param>
@@ -481,7 +481,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// 	<para>[no operatings have been defined]</para>
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="_id"></param>
 		/// <param name="start">The row at which to start reading.</param>
 		/// <param name="pageLength">Number of rows to return.</param>
@@ -545,7 +545,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Bulk inserts a TList&lt;Avisos&gt; object using the SqlBulkCopy object.
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="entities">A <see cref="Privenex.ZaltanoAvisos.Entities.TList"/> object.</param>
 		public override void BulkInsert(TransactionManager transactionManager, TList<Avisos> entities)
 		{		
@@ -648,7 +648,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// 	<para>SELECT , UPDATE , INSERT and DELETE are defined for table dbo.Avisos.</para>				
 		/// </remarks>
 		/// <exception cref="System.ArgumentNullException">entity is null.</exception>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="entity">A <see cref="Privenex.ZaltanoAvisos.Entities.Avisos"/> object.</param>
 		public override bool Insert(TransactionManager transactionManager, Avisos entity)
 		{
@@ -685,7 +685,7 @@ namespace Privenex.ZaltanoAvisos.Data.SqlClient
 		/// <summary>
 		/// Updates an existing Avisos object.
 		/// </summary>
-		/// <param name="transactionManager">A <see cref="Privenex.ZaltanoAvisos.Data.Transaction.TransactionManager"/> object.</param>
+		/// <param name="transactionManager">A <see cref="TransactionManager"/> object.</param>
 		/// <param name="entity">A <see cref="Privenex.ZaltanoAvisos.Entities.Avisos"/> object.</param>
 		/// <returns>Returns a flag indicating success.</returns>
 		/// <exception cref="System.ArgumentNullException">entity is null</exception>

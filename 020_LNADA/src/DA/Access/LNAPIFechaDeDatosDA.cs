@@ -119,8 +119,7 @@ namespace LNADA.DA.Access
             catch (Exception ex)
             {
                 Utils.setError(ex, "Error al consultar la fecha de lnapifechadedatos");
-                DateTime? DateFecha2 = null;
-                return DateFecha2;
+                return null;
             }
         }
 

@@ -267,7 +267,7 @@ namespace LNADA.DA.SQLServer
                         command.Connection = objConn;
                         command.CommandType = CommandType.Text;
 
-                        var queryPaises = new List<ClaveValor>();
+                        var posicionesUnicas = new List<ClaveValor>();
 
                         foreach (var row in ValoresCriterio)
                         {
@@ -277,22 +277,22 @@ namespace LNADA.DA.SQLServer
                                 // position objects, so the input list is changed by this call.
                                 pos.IDValorCriterio = row.ID;
 
-                                queryPaises.Add(pos);
+                                posicionesUnicas.Add(pos);
                             }
                         }
 
                         // Positions are deduplicated by ID alone, so a position shared by two
                         // criteria is linked only to the first criterion found.
-                        queryPaises = queryPaises.GroupBy(x => new { x.ID }).Select(y => y.First()).ToList();
+                        posicionesUnicas = posicionesUnicas.GroupBy(x => new { x.ID }).Select(y => y.First()).ToList();
 
-                        foreach (var pais in queryPaises)
+                        foreach (var posicion in posicionesUnicas)
                         {
                             command.Parameters.Clear();
                             command.CommandText = "Insert Into [dbo].[Valores_Criterio_Posiciones] (ID, Valor, IDValorCriterio) " +
                                                                 "VALUES (@ID, @Valor, @IDValorCriterio)";
-                            command.Parameters.AddWithValue("@ID", pais.ID);
-                            command.Parameters.AddWithValue("@Valor", pais.Valor);
-                            command.Parameters.AddWithValue("@IDValorCriterio", pais.IDValorCriterio);
+                            command.Parameters.AddWithValue("@ID", posicion.ID);
+                            command.Parameters.AddWithValue("@Valor", posicion.Valor);
+                            command.Parameters.AddWithValue("@IDValorCriterio", posicion.IDValorCriterio);
                             cantNcm = cantNcm + 1;
                             lbl_Ncm.Text = cantNcm.ToString() + " Relaciones de NCM cargadas";
                             command.ExecuteNonQuery();

@@ -748,12 +748,10 @@ namespace Privenex.ZaltanoAvisos.Entities
 					{
 						// Built once and cached, for example "Catalogo|A1"; later id changes do
 						// not update it, and a null id throws here.
-						string pkString = new StringBuilder()
+						this.entityTrackingKey = new StringBuilder()
 							   .Append("Catalogo")
 							   .Append("|").Append(this.Idcatalogo.ToString())
 							   .ToString();
-
-					this.entityTrackingKey = pkString;
 				}
 
 				return this.entityTrackingKey;

@@ -1807,10 +1807,8 @@ namespace Privenex.ZaltanoAvisos.Entities
 			// With events suppressed, CancelAddNew handlers are not called at all.
 			if (!SuppressEntityEvents)
 			{
-				Catarticulos entity = this as Catarticulos;
-
 				if (onCancelAddNew != null)
-					onCancelAddNew(entity, System.EventArgs.Empty);
+					onCancelAddNew(this, System.EventArgs.Empty);
 			}
 		}	
 		#endregion // CancelAddNew

@@ -26,7 +26,7 @@ Public Class frmExportacion
     End Sub
 
 
-    Private Sub frmImportacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmExportacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Only direct children of the form are walked. txtCampoSeleccionado sits inside
         ' panelCampoSeleccionado, so it gets no handlers and is never sent to the report.
@@ -42,7 +42,7 @@ Public Class frmExportacion
                 'si es enter mande un tab obligatorio
                 AddHandler ctrl.KeyUp, AddressOf txt_KeyUp
             Else
-                AddHandler CType(ctrl, control).KeyUp, AddressOf control_KeyUp
+                AddHandler ctrl.KeyUp, AddressOf control_KeyUp
             End If
         Next
 

@@ -150,7 +150,7 @@ Public Class frmImportacion
         If e.KeyCode = Keys.Enter Then
             ' Tab moves focus to the next box by TabIndex, which fires LostFocus and pushes this
             ' box's value.
-            SendKeys.Send(Chr(9))
+            SendKeys.Send(vbTab)
         ElseIf e.KeyCode = Keys.Escape Then
             End
         End If

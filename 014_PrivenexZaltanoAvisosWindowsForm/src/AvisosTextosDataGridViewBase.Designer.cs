@@ -52,7 +52,7 @@ namespace Privenex.ZaltanoAvisos.Windows.Forms
 		private Privenex.ZaltanoAvisos.Entities.TList<Privenex.ZaltanoAvisos.Entities.AvisosTextos> _AvisosTextosList;
 		
 		
-		#region バ
+		#region Dispose
 		// Required designer variable.  
 		private System.ComponentModel.IContainer components = null;
 

@@ -96,7 +96,7 @@ namespace Privenex.CargaMasiva.Net
             int i = lstCampos.FindString(txtBuscarCampo.Text);
 
             // When nothing matches, the previous selection is kept.
-            if (i != -1)
+            if (i != ListBox.NoMatches)
                 lstCampos.SetSelected(i, true);
         }
 

@@ -237,9 +237,9 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         }
 
         /// <summary>
-        /// The loads count as overlapping when their boxes share any point, bounds included. Both
-        /// directions of the corner checks are needed because one box can hold the other without
-        /// any of its own corners falling inside it.
+        /// The loads count as overlapping when their boxes share any point, bounds included. The
+        /// corner checks, in both directions, find a box inside or over a corner of the other; the
+        /// last check finds the boxes that cross, and alone would give the same answer.
         /// </summary>
         public bool SeSuperponen(CargaResultado Carga)
         {

@@ -152,7 +152,8 @@ Public Class frmImportacion
             ' box's value.
             SendKeys.Send(vbTab)
         ElseIf e.KeyCode = Keys.Escape Then
-            End
+            Application.Exit()
+            Return
         End If
         ' Keeps the panel copy in step while typing.
         txtCampoSeleccionado.Text = sender.text
@@ -160,7 +161,7 @@ Public Class frmImportacion
 
     Private Sub control_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Escape Then
-            End
+            Application.Exit()
         End If
     End Sub
 
@@ -181,11 +182,8 @@ Public Class frmImportacion
         Dim c As Control
         For Each c In Me.Controls
             If TypeOf c Is TextBox Then
-                ' Blank boxes are not sent, so those parameters keep whatever value the preview
-                ' report already holds.
-                If Not Trim(c.Text) = "" Then
-                    ActualizarCampoVistaPrevia(c.Tag, c.Text)
-                End If
+                ' Blank boxes are sent too, so the preview matches the screen.
+                ActualizarCampoVistaPrevia(c.Tag, c.Text)
             End If
         Next c
         frmVistaPreviaImportacion.ShowDialog()

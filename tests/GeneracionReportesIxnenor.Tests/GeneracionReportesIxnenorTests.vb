@@ -39,7 +39,7 @@ Public Class GeneracionReportesIxnenorTests
     Public Sub ImportacionAbrePrellenadaMuestraLaVistaPreviaYAlCerrarGuardaLaMercaderia()
         Using db = Sembrar("IC04")
             Dim campos As New Dictionary(Of String, String)
-            Dim vista As String = Nothing
+            Dim vista As String = Nothing, vistaSinCliente As String = Nothing
             AlMostrarse("frmImportacion",
                 Sub(f)
                     For Each nombre In {"txtCarpeta", "txtCliente", "txtRefCliente", "txtValor", "txtProveedor", "txtMercaderia", "txtFactura1"}
@@ -52,7 +52,15 @@ Public Class GeneracionReportesIxnenorTests
                             v.Close()
                         End Sub)
                     Clic(f.Controls("lblVistaPrevia"))
-                    f.Close()
+                    f.Controls("txtCliente").Text = ""
+                    AlMostrarse("frmVistaPreviaImportacion",
+                        Sub(v)
+                            vistaSinCliente = v.Controls.OfType(Of ReportViewer)().Single().Text
+                            v.Close()
+                        End Sub)
+                    Clic(f.Controls("lblVistaPrevia"))
+                    ' Escape ends the program from any box, and the merchandise is still saved.
+                    GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls("txtFactura1"), {New KeyEventArgs(Keys.Escape)})
                 End Sub)
 
             Assert.Equal(0, CorrerMain("24001", "IC04"))
@@ -67,6 +75,7 @@ Public Class GeneracionReportesIxnenorTests
             Assert.Contains("Cliente: Acme SA", vista)
             Assert.Contains("Factura2: F1,F2", vista)
             Assert.Contains("Mercaderia: Tornillos M6", vista)
+            Assert.DoesNotContain("Acme SA", vistaSinCliente)
             Assert.Equal("Tornillos M6", db.Scalar("select MercaderiaImpresionCaratula from caratula where interno = '24001'"))
         End Using
     End Sub

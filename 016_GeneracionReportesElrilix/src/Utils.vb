@@ -88,7 +88,7 @@ Public Class Sistema
                 Dim sql As New BaseDatos.clsSQL(ConnectionString)
                 sql.EjecutarQuery("select CSTAIMPEXP from sta where id = '" & Replace(Subregimen, "'", "''") & "'")
                 ' With no matching row, Rows(0) throws, so the message box appears and
-                ' EsImportacion keeps its old value. Only a trimmed "I" counts as import;
+                ' EsImportacion is set to False. Only a trimmed "I" counts as import;
                 ' anything else sets False.
                 If Trim(CStr(sql.DataSet.Tables(0).Rows(0)(0))) = "I" Then
                     EsImportacion = True
@@ -98,6 +98,7 @@ Public Class Sistema
             End If
         Catch ex As Exception
             MsgBox("Funcion: ChequearSubRegimen() - " & ex.Message)
+            EsImportacion = False
         End Try
     End Sub
 End Class

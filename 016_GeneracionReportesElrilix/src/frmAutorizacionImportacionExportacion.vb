@@ -83,16 +83,19 @@ Public Class frmAutorizacionImportacionExportacion
     Private Sub AgregarProductos()
         Try
             ' The dialog opens each time a product box gains focus, and any exception it throws is
-            ' discarded.
+            ' shown to the user.
             frmAgregarProductos.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' The dialog wrote its rows into the six product boxes while none had focus, so they reach
         ' the print report here.
         For Each Caja As TextBox In New TextBox() {txtNombre, txtCertificado, txtCantidad, txtLoteSerie, txtFechaVencimiento, txtValorFCA}
             ActualizarCampo(Caja.Tag, Caja.Text)
         Next
+        ' Moving focus off the product boxes stops the closed dialog from handing focus back, which
+        ' would raise GotFocus and open it again.
+        txtPesoNetoKg.Focus()
     End Sub
     Private Sub txt_LostFocusProductos(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Caja As TextBox = CType(sender, TextBox)
@@ -128,14 +131,16 @@ Public Class frmAutorizacionImportacionExportacion
         frmVistaPreviaAutorizacionImportacionExportacion.ReportViewer1.RefreshReport()
     End Sub
     ''' <summary>
-    ''' Blank or whitespace-only boxes are skipped, so their parameters on the preview report keep
-    ''' any value set earlier.
+    ''' Blank or whitespace-only boxes are sent as empty values, so their parameters on the preview
+    ''' report do not keep any value set earlier.
     ''' </summary>
     Private Sub VistaPrevia()
         For Each cont As Control In Me.Controls
             If TypeOf (cont) Is System.Windows.Forms.TextBox Then
                 If Trim(cont.Text) <> "" Then
                     ActualizarCampoVistaPrevia(cont.Tag, cont.Text)
+                Else
+                    ActualizarCampoVistaPrevia(cont.Tag, "")
                 End If
             End If
         Next

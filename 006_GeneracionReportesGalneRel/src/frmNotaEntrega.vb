@@ -94,10 +94,10 @@ Public Class frmNotaEntrega
 
     Private Sub AgregarProductos()
         Try
-            ' Any exception from the dialog is discarded, so focus still moves on.
+            ' Any exception from the dialog is shown to the user, and focus still moves on.
             frmAgregar.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         ' The dialog wrote its rows into the six columns while none had focus, so they reach the
         ' print report here.

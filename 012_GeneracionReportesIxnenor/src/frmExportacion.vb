@@ -182,12 +182,13 @@ Public Class frmExportacion
 
     Private Sub txt_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
 
-        ' Enter moves to the next field in TabIndex order. Escape runs End, which ends the process
-        ' at once; FormClosing does not run, so the goods description is not written back.
+        ' Enter moves to the next field in TabIndex order. Escape ends the application once
+        ' FormClosing has written the goods description back.
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send(vbTab)
         ElseIf e.KeyCode = Keys.Escape Then
-            End
+            Application.Exit()
+            Return
         End If
 
         ' Keeps the enlarged view in step with typing.
@@ -197,9 +198,9 @@ Public Class frmExportacion
 
     Private Sub control_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
 
-        ' Escape on any other top-level control also ends the process without FormClosing.
+        ' Escape on any other top-level control also ends the application through FormClosing.
         If e.KeyCode = Keys.Escape Then
-            End
+            Application.Exit()
         End If
 
     End Sub
@@ -232,11 +233,8 @@ Public Class frmExportacion
 
         For Each ctrl As Control In Me.Controls
             If TypeOf ctrl Is TextBox Then
-                ' Blank or whitespace-only fields are not sent, so the preview keeps whatever that
-                ' parameter already held.
-                If Trim(ctrl.Text) <> "" Then
-                    ActualizarCampoVistaPrevia(ctrl.Tag, ctrl.Text)
-                End If
+                ' Blank fields are sent too, so the preview matches the screen.
+                ActualizarCampoVistaPrevia(ctrl.Tag, ctrl.Text)
             End If
         Next
 

@@ -134,9 +134,8 @@ Public Class frmNotaEntrega
     Private Sub VistaPrevia()
         For Each c As Control In Me.Controls
             If TypeOf c Is TextBox Then
-                ' Blank boxes are skipped, so the preview keeps whatever value it last received
-                ' for those parameters.
-                If Trim(c.Text) <> "" Then : ActualizarCampoVistaPrevia(CType(c, TextBox).Tag, c.Text) : End If
+                ' Blank boxes are sent too, so the preview matches the screen.
+                ActualizarCampoVistaPrevia(CType(c, TextBox).Tag, c.Text)
             End If
         Next
 

@@ -129,11 +129,8 @@ Public Class frmGalnonia
     Private Sub VistaPrevia()
         For Each ctrl As Control In Me.Controls
             If TypeOf (ctrl) Is TextBox Then
-                ' Blank fields are skipped, so any value already set on the preview for them is
-                ' kept.
-                If Not Trim(ctrl.Text) = "" Then
-                    ActualizarCampoVistaPrevia(ctrl.Tag, ctrl.Text)
-                End If
+                ' Blank fields are sent too, so the preview matches the screen.
+                ActualizarCampoVistaPrevia(ctrl.Tag, ctrl.Text)
             End If
         Next
         frmVistaPrevia.Show()

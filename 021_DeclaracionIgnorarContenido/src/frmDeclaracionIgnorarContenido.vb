@@ -53,7 +53,7 @@ Public Class frmDeclaracionIgnorarContenido
         ' This works on the default instance of the preview form, so values persist between
         ' openings of the dialog.
         frmVistaPreviaDeclaracionIgnorarContenido.ReportViewer1.LocalReport.SetParameters(ReportParameters)
-        ' The report refreshes once per parameter, so a preview with N filled fields renders N
+        ' The report refreshes once per parameter, so a preview with N fields renders N
         ' times.
         frmVistaPreviaDeclaracionIgnorarContenido.ReportViewer1.RefreshReport()
     End Sub
@@ -193,8 +193,8 @@ Public Class frmDeclaracionIgnorarContenido
         Dim c As Control
         'cargo los valores para mostrar en el informe de vista previa
         For Each c In Me.Controls
-            ' Boxes holding only spaces are skipped, the same as empty ones.
-            If TypeOf c Is TextBox AndAlso Trim(c.Text) <> "" Then
+            ' Blank boxes are sent too, so the preview matches the screen.
+            If TypeOf c Is TextBox Then
                 If c.Name = "txtCodigo1" Then
                     If c.Text.Length > 0 Then
                         ActualizarCampoVistaPrevia("Codigo1_1", c.Text.Substring(0, 1))

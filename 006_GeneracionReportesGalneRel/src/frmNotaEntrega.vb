@@ -50,7 +50,7 @@ Public Class frmNotaEntrega
         txt.BackColor = Color.White
 
         If ValorAnterior <> txt.Text Then
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(txt.Tag, txt.Text)
         End If
 
         panelCampoSeleccionado.Visible = False
@@ -115,7 +115,7 @@ Public Class frmNotaEntrega
         txt.BackColor = Color.White
 
         If ValorAnterior <> txt.Text Then
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(txt.Tag, txt.Text)
         End If
 
         panelCampoSeleccionado.Visible = False
@@ -135,7 +135,7 @@ Public Class frmNotaEntrega
         For Each c As Control In Me.Controls
             If TypeOf c Is TextBox Then
                 ' Blank boxes are sent too, so the preview matches the screen.
-                ActualizarCampoVistaPrevia(CType(c, TextBox).Tag, c.Text)
+                ActualizarCampoVistaPrevia(c.Tag, c.Text)
             End If
         Next
 

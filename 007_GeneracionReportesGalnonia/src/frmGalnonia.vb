@@ -96,7 +96,7 @@ Public Class frmGalnonia
 
             ' The Tag is passed as the parameter name. Clearing a field sends an empty string
             ' rather than skipping it.
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(texto.Tag, texto.Text)
         End If
         panelCampoSeleccionado.Visible = False
         txtCampoSeleccionado.Text = ""

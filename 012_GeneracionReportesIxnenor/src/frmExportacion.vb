@@ -173,7 +173,7 @@ Public Class frmExportacion
         t.BackColor = Color.White
         ' The report parameter is set only when the text changed while the box had focus.
         If Me.ValorAnterior <> t.Text Then
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(t.Tag, t.Text)
         End If
         panelCampoSeleccionado.Visible = False
         txtCampoSeleccionado.Text = ""

@@ -114,7 +114,7 @@ Public Class frmImportacion
         txt.BackColor = Color.White
 
         If Me.ValorAnterior <> txt.Text Then    'Solo hace la actualizacion del campo si hubo cambios
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(txt.Tag, txt.Text)
         End If
 
 

@@ -46,7 +46,7 @@ Public Class frmAutorizacionImportacionExportacion
         Dim Caja As TextBox = CType(sender, TextBox)
         Caja.BackColor = Color.White
         If Me.ValorAnterior <> Caja.Text Then
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(Caja.Tag, Caja.Text)
         End If
         Me.panelCampoSeleccionado.Visible = False
         Me.txtCampoSeleccionado.Text = ""
@@ -101,7 +101,7 @@ Public Class frmAutorizacionImportacionExportacion
         Dim Caja As TextBox = CType(sender, TextBox)
         Caja.BackColor = Color.White
         If Me.ValorAnterior <> Caja.Text Then
-            ActualizarCampo(CType(sender, TextBox).Tag, CType(sender, TextBox).Text)
+            ActualizarCampo(Caja.Tag, Caja.Text)
         End If
         Me.panelCampoSeleccionado.Visible = False
         Me.txtCampoSeleccionado.Text = ""

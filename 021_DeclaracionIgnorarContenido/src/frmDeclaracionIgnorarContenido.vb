@@ -75,7 +75,7 @@ Public Class frmDeclaracionIgnorarContenido
         ' The report parameter is updated only when the text changed while the box had focus.
         ' Tabbing through a box without editing sends nothing.
         If ValorAnterior <> txt.Text Then
-            Dim campo As String = CType(sender, TextBox).Text
+            Dim campo As String = txt.Text
             ' The branch goes by Name, not Tag, because txtCodigo2 carries the Tag "Codigo1". Each
             ' of the five code characters goes to its own report parameter: "AB12C" sets
             ' Codigo1_1="A" through Codigo1_5="C". MaxLength 5 on both code boxes keeps the index
@@ -115,7 +115,7 @@ Public Class frmDeclaracionIgnorarContenido
             Else
                 ' For every other box the Tag is used as the parameter name, so it must match a
                 ' parameter in the front report.
-                ActualizarCampo(CType(sender, TextBox).Tag, campo)
+                ActualizarCampo(txt.Tag, campo)
             End If
         End If
         ' The floating copy is shown only while a box has focus.

@@ -26,6 +26,18 @@ Public Class GeneracionReportesIxnenorTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ' Opens the preview from f and returns what it shows; it is modal, so it is read and closed once shown.
+    Private Shared Function VistaPrevia(ByVal f As Form) As String
+        Dim texto As String = Nothing
+        AlMostrarse("frmVistaPreviaImportacion",
+            Sub(v)
+                texto = v.Controls.OfType(Of ReportViewer)().Single().Text
+                v.Close()
+            End Sub)
+        Clic(f.Controls("lblVistaPrevia"))
+        Return texto
+    End Function
+
     Private Shared Function Sembrar(ByVal subregimen As String) As SqlServerStandIn
         Dim db = SqlServerStandIn.Start()
         db.WriteDataAccessConfig("INTERNOS")
@@ -46,19 +58,9 @@ Public Class GeneracionReportesIxnenorTests
                         campos(nombre) = f.Controls(nombre).Text
                     Next
                     f.Controls("txtMercaderia").Text = "Tornillos M6"
-                    AlMostrarse("frmVistaPreviaImportacion",
-                        Sub(v)
-                            vista = v.Controls.OfType(Of ReportViewer)().Single().Text
-                            v.Close()
-                        End Sub)
-                    Clic(f.Controls("lblVistaPrevia"))
+                    vista = VistaPrevia(f)
                     f.Controls("txtCliente").Text = ""
-                    AlMostrarse("frmVistaPreviaImportacion",
-                        Sub(v)
-                            vistaSinCliente = v.Controls.OfType(Of ReportViewer)().Single().Text
-                            v.Close()
-                        End Sub)
-                    Clic(f.Controls("lblVistaPrevia"))
+                    vistaSinCliente = VistaPrevia(f)
                     ' Escape ends the program from any box, and the merchandise is still saved.
                     GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls("txtFactura1"), {New KeyEventArgs(Keys.Escape)})
                 End Sub)

@@ -41,6 +41,7 @@ public class ModeloTests
         Assert.Equal("*   *  12    1         " + new string(' ', 18) + "IA   " + new string(' ', 13), l.Substring(2066));
         Assert.Equal("3", new PosicionNCM { IVA = { new IVA { Valor = 10.5f }, new IVA { Valor = 21 } } }.getValorIVA());
         Assert.Equal("1", new PosicionNCM { IVA = { new IVA { Valor = 10.5f } } }.getValorIVA());
+        Assert.Equal(2125, new PosicionNCM { Posicion = "0101.21.00.900W", Texto = "Caballos", Unidad = new UnidadMedida { Codigo = "01" } }.getLineaArchivoTransferencia(false, "Caballos", "01").Length);
         Assert.Equal("8471.  .  .   12345            Texto", new SufijoNCM { Posicion = "8471", Sufijo = "12345", Texto = "Texto" }.GetLineaArchivoTransferencia());
     }
 
@@ -93,6 +94,10 @@ public class ModeloTests
         foreach (var (ancho, alto, largo) in new[] { (10, 10, 10), (50, 10, 50), (30, 30, 30), (60, 10, 10) })
             Assert.True(mixto.AgregarCarga(new CargaContainer { ID = ancho, Ancho = ancho, Alto = alto, Largo = largo, Peso = 1 }).Agregada);
         Assert.DoesNotContain(mixto.Cargas, a => mixto.Cargas.Any(o => o != a && a.SeSuperponen(o)));
+        var fraccion = new ContainerResultado { Container = c.Container };
+        Assert.True(fraccion.AgregarCarga(new CargaContainer { ID = 1, Ancho = 2.5f, Alto = 2.5f, Largo = 2.5f, Peso = 1 }).Agregada);
+        Assert.True(fraccion.AgregarCarga(new CargaContainer { ID = 2, Ancho = 2.5f, Alto = 2.5f, Largo = 2.5f, Peso = 1 }).Agregada);
+        Assert.Equal(4, fraccion.Cargas.Last().x);
 
         r = c.AgregarCarga(Caja(10, 900));
         Assert.False(r.SoportaPeso);

@@ -36,7 +36,6 @@ namespace Privenex.Clasifica.Modelo.Models
 
         /// <summary>
         /// Collections start empty so the counts and queries below work on a new instance.
-        /// Aranceles is not set here, so it stays null until assigned.
         /// </summary>
         public PosicionNCM()
         {
@@ -52,6 +51,7 @@ namespace Privenex.Clasifica.Modelo.Models
             AntecedentesValorReferencia = new List<AntecedenteValorReferencia>();
             Dumping = new List<DumpingNCM>();
             ArancelesAplicados = new List<ArancelAplicado>();
+            Aranceles = new List<Arancel>();
         }
 
         /// <summary>
@@ -435,7 +435,7 @@ namespace Privenex.Clasifica.Modelo.Models
 
         /// <summary>
         /// Copies each duty into the view slot chosen by TipoID. Unknown TipoIDs are ignored, and
-        /// if a type appears twice the last one wins. A null Aranceles throws.
+        /// if a type appears twice the last one wins.
         /// </summary>
         public PosicionNCMCostosView ToPosicionCostosView()
         {

@@ -117,9 +117,8 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         public CargaResultado GetUbicacionDerecha(CargaResultado CargaResultado)
         {
             CargaResultado.y = y;
-            // int.Parse of the float's ToString needs a whole-number dimension; a value like 2.5
-            // makes the text non-integer and the parse throws.
-            CargaResultado.x = x + int.Parse(CargaContainer.Ancho.ToString()) + 1;
+            // A fractional dimension is rounded up, so 2.5 takes 3 units.
+            CargaResultado.x = x + (int)System.Math.Ceiling(CargaContainer.Ancho) + 1;
             CargaResultado.z = z;
             return CargaResultado;
         }
@@ -129,14 +128,14 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
             CargaResultado.y = y;
             CargaResultado.x = x;
             // Same spacing along the length. For example, z=4 and Largo=6 give z=11.
-            CargaResultado.z = z + int.Parse(CargaContainer.Largo.ToString()) + 1;
+            CargaResultado.z = z + (int)System.Math.Ceiling(CargaContainer.Largo) + 1;
             return CargaResultado;
         }
 
         public CargaResultado GetUbicacionArriba(CargaResultado CargaResultado)
         {
             // Same spacing upward. For example, y=0 and Alto=3 give y=4.
-            CargaResultado.y = y + int.Parse(CargaContainer.Alto.ToString()) + 1;
+            CargaResultado.y = y + (int)System.Math.Ceiling(CargaContainer.Alto) + 1;
             CargaResultado.x = x;
             CargaResultado.z = z;
             return CargaResultado;
@@ -170,7 +169,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         {
             return new AristaCarga()
             {
-                x = x + int.Parse(CargaContainer.Ancho.ToString()),
+                x = x + (int)System.Math.Ceiling(CargaContainer.Ancho),
                 y = y,
                 z = z
             };
@@ -182,7 +181,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
             {
                 x = x,
                 y = y,
-                z = z + int.Parse(CargaContainer.Largo.ToString())
+                z = z + (int)System.Math.Ceiling(CargaContainer.Largo)
             };
         }
 
@@ -190,9 +189,9 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         {
             return new AristaCarga()
             {
-                x = x + int.Parse(CargaContainer.Ancho.ToString()),
+                x = x + (int)System.Math.Ceiling(CargaContainer.Ancho),
                 y = y,
-                z = z + int.Parse(CargaContainer.Largo.ToString())
+                z = z + (int)System.Math.Ceiling(CargaContainer.Largo)
             };
         }
 
@@ -201,7 +200,7 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
             return new AristaCarga()
             {
                 x = x,
-                y = y + int.Parse(CargaContainer.Alto.ToString()),
+                y = y + (int)System.Math.Ceiling(CargaContainer.Alto),
                 z = z
             };
         }
@@ -210,8 +209,8 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         {
             return new AristaCarga()
             {
-                x = x + int.Parse(CargaContainer.Ancho.ToString()),
-                y = y + int.Parse(CargaContainer.Alto.ToString()),
+                x = x + (int)System.Math.Ceiling(CargaContainer.Ancho),
+                y = y + (int)System.Math.Ceiling(CargaContainer.Alto),
                 z = z
             };
         }
@@ -221,8 +220,8 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
             return new AristaCarga()
             {
                 x = x,
-                y = y + int.Parse(CargaContainer.Alto.ToString()),
-                z = z + int.Parse(CargaContainer.Largo.ToString())
+                y = y + (int)System.Math.Ceiling(CargaContainer.Alto),
+                z = z + (int)System.Math.Ceiling(CargaContainer.Largo)
             };
         }
 
@@ -230,9 +229,9 @@ namespace Privenex.Clasifica.Modelo.Models.Containers
         {
             return new AristaCarga()
             {
-                x = x + int.Parse(CargaContainer.Ancho.ToString()),
-                y = y + int.Parse(CargaContainer.Alto.ToString()),
-                z = z + int.Parse(CargaContainer.Largo.ToString())
+                x = x + (int)System.Math.Ceiling(CargaContainer.Ancho),
+                y = y + (int)System.Math.Ceiling(CargaContainer.Alto),
+                z = z + (int)System.Math.Ceiling(CargaContainer.Largo)
             };
         }
 

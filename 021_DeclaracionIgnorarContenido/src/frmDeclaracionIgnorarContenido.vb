@@ -78,39 +78,59 @@ Public Class frmDeclaracionIgnorarContenido
             Dim campo As String = txt.Text
             ' The branch goes by Name, not Tag, because txtCodigo2 carries the Tag "Codigo1". Each
             ' of the five code characters goes to its own report parameter: "AB12C" sets
-            ' Codigo1_1="A" through Codigo1_5="C". MaxLength 5 on both code boxes keeps the index
-            ' at or below 4.
+            ' Codigo1_1="A" through Codigo1_5="C", and the places a shorter code leaves free are
+            ' sent blank. MaxLength 5 on both code boxes keeps the index at or below 4.
             If txt.Name = "txtCodigo1" Then
                 If campo.Length > 0 Then
                     Me.ActualizarCampo("Codigo1_1", campo.Substring(0, 1))
+                Else
+                    Me.ActualizarCampo("Codigo1_1", "")
                 End If
                 If campo.Length > 1 Then
                     Me.ActualizarCampo("Codigo1_2", campo.Substring(1, 1))
+                Else
+                    Me.ActualizarCampo("Codigo1_2", "")
                 End If
                 If campo.Length > 2 Then
                     Me.ActualizarCampo("Codigo1_3", campo.Substring(2, 1))
+                Else
+                    Me.ActualizarCampo("Codigo1_3", "")
                 End If
                 If campo.Length > 3 Then
                     Me.ActualizarCampo("Codigo1_4", campo.Substring(3, 1))
+                Else
+                    Me.ActualizarCampo("Codigo1_4", "")
                 End If
                 If campo.Length > 4 Then
                     Me.ActualizarCampo("Codigo1_5", campo.Substring(4, 1))
+                Else
+                    Me.ActualizarCampo("Codigo1_5", "")
                 End If
             ElseIf txt.Name = "txtCodigo2" Then
                 If campo.Length > 0 Then
                     Me.ActualizarCampo("Codigo2_1", campo.Substring(0, 1))
+                Else
+                    Me.ActualizarCampo("Codigo2_1", "")
                 End If
                 If campo.Length > 1 Then
                     Me.ActualizarCampo("Codigo2_2", campo.Substring(1, 1))
+                Else
+                    Me.ActualizarCampo("Codigo2_2", "")
                 End If
                 If campo.Length > 2 Then
                     Me.ActualizarCampo("Codigo2_3", campo.Substring(2, 1))
+                Else
+                    Me.ActualizarCampo("Codigo2_3", "")
                 End If
                 If campo.Length > 3 Then
                     Me.ActualizarCampo("Codigo2_4", campo.Substring(3, 1))
+                Else
+                    Me.ActualizarCampo("Codigo2_4", "")
                 End If
                 If campo.Length > 4 Then
                     Me.ActualizarCampo("Codigo2_5", campo.Substring(4, 1))
+                Else
+                    Me.ActualizarCampo("Codigo2_5", "")
                 End If
             Else
                 ' For every other box the Tag is used as the parameter name, so it must match a
@@ -198,34 +218,54 @@ Public Class frmDeclaracionIgnorarContenido
                 If c.Name = "txtCodigo1" Then
                     If c.Text.Length > 0 Then
                         ActualizarCampoVistaPrevia("Codigo1_1", c.Text.Substring(0, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo1_1", "")
                     End If
                     If c.Text.Length > 1 Then
                         ActualizarCampoVistaPrevia("Codigo1_2", c.Text.Substring(1, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo1_2", "")
                     End If
                     If c.Text.Length > 2 Then
                         ActualizarCampoVistaPrevia("Codigo1_3", c.Text.Substring(2, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo1_3", "")
                     End If
                     If c.Text.Length > 3 Then
                         ActualizarCampoVistaPrevia("Codigo1_4", c.Text.Substring(3, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo1_4", "")
                     End If
                     If c.Text.Length > 4 Then
                         ActualizarCampoVistaPrevia("Codigo1_5", c.Text.Substring(4, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo1_5", "")
                     End If
                 ElseIf c.Name = "txtCodigo2" Then
                     If c.Text.Length > 0 Then
                         ActualizarCampoVistaPrevia("Codigo2_1", c.Text.Substring(0, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo2_1", "")
                     End If
                     If c.Text.Length > 1 Then
                         ActualizarCampoVistaPrevia("Codigo2_2", c.Text.Substring(1, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo2_2", "")
                     End If
                     If c.Text.Length > 2 Then
                         ActualizarCampoVistaPrevia("Codigo2_3", c.Text.Substring(2, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo2_3", "")
                     End If
                     If c.Text.Length > 3 Then
                         ActualizarCampoVistaPrevia("Codigo2_4", c.Text.Substring(3, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo2_4", "")
                     End If
                     If c.Text.Length > 4 Then
                         ActualizarCampoVistaPrevia("Codigo2_5", c.Text.Substring(4, 1))
+                    Else
+                        ActualizarCampoVistaPrevia("Codigo2_5", "")
                     End If
                 Else
                     ActualizarCampoVistaPrevia(c.Tag, c.Text)

@@ -30,7 +30,26 @@ Public Class DeclaracionIgnorarContenidoTests
         reloj.Start()
         Clic(form.Controls("lblVistaPrevia"))
         CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
+        Dim primera = mostrado
+
+        ' The code is shortened in its box: the places it no longer fills go blank, printed and previewed.
+        For Each codigo In {"AB12C", "AB1"}
+            form.Controls("txtCodigo1").Focus()
+            form.Controls("txtCodigo1").Text = codigo
+            form.Controls("txtAduana").Focus()
+        Next
+        Dim impreso = form.Controls.Find("ReportViewer1", True).OfType(Of ReportViewer)().Single()
+        impreso.RefreshReport()
+        reloj.Start()
+        Clic(form.Controls("lblVistaPrevia"))
+        CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
         form.Close()
+        For Each texto In {impreso.Text, mostrado}
+            Assert.Contains("Codigo1_3: 1", texto)
+            Assert.Contains("Codigo1_4: " & Environment.NewLine, texto)
+            Assert.Contains("Codigo1_5: " & Environment.NewLine, texto)
+        Next
+        mostrado = primera
 
         Assert.Contains("Aduana: Rosario", mostrado)
         Assert.Contains("Importador: Acme SA", mostrado)

@@ -220,16 +220,13 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
             }
         }
 
-        /// <summary>
-        /// No key is added to the command, so which rows are removed depends entirely on the
-        /// procedure.
-        /// </summary>
-        public int deleteById()
+        public int deleteById(string idCatalogo)
         {
             SqlCommand cmd = null;
             try
             {
                 cmd = getSqlCommandSP("sp_catalogoDelete");
+                cmd.Parameters.AddWithValue("@idcatalogo", idCatalogo);
                 return cmd.ExecuteNonQuery();
             }
             catch (Exception e)
@@ -338,13 +335,14 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
         /// <summary>
         /// A false result can mean either no row or an error, as both paths return false.
         /// </summary>
-        public bool existById()
+        public bool existById(string idCatalogo)
         {
             SqlDataReader dr = null;
             SqlCommand cmd = null;
             try
             {
                 cmd = getSqlCommandSP("sp_catalogoLoadByPrimaryKey");
+                cmd.Parameters.AddWithValue("@idcatalogo", idCatalogo);
                 dr = cmd.ExecuteReader();
                 if (dr.Read()) return true;
                 else return false;

@@ -72,19 +72,21 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
         }
         /// <summary>
         /// Replaces all extra information of one article. Every existing row for the catalogue and
-        /// article pair is deleted first, then each item in the list is inserted again. No
-        /// transaction is opened here, so a failure partway through can leave the article with only
-        /// some of its rows, or with none.
+        /// article pair is deleted first, then each item in the list is inserted again, all in one
+        /// transaction: a failure partway through leaves the article with the rows it had.
         /// </summary>
         public bool updateInformacionArticulo(string catalogo, string articulo, IList<informacionComp> informacion)
         {
             SqlCommand oCmd = null;
+            SqlTransaction oTran = null;
            
             try
             {
                 // The delete has to run before the inserts. Otherwise items kept from the earlier
                 // set would be stored twice next to the new ones.
                 oCmd = getSqlCommandText("delete from articulo_informacion where idcatalogo=@catalogo and idarticulo=@articulo");
+                oTran = oCmd.Connection.BeginTransaction();
+                oCmd.Transaction = oTran;
                 oCmd.Parameters.AddWithValue("@catalogo", catalogo);
                 oCmd.Parameters.AddWithValue("@articulo", articulo);
                 oCmd.ExecuteNonQuery();
@@ -98,6 +100,7 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                     // valor has to match the column order of articulo_informacion.
                     closeCmd(oCmd);
                     oCmd = getSqlCommandText("insert into articulo_informacion values (@catalogo,@articulo,@id,@descripcion,@valor)");
+                    oCmd.Transaction = oTran;
                     oCmd.Parameters.AddWithValue("@catalogo", catalogo);
                     oCmd.Parameters.AddWithValue("@articulo", articulo);
                     oCmd.Parameters.AddWithValue("@id", a.id);
@@ -105,13 +108,15 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                     oCmd.Parameters.AddWithValue("@valor", a.valor);
                     oCmd.ExecuteNonQuery();
                 }
+                oTran.Commit();
                 return true;
             }
             catch (Exception)
             {
                 
                 // The exception is dropped, so false is the only sign of failure. Nothing is
-                // logged, and nothing is shown to the user.
+                // logged, and nothing is shown to the user. Closing the connection below rolls
+                // back the transaction.
                 return false;
             }
             finally

@@ -161,4 +161,29 @@ public class CargaMasivaTests : IDisposable
         Assert.Equal("CN", articulos.Single().IdPais);
         Assert.Equal("CN", db.Scalar("SELECT idPais FROM mapeo_pais WHERE Pais_Externo = 'Rep. Popular China'"));
     }
+
+    [Fact]
+    public void UnCatalogoSeBuscaYSeBorraPorSuClave()
+    {
+        var catalogos = Privenex.CargaMasiva.Net.DAL.SqlFactoryDA.getcatalogoDA();
+        Assert.True(catalogos.existById("C1"));
+        Assert.False(catalogos.existById("C2"));
+        Assert.Equal(1, catalogos.deleteById("C1"));
+        Assert.False(catalogos.existById("C1"));
+    }
+
+    [Fact]
+    public void LaInformacionDeUnArticuloQuedaComoEstabaSiUnaFilaNuevaFalla()
+    {
+        db.Execute("INSERT INTO articulo_informacion VALUES ('C1', 'A-1', 'I1', 'Color', 'Rojo')");
+        var informacion = new[] { new BusquedaExtra.Entities.informacionComp { id = "I2", descripcion = "Peso", valor = "2" }, new BusquedaExtra.Entities.informacionComp { descripcion = "Sin id" } };
+
+        var articulos = Privenex.CargaMasiva.Net.DAL.SqlFactoryDA.getcatarticulosDA();
+        Assert.False(articulos.updateInformacionArticulo("C1", "A-1", informacion));
+        Assert.Equal(1, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM articulo_informacion")));
+        Assert.Equal("I1", db.Scalar("SELECT id FROM articulo_informacion"));
+
+        Assert.True(articulos.updateInformacionArticulo("C1", "A-1", informacion.Take(1).ToList()));
+        Assert.Equal("I2", db.Scalar("SELECT id FROM articulo_informacion"));
+    }
 }

@@ -214,7 +214,8 @@ sealed class TdsConn
             int b = r.BaseStream.ReadByte(); if (b == 0xFF || b == 0x80 || b < 0) break;
             var pname = Encoding.Unicode.GetString(r.ReadBytes(b * 2)); byte flags = r.ReadByte();
             var (t, v) = ReadParam(r);
-            args.Add(new Arg { Name = pname == "" ? null : pname, T = t, V = v, Output = (flags & 1) != 0 });
+            // A parameter sent as DEFAULT (a null Value in SqlClient) is one not supplied.
+            if ((flags & 2) == 0) args.Add(new Arg { Name = pname == "" ? null : pname, T = t, V = v, Output = (flags & 1) != 0 });
         }
         s.Rpc(name, args);
     }

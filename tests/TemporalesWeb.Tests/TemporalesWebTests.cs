@@ -67,6 +67,18 @@ public class TemporalesWebTests : IClassFixture<BaseInternos>, IDisposable
             Assert.Equal(0, Main("juan", "I-100"));
         Assert.False(pidio);
         Assert.Equal(3, Convert.ToInt32(db.Scalar("SELECT COUNT(*) FROM descargas_ws WHERE interno = 'I-100'")));
+
+        // A new download whose second product comes without its id fails to load: the rows already there stay.
+        var datos = Newtonsoft.Json.Linq.JObject.Parse(System.IO.File.ReadAllText("datos-ejemplo.json"));
+        datos["items"][1]["idProducto"] = null;
+        System.IO.File.WriteAllText("datos-sin-producto.json", datos.ToString());
+        using (var otra = new ServidorTemporales("datos-sin-producto.json"))
+        {
+            Biblioteca.Properties.Settings.Default["UrlApiTemporales"] = otra.Url;
+            using (Responder(null))
+                Assert.Equal(3, Main("juan", "I-100"));
+        }
+        Assert.Equal(15.0, Convert.ToDouble(db.Scalar("SELECT SUM(cantidad) FROM descargas_ws WHERE interno = 'I-100'")));
     }
 
     [Fact]

@@ -81,7 +81,7 @@ namespace Biblioteca
                 command.Parameters.Clear();
                 command.CommandText = "DELETE [descargas_ws] WHERE interno = @interno";
                 command.Parameters.AddWithValue("@interno", aux);
-                connection.Open();
+                if (command.Transaction == null) connection.Open();
                 command.ExecuteNonQuery();
 
                 return Task.FromResult(true);
@@ -94,7 +94,7 @@ namespace Biblioteca
             }
             finally
             {
-                connection.Close();
+                if (command.Transaction == null) connection.Close();
             }
         }
 
@@ -108,9 +108,17 @@ namespace Biblioteca
                     {
                         return AgregarDescarga(aux);
                     }
-                    else if (EliminarRegistrosTabla(interno).Result)
+                    else
                     {
-                        return AgregarDescarga(aux);
+                        // The delete and the inserts share one transaction on the open
+                        // connection; if an insert fails, closing it below rolls the delete back.
+                        connection.Open();
+                        command.Transaction = connection.BeginTransaction();
+                        if (EliminarRegistrosTabla(interno).Result && AgregarDescarga(aux).Result)
+                        {
+                            command.Transaction.Commit();
+                            return Task.FromResult(true);
+                        }
                     }
                 }
 
@@ -123,6 +131,7 @@ namespace Biblioteca
             }
             finally
             {
+                command.Transaction = null;
                 connection.Close();
             }
         }
@@ -131,7 +140,7 @@ namespace Biblioteca
         {
             try
             {
-                connection.Open();
+                if (command.Transaction == null) connection.Open();
                 foreach (Descargas_ws item in lista)
                 {
                     command.CommandText = "INSERT INTO [descargas_ws] (interno, IDProducto, CantidadProducto, idext, dit, item, subitem, ncm, ncm_Producto, expctit, cantidad, factorponderacion, cif, totalFob_Producto, unidadDeclarada_Producto, estado_Producto, origen_Producto, marca_Producto, sufijo_Producto)      VALUES(@interno, @IDProducto, @CantidadProducto, @idext, @dit, @item, @subitem, @ncm, @ncm_p, @expctit, @cantidad, @factorponderacion, @cif, @totalFob, @unidadDeclarada, @estado, @origen, @marca, @sufijo) ";
@@ -173,7 +182,7 @@ namespace Biblioteca
             }
             finally
             {
-                connection.Close();
+                if (command.Transaction == null) connection.Close();
             }
 
         }

@@ -59,7 +59,7 @@ namespace Privenex.CargaMasiva.Net
         public System.Data.DataSet getDataSet()
         {
             System.Object ObMiss = Type.Missing;
-            Excel.Application MiApp;
+            Excel.Application MiApp = null;
             Excel.Workbook MiLibro;
             try
             {
@@ -87,6 +87,7 @@ namespace Privenex.CargaMasiva.Net
                 // on disk is read after this.
                 MiApp.Workbooks.Close();
                 MiApp.Quit();
+                MiApp = null;
                 
                               
 
@@ -134,6 +135,8 @@ namespace Privenex.CargaMasiva.Net
             finally
             {
                 //Cerrar excel 
+                // When opening or saving threw, Excel has not been told to quit yet.
+                if (MiApp != null) MiApp.Quit();
                 System.GC.Collect();
                 // Collecting and waiting for finalizers releases the COM references so the
                 // spreadsheet process can exit; this runs even when opening or saving throws.

@@ -217,7 +217,7 @@ namespace Busqueda_Avanzada
                 // Delete ignores the outcome and always closes; frmDelete leaves the parent with
                 // cancel set to false.
                 case CRUD.DELETE: frmDelete(); Close(); break;
-                case CRUD.READ:   if (frmInsert()>=0) { Close(); _parent.cancel(false); } break;
+                case CRUD.READ:   if (frmUpdate()>=0) { Close(); _parent.cancel(false); } break;
             }
         }
 

@@ -91,8 +91,8 @@ namespace Privenex.CargaMasiva.Net.DAL.DA
                 oCmd.Parameters.AddWithValue("@articulo", articulo);
                 oCmd.ExecuteNonQuery();
                 // An empty list is allowed. It leaves the article with no extra information and
-                // still returns true. A null list throws after the delete has already run, and the
-                // method then returns false.
+                // still returns true. A null list throws after the delete, which is then rolled
+                // back, and the method returns false.
                 foreach (informacionComp a in informacion)
                 {
                     // A new command is built for each item because the parameter names repeat. The

@@ -27,10 +27,20 @@ Public Class DeclaracionIgnorarContenidoTests
                     vista.Close()
                 End If
             End Sub
-        reloj.Start()
-        Clic(form.Controls("lblVistaPrevia"))
-        CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
-        Dim primera = mostrado
+        ' Opens the front preview as the user does; the timer keeps what it shows in mostrado.
+        Dim vistaPrevia = Sub()
+                              reloj.Start()
+                              Clic(form.Controls("lblVistaPrevia"))
+                              CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
+                          End Sub
+        vistaPrevia()
+
+        Assert.Contains("Aduana: Rosario", mostrado)
+        Assert.Contains("Importador: Acme SA", mostrado)
+        Dim esperados = {"Codigo1_1: A", "Codigo1_2: B", "Codigo1_3: 1", "Codigo1_4: 2", "Codigo1_5: C", "Codigo2_1: X", "Codigo2_2: Y", "Codigo2_3: " & Environment.NewLine}
+        For Each esperado In esperados
+            Assert.Contains(esperado, mostrado)
+        Next
 
         ' The code is shortened in its box: the places it no longer fills go blank, printed and previewed.
         For Each codigo In {"AB12C", "AB1"}
@@ -40,22 +50,12 @@ Public Class DeclaracionIgnorarContenidoTests
         Next
         Dim impreso = form.Controls.Find("ReportViewer1", True).OfType(Of ReportViewer)().Single()
         impreso.RefreshReport()
-        reloj.Start()
-        Clic(form.Controls("lblVistaPrevia"))
-        CType(form.Controls("panelVistaPrevia").Controls("btnVistaPreviaFrente"), Button).PerformClick()
+        vistaPrevia()
         form.Close()
         For Each texto In {impreso.Text, mostrado}
             Assert.Contains("Codigo1_3: 1", texto)
             Assert.Contains("Codigo1_4: " & Environment.NewLine, texto)
             Assert.Contains("Codigo1_5: " & Environment.NewLine, texto)
-        Next
-        mostrado = primera
-
-        Assert.Contains("Aduana: Rosario", mostrado)
-        Assert.Contains("Importador: Acme SA", mostrado)
-        Dim esperados = {"Codigo1_1: A", "Codigo1_2: B", "Codigo1_3: 1", "Codigo1_4: 2", "Codigo1_5: C", "Codigo2_1: X", "Codigo2_2: Y", "Codigo2_3: " & Environment.NewLine}
-        For Each esperado In esperados
-            Assert.Contains(esperado, mostrado)
         Next
     End Sub
 
